@@ -1,0 +1,53 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CallsContextMenuMessageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CallsContextMenuRedirectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CallsContextMenuHangupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgentsContextMenuLogoffToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgentsContextMenuNextCallToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgentsContextMenuPauseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageAgentsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageUsersToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileConnectToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageTeamsToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageLogFilesToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewAllTeamsToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripContainer1 As Windows.Forms.ToolStripContainer
+    Friend WithEvents ToolStripStandard As Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButtonTakeCall As Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonMessage As Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonHold As Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonRedirect As Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDropDownButtonMakeBusy As Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripSeparator2 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonNextCall As Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripButtonLogon As Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButtonConfigureStandard As Windows.Forms.ToolStripButton
+    Friend WithEvents AgentsContextMenuRingAgentToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewMembershipsToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpTopicsToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpAboutToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewPendingCallsToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CallsContextMenuTerminateToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CallsContextMenuToolStripSeparator1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents CallsContextMenuCopyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgentsContextMenuToolStripSeparator1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents AgentsContextMenuCopyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServerReconnectTimer As Windows.Forms.Timer
+    Friend WithEvents ViewRefreshToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusBusyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgentsContextMenuBusyToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AgentStatusTimer As Windows.Forms.Timer
+    Friend WithEvents ManageBusyCodesToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ManageQueuesToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CallMenuSeparator As Windows.Forms.ToolStripSeparator
+    Friend WithEvents CallNotesToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CallsContextMenuCallNotesToolStripMenuItem As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ServerTimeRefreshTimer As Windows.Forms.Timer
+    Friend WithEvents ToolStripCallRecording As Windows.Forms.ToolStrip
+End Class

@@ -1,0 +1,4 @@
+Partial Class ManageLogsForm
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,51 @@
+Partial Class ManageQueuesForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents StatusStrip1 As StatusStrip
+    Friend WithEvents ToolStripStatusLabel As ToolStripStatusLabel
+    Friend WithEvents TableLayoutPanelMain As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelDataButtons As TableLayoutPanel
+    Friend WithEvents ButtonReject As Button
+    Friend WithEvents TableLayoutPanelFormButtons As TableLayoutPanel
+    Friend WithEvents ButtonRefresh As Button
+    Friend WithEvents ButtonClose As Button
+    Friend WithEvents ButtonHelp As Button
+    Friend WithEvents ButtonAccept As Button
+    Friend WithEvents SplitContainerMain As SplitContainer
+    Friend WithEvents TabControlQueueSettings As TabControl
+    Friend WithEvents TabPageQueueDialog As TabPage
+    Friend WithEvents TabPageStandardInput As TabPage
+    Friend WithEvents TabPageCustomInput As TabPage
+    Friend WithEvents TabPageQueuePhrases As TabPage
+    Friend WithEvents TabPageSettings As TabPage
+    Friend WithEvents TabControlQueues As TabControl
+    Friend WithEvents TabPageQueues As TabPage
+    Friend WithEvents DataGridViewQueues As DataGridView
+    Friend WithEvents TableLayoutPanelSettings As TableLayoutPanel
+    Friend WithEvents PanelHoldAudio As Panel
+    Friend WithEvents GroupBoxHoldAudio As GroupBox
+    Friend WithEvents TableLayoutPanelHoldAudio As TableLayoutPanel
+    Friend WithEvents LabelHoldAudioFillMode As Label
+    Friend WithEvents ComboBoxHoldAudioFillMode As ComboBox
+    Friend WithEvents LabelHoldAudioPlayMode As Label
+    Friend WithEvents ComboBoxHoldAudioPlayMode As ComboBox
+    Friend WithEvents ButtonHoldAudioPhraseMoveDown As Button
+    Friend WithEvents ButtonHoldAudioPhraseMoveUp As Button
+    Friend WithEvents ButtonHoldAudioPhraseRemove As Button
+    Friend WithEvents ButtonHoldAudioPhraseAdd As Button
+    Friend WithEvents ListBoxHoldAudioPhraseList As ListBox
+    Friend WithEvents LabelHoldAudioPhraseList As Label
+    Friend WithEvents CheckBoxHoldAudioResumePlay As CheckBox
+    Friend WithEvents PanelOverflowSettings As Panel
+    Friend WithEvents GroupBoxOverflowSettings As GroupBox
+    Friend WithEvents TableLayoutPanelOverflowSettings As TableLayoutPanel
+    Friend WithEvents CheckBoxOverflowPriority As CheckBox
+    Friend WithEvents LabelOverflowNoAgents As Label
+    Friend WithEvents CheckBoxOverflowNoAgents As CheckBox
+    Friend WithEvents CheckBoxOverflowCallsWaiting As CheckBox
+    Friend WithEvents LabelOverflowWaitTime As Label
+    Friend WithEvents CheckBoxOverflowWaitTime As CheckBox
+    Friend WithEvents LabelOverflowCallsWaiting As Label
+    Friend WithEvents LabelOverflowPriority As Label
+    Friend WithEvents PanelTTSSettings As Panel
+End Class

@@ -1,0 +1,53 @@
+Partial Class ManageQueuesForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LabelOfferCallingPartyEnabledSizing As Label
+    Friend WithEvents TableLayoutPanelOfferCallingPartyPreface As TableLayoutPanel
+    Friend WithEvents ButtonSelectOfferCallingPartyPreface As Button
+    Friend WithEvents TextBoxOfferCallingPartyPreface As TextBox
+    Friend WithEvents LabelOfferCallingPartyPreface As Label
+    Friend WithEvents TableLayoutPanelOfferCallingPartyPrompt As TableLayoutPanel
+    Friend WithEvents ButtonSelectOfferCallingPartyPrompt As Button
+    Friend WithEvents TextBoxOfferCallingPartyPrompt As TextBox
+    Friend WithEvents LabelOfferCallingPartyPrompt As Label
+    Friend WithEvents LabelCallbackNumberValidation As Label
+    Friend WithEvents TextBoxCallbackNumberValidation As TextBox
+    Friend WithEvents GroupBoxInputIdentification As GroupBox
+    Friend WithEvents TableLayoutPanelIdentification As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelIdentificationOptions As TableLayoutPanel
+    Friend WithEvents LabelIdentificationPrompt As Label
+    Friend WithEvents TableLayoutPanelIdentificationPrompt As TableLayoutPanel
+    Friend WithEvents ButtonSelectIdentificationPrompt As Button
+    Friend WithEvents TextBoxIdentificationPrompt As TextBox
+    Friend WithEvents LabelIdentificationConfirm As Label
+    Friend WithEvents CheckBoxIdentificationConfirm As CheckBox
+    Friend WithEvents LabelInputIdentificationOptionsSizing As Label
+    Friend WithEvents LabelIdentificationValidation As Label
+    Friend WithEvents LabelIdentificationDigitsMethod As Label
+    Friend WithEvents ComboBoxIdentificationDigitsMethod As ComboBox
+    Friend WithEvents LabelIdentificationDigitCount As Label
+    Friend WithEvents NumericUpDownIdentificationDigitCount As NumericUpDown
+    Friend WithEvents LabelIdentificationLink As Label
+    Friend WithEvents TextBoxIdentificationLink As TextBox
+    Friend WithEvents TextBoxIdentificationValidation As TextBox
+    Friend WithEvents TableLayoutPanelIdentificationEnabled As TableLayoutPanel
+    Friend WithEvents LabelIdentificationEnabled As Label
+    Friend WithEvents CheckBoxIdentificationEnabled As CheckBox
+    Friend WithEvents LabelInputIdentificationSizing As Label
+    Friend WithEvents TableLayoutPanelCallbackNumberPrompt As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelCallbackNumber As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelCallbackEnabled As TableLayoutPanel
+    Friend WithEvents LabelInputCallbackNumberSizing As Label
+    Friend WithEvents TableLayoutPanelSelectionEnabled As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelSelection As TableLayoutPanel
+    Friend WithEvents LabelInputSelectionSizing As Label
+    Friend WithEvents TableLayoutPanelSelectionPrompt As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelCustomInput As TableLayoutPanel
+    Friend WithEvents GroupBoxInputUser0 As GroupBox
+    Friend WithEvents TableLayoutPanelUser0Options As TableLayoutPanel
+    Friend WithEvents LabelUser0Validation As Label
+    Friend WithEvents LabelUser0Enabled As Label
+    Friend WithEvents CheckBoxUser0Enabled As CheckBox
+    Friend WithEvents LabelUser0Prompt As Label
+    Friend WithEvents TextBoxUser0Prompt As TextBox
+End Class

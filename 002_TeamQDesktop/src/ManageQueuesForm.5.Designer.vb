@@ -1,0 +1,53 @@
+Partial Class ManageQueuesForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBoxUser0Confirm As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelUser0Confirm As System.Windows.Forms.Label
+    Friend WithEvents LabelUser0DigitsMethod As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxUser0DigitsMethod As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelUser0DigitCount As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDownUser0DigitCount As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelUser0Link As System.Windows.Forms.Label
+    Friend WithEvents TextBoxUser0Link As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUser0Validation As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonSelectUser0Prompt As System.Windows.Forms.Button
+    Friend WithEvents GroupBoxInputUser1 As System.Windows.Forms.GroupBox
+    Friend WithEvents TableLayoutPanelUser1Options As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ButtonSelectUser1Prompt As System.Windows.Forms.Button
+    Friend WithEvents LabelUser1Confirm As System.Windows.Forms.Label
+    Friend WithEvents LabelUser1Enabled As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxUser1Confirm As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxUser1Enabled As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelUser1Prompt As System.Windows.Forms.Label
+    Friend WithEvents TextBoxUser1Prompt As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBoxInputUser1Choices As System.Windows.Forms.GroupBox
+    Friend WithEvents PanelInputUser1Choices As System.Windows.Forms.Panel
+    Friend WithEvents DataGridViewInputUser1Choices As System.Windows.Forms.DataGridView
+    Friend WithEvents TextBoxInputUser1OptionsSizing As System.Windows.Forms.TextBox
+    Friend WithEvents LabelInputUser1OptionsCol1Sizing As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanelUser0Enabled As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LabelInputUser0Sizing As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanelUser0 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelUser0Prompt As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LabelInputUser0OptionsSizing As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanelUser1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelUser1Prompt As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelUser1Enabled As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LabelInputUser1Sizing As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanelUser0Validation As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelUser0Link As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelUser1OptionsSizing As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LabelInputUser1OptionsCol3Sizing As System.Windows.Forms.Label
+    Friend WithEvents ButtonBuildUser0Link As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelQueueDialog As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutPanelMaxWaitAction As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LabelMaxWaitAction As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxMaxWaitAction As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBoxHoldingMenu As GroupBox
+    Friend WithEvents TableLayoutPanelHoldingMenu As TableLayoutPanel
+    Friend WithEvents TableLayoutPanelAudioLengthTimeout As TableLayoutPanel
+    Friend WithEvents LabelAudioLengthTimeout As Label
+    Friend WithEvents CheckBoxAudioLengthTimeout As CheckBox
+    Friend WithEvents TableLayoutPanelHoldingMenuPlayASA As TableLayoutPanel
+    Friend WithEvents LabelHoldingMenuPlayASA As Label
+End Class
