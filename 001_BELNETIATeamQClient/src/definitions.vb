@@ -18,6 +18,20 @@ Public Enum TeamQActionTypes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("11")> SetSelection = 11
     <System.Xml.Serialization.XmlEnumAttribute("12")> Redirect = 12
     <System.Xml.Serialization.XmlEnumAttribute("13")> GoToListItem = 13
+    <System.Xml.Serialization.XmlEnumAttribute("14")> SetQWait0WaitDigits = 14    ' queue list item 15 of the queue editor
+    <System.Xml.Serialization.XmlEnumAttribute("15")> SetQueueHoldActionList = 15  ' queue list item 16 of the queue editor
+    ' Names the queue editor (002 ManageQueuesForm) uses for the values above
+    Null = None : Disabled = None : ActionNotSet = None : Unknown = None : PlayInstructions = None
+    Menu = ActionList : QueueMenu = ActionList : Submit = ActionList : CollectInput = ActionList : StaffList = ActionList : MusicList = ActionList
+    Input = GetInput : InputCallbackNumberIfNone = GetInput
+    Input2 = OfferANI : InputCallbackNumber = OfferANI : InputConfirmation = OfferANI
+    QueueCall = QueueForTeam : QueueInput = QueueForTeam
+    PlaySpeechItem = SpeakPhrase : SpeechDisplayVariable = SpeakPhrase : Phrase = SpeakPhrase : SpeechList = SpeakPhrase
+    PlayPosition = SpeakQueuePosition : Position = SpeakQueuePosition
+    PlayWaitTime = SpeakEstimatedWait : Speak = SpeakEstimatedWait
+    Message = LeaveMessage : SpeakMessage = LeaveMessage
+    Callback = RequestCallback : SendCallbackMessage = RequestCallback : NewCall = RequestCallback
+    [Exit] = ExitQueue : HangUp = ExitQueue
 End Enum
 
 Public Enum TeamQAgentStatus As Integer
@@ -38,6 +52,17 @@ Public Enum TeamQAgentStatus As Integer
     Forced = 10
     Pending = 11
     Making = 12
+    ' Names the desktop (002) reads for the states above
+    OffDuty = SignedOut : LoggedOff = SignedOut : NotSignedIn = SignedOut : LogoffInProgress = SignedOut : SignedOutDueToInactivity = SignedOut : AwaitingSignout = SignedOut : Scheduled = SignedOut
+    Paused = Idle : PauseInProgress = Idle : Away = Idle
+    Available = Waiting : AvailableForCalls = Waiting : ReadyToAnswer = Waiting : [Next] = Waiting
+    ConnectedAgent = Connected : InCall = Connected : BusyInbound = Connected
+    PostProcessWork = WrapUp : Summarizing = WrapUp
+    AbortTransfer = TransferAborted : Login = Monitoring : BreakOut = Busy
+    ServerUnavailable = Reconnecting : Unavailable = Reconnecting : RelayConnectionUnavailable = Reconnecting
+    PBXConnected = Forced : CallReserved = Forced : NextCall = Pending
+    DoNotDisturb = Making : BusyOutbound = Making
+    CxLoginWindows = Unknown : Resuming = Unknown : ResumeInProgress = Unknown : NoTeamsAssigned = Unknown : OutOfService = Unknown
 End Enum
 
 Friend Enum TeamQAllowHoldValues As Integer
@@ -49,6 +74,7 @@ Friend Enum TeamQAllowMessageValues As Integer
     No = 0
     Yes = 1
     Team = 2
+    AllowWithPrompt = Yes : TeamMailboxOnly = Team    ' names of the desktop
 End Enum
 
 Friend Enum TeamQAllowRedirectValues As Integer
@@ -78,6 +104,9 @@ Public Enum TeamQCallRecordingModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("3")> Provisional = 3
     <System.Xml.Serialization.XmlEnumAttribute("4")> Active = 4
     <System.Xml.Serialization.XmlEnumAttribute("5")> [External] = 5
+    Team = None    ' a membership that follows its team's DefaultCallRecMode
+    Phone = OnDemand
+    Envision = [External] : DialOnlyRecordLine = Active : DialOnlyRecordCall = OnDemand : DialAndChoose = Provisional    ' names of the desktop
 End Enum
 
 Public Enum TeamQCallRecordingSessionStatus As Integer
@@ -86,6 +115,7 @@ Public Enum TeamQCallRecordingSessionStatus As Integer
     <System.Xml.Serialization.XmlEnumAttribute("2")> MixPending = 2
     <System.Xml.Serialization.XmlEnumAttribute("3")> Complete = 3
     <System.Xml.Serialization.XmlEnumAttribute("4")> MixError = 4
+    Completed = Complete    ' name of the desktop
 End Enum
 
 Public Enum TeamQCallRecordingStatus As Integer
@@ -98,6 +128,9 @@ Public Enum TeamQCallRecordingStatus As Integer
     <System.Xml.Serialization.XmlEnumAttribute("6")> PausePending = 6
     <System.Xml.Serialization.XmlEnumAttribute("7")> ResumePending = 7
     <System.Xml.Serialization.XmlEnumAttribute("8")> ErasePending = 8
+    ' Names the desktop (002) uses for the values above
+    Recording = Started : CaptureStarted = Started : CaptureStopped = Stopped : PausedE = Paused
+    Recording_Requested = StartPending : Recording_Pause_Requested = PausePending : Recording_Resume_Requested = ResumePending : Recording_Remove_Requested = ErasePending
 End Enum
 
 Public Enum TeamQCallStatus As Integer
@@ -114,6 +147,12 @@ Public Enum TeamQCallStatus As Integer
     OnHold = 6
     NoAgents = 7
     AgentWrapUp = 8
+    ' Names the desktop (002) reads for the states above
+    Available = Waiting : CallbackAvailable = Waiting : CallbackWaiting = Waiting
+    Pending = None : CallStatusUnknown = None : CallStatusCompleted = None : OutcallPrompting = None : Back = None : Visitor = None : ServerUnavailable = None
+    WaitCallerAttached = AgentReady : NoAnswer = Timeout : Routing = Route : Removed = Route : Active = Connected
+    MessageTaking = Message : RoutingMessage = Message : PromptingForMessage = Message
+    Held = OnHold : WaitAgentAttached = OnHold : WrapUp = AgentWrapUp : Closed = AgentWrapUp : ClosedByCCF = AgentWrapUp
 End Enum
 
 Public Enum TeamQCallType As Integer
@@ -124,12 +163,15 @@ Public Enum TeamQCallType As Integer
     Incoming = 0
     Outgoing = 1
     Callback = 2
+    IncomingCall = Incoming : Voice = Incoming : OutgoingCall = Outgoing : Outbound = Outgoing    ' names of the desktop
+    CallbackTicket = Callback : Developer = Callback : email = Callback : CallType_Dma = Unassigned
 End Enum
 
 Public Enum TeamQCallbackNumberEnabledModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("0")> No = 0
     <System.Xml.Serialization.XmlEnumAttribute("1")> Yes = 1
     <System.Xml.Serialization.XmlEnumAttribute("2")> IfNoANI = 2
+    AlwaysEnabled = Yes : UserEnabled = IfNoANI    ' names of the queue editor
 End Enum
 
 Friend Enum TeamQDatabaseUserType As Integer
@@ -144,6 +186,7 @@ Public Enum TeamQInputModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("1")> FixedLength = 1
     <System.Xml.Serialization.XmlEnumAttribute("2")> MaximumLength = 2
     <System.Xml.Serialization.XmlEnumAttribute("3")> Selection = 3
+    Dtmf = VariableLength : Variable = VariableLength : SelectFromMenu = Selection    ' names of the queue editor
 End Enum
 
 <System.Serializable()>
@@ -167,6 +210,7 @@ Public Enum TeamQInputTypes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("13")> User8 = 13
     <System.Xml.Serialization.XmlEnumAttribute("14")> User9 = 14
     <System.Xml.Serialization.XmlEnumAttribute("15")> OfferANI = 15
+    Prompt = Unknown : Menu = QueueMenu : Normal = QueueMenu : MenuSelection = Selection    ' names of the queue editor
 End Enum
 
 <System.Serializable()>
@@ -188,6 +232,7 @@ Public Enum TeamQMusicListPlayModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("4")> RestartResumePlay = 4
     <System.Xml.Serialization.XmlEnumAttribute("5")> RotateResumePlay = 5
     <System.Xml.Serialization.XmlEnumAttribute("6")> RandomResumePlay = 6
+    ResumeRestart = RestartResumePlay : ResumeRotate = RotateResumePlay : ResumeRandom = RandomResumePlay    ' names of the queue editor
 End Enum
 
 <System.Serializable()>
@@ -204,6 +249,39 @@ Public Enum TeamQOverflowModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("5")> NoAgentsWaitTime = 5
     <System.Xml.Serialization.XmlEnumAttribute("6")> CallsQueuedWaitTime = 6
     <System.Xml.Serialization.XmlEnumAttribute("7")> NoAgentsCallsQueuedWaitTime = 7
+    ' names of the queue editor
+    NoAgents = NoAgentsAvailable : CallsWaiting = CallsQueued : NoAgents_CallsWaiting = NoAgentsCallsQueued
+    WaitTime_NoAgents = NoAgentsWaitTime : WaitTime_CallsWaiting = CallsQueuedWaitTime : WaitTime_NoAgents_CallsWaiting = NoAgentsCallsQueuedWaitTime
+End Enum
+''' <summary>
+''' List item numbers (positions) inside the queue editor's action lists: 0 and 1 are the
+''' queue list's greeting and notice, 18 its holding-menu item; a menu list speaks the position (0)
+''' and the wait time (1) before its menu input (2).
+''' </summary>
+Public Enum TeamQActionListItemTypes As Integer
+    Greeting = 0
+    Notice = 1
+    SpeakPositionActionListItem = 0
+    SpeakWaitTimeActionListItem = 1
+    HoldingMenuInputItem = 2
+    QueueHoldingMenuActionListItem = 18
+End Enum
+
+''' <summary>
+''' List item numbers of the queue editor's menus: the initial menu's item in the queue list (17,
+''' between items 16 and 18), the items of the initial and holding menu lists (as in
+''' TeamQActionListItemTypes) and the keys of the holding menu's options (callback 3, exit 10 = "*").
+''' </summary>
+Public Enum TeamQListItems As Integer
+    QueueInitialMenu = 17
+    QueueInitialMenuSpeakPosition = 0
+    QueueInitialMenuSpeakWaitTime = 1
+    QueueInitialMenuInput = 2
+    QueueHoldingSpeakPosition = 0
+    QueueHoldingSpeakWaitTime = 1
+    QueueHoldingMenu = 2
+    QueueHoldingOptionCallback = 3
+    QueueHoldingOptionExit = 10
 End Enum
 
 ''' <summary>
@@ -234,4 +312,16 @@ Public Enum TeamQTransferTypes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("1")> Monitored = 1
     <System.Xml.Serialization.XmlEnumAttribute("2")> Supervised = 2
     <System.Xml.Serialization.XmlEnumAttribute("3")> Join = 3
+    MonitoredCall = Join : MonitoredTransfer = Monitored : SupervisedTransfer = Supervised    ' names of the desktop
+End Enum
+
+''' <summary>
+''' The trace levels the desktop's settings offer (its ClientTraceLevel setting).
+''' </summary>
+Public Enum TraceLevel As Integer
+    TraceNone = 0
+    TraceError = 1
+    TraceEvent = 2
+    TraceDebug = 3
+    TraceVerbose = 4
 End Enum

@@ -557,7 +557,7 @@ Public Class BoundMenuSelectionItem
         OnPropertyChanged("ActionParameter")
         OnPropertyChanged("Phrase")
         OnPropertyChanged("PhraseName")
-        OnPropertyChanged("PhraseDescription")
+        OnPropertyChanged("Description")
         OnPropertyChanged("DisplayTag")
         OnPropertyChanged("DisplayValue")
         OnPropertyChanged("LinkArguments")

@@ -80,6 +80,7 @@ Module ClientFormGlobals
     Friend Const COL_CALL_CALLBACK_DELAY As String = "DefaultCallbackDelay"
     Friend Const COL_CALL_REC_MODE As String = "CallRecMode"
     Friend Const COL_CALL_REC_STATUS As String = "CallRecStatus"
+    Friend Const COL_NAME_CALL_STATUS As String = COL_CALL_STATUS, COL_NAME_CALL_DURATION As String = COL_CALL_DURATION, COL_NAME_CALL_NOTIFY_THRESHOLD As String = COL_CALL_NOTIFY_THRESHOLD, COL_NAME_AGENT_STATUS_CODE As String = COL_AGENT_STATUS
 
     Friend Const COL_AGENT_ID As String = "AgentID"
     Friend Const COL_AGENT_NAME As String = "AgentName"
@@ -231,18 +232,21 @@ Module ClientFormGlobals
         Flash = 2
         ActivateUnlessConnected = 3
         FlashUnlessConnected = 4
+        Always = Activate : FlashTaskbar = Flash : WhenAvailable = ActivateUnlessConnected : WhenPaused = ActivateUnlessConnected : FlashWhenAvailable = FlashUnlessConnected : FlashWhenPaused = FlashUnlessConnected
     End Enum
 
     Public Enum NotifyPlaySoundSettings As Integer
         PlayNo = 0
         PlayYes = 1
         PlayUnlessConnected = 2
+        EverytTime = PlayYes : WhenAvailable = PlayUnlessConnected
     End Enum
 
     Public Enum NotifyShowMessageSettings As Integer
         ShowNever = 0
         ShowWhenMinimized = 1
         ShowAlways = 2
+        WhenMinimized = ShowWhenMinimized : Always = ShowAlways
     End Enum
 
 #End Region 'Show Enums
@@ -357,6 +361,7 @@ Module ClientFormGlobals
         ''' (&amp;H3) is Caption or Tray.
         ''' </summary>
         TimerUntilForeground = &HC 'FLASHW_TIMERNOFOREGROUND
+        TimerNoForeground = TimerUntilForeground
     End Enum
 
     Private Declare Function FlashWindowEx Lib "user32" (ByVal pfwi As FLASHWINFO) As Boolean

@@ -772,6 +772,98 @@ Partial Public Class MainForm
 
     End Sub
 
+    ''' <summary>
+    ''' Applies the standard toolstrip settings: the image set of the style (0 = CM, else Classic)
+    ''' under the IMAGE_KEY_* names the buttons switch between, the image size, overflow direction
+    ''' and button display style.
+    ''' </summary>
+    Private Sub prvInitializeStandardToolStripButtons()
+        TeamQTrace.TraceVerbose(MethodInfo.GetCurrentMethod.Name)
+
+        Dim keys() As String = {IMAGE_KEY_EXIT, IMAGE_KEY_HANGUP, IMAGE_KEY_HOLD, IMAGE_KEY_LOGOFF, IMAGE_KEY_LOGON, IMAGE_KEY_MESSAGE, IMAGE_KEY_NEXT_CALL,
+                                IMAGE_KEY_PAUSE, IMAGE_KEY_RESUME, IMAGE_KEY_REDIRECT, IMAGE_KEY_RELEASE, IMAGE_KEY_TAKE_CALL, IMAGE_KEY_MAKE_BUSY, IMAGE_KEY_AGENT_BUSY}
+        Dim images() As Image
+        If My.Settings.ToolStripStyle = 0 Then
+            images = {My.Resources.UCCM_Exit, My.Resources.UCCM_Hangup, My.Resources.UCCM_Hold, My.Resources.UCCM_Logoff, My.Resources.UCCM_Logon, My.Resources.UCCM_Message, My.Resources.UCCM_NextCall,
+                      My.Resources.UCCM_Pause, My.Resources.UCCM_Resume, My.Resources.UCCM_Redirect, My.Resources.UCCM_Release, My.Resources.UCCM_TakeCall, My.Resources.UCCM_MakeBusy, My.Resources.UCCM_MakeBusyBusy}
+        Else
+            images = {My.Resources.Classic_Exit, My.Resources.Classic_Hangup, My.Resources.Classic_Hold, My.Resources.Classic_Logoff, My.Resources.Classic_Logon, My.Resources.Classic_Message, My.Resources.Classic_NextCall,
+                      My.Resources.Classic_Pause, My.Resources.Classic_Resume, My.Resources.Classic_Redirect, My.Resources.Classic_Release, My.Resources.Classic_TakeCall, My.Resources.Classic_MakeBusy, My.Resources.Classic_MakeBusy}
+        End If
+        Dim imageList As New ImageList With {.ColorDepth = ColorDepth.Depth32Bit, .ImageSize = My.Settings.ToolStripImageSize}
+        For i As Integer = 0 To keys.Length - 1
+            imageList.Images.Add(keys(i), images(i))
+        Next
+
+        ToolStripStandard.SuspendLayout()
+
+        With ToolStripStandard
+            .ImageList = imageList
+            .ImageScalingSize = My.Settings.ToolStripImageSize
+            .OverflowButton.DropDownDirection = ToolStripDropDownDirection.BelowRight
+        End With
+
+        For Each item As ToolStripItem In ToolStripStandard.Items
+            If TypeOf item Is ToolStripButton OrElse TypeOf item Is ToolStripDropDownButton Then
+                item.DisplayStyle = My.Settings.ToolStripItemDisplayStyle
+                item.TextImageRelation = My.Settings.ToolStripItemTextImageRelation
+            End If
+        Next
+
+        ToolStripStandard.ResumeLayout()
+
+    End Sub
+
+    ''' <summary>
+    ''' Sets the recording buttons from the connected call: an Envision call follows the local
+    ''' recorder, any other recorded call the recording status the server keeps for it. With no
+    ''' connected call, or a call not recorded, every button is off.
+    ''' </summary>
+    Private Sub prvAdjustCallRecordingToolStripButtons()
+        Dim recMode As TeamQCallRecordingModes = TeamQCallRecordingModes.None
+        Dim recStatus As TeamQCallRecordingStatus = TeamQCallRecordingStatus.None
+        Dim canRecord As Boolean = m_Agent IsNot Nothing AndAlso m_Agent.ConnectedCallID > 0 AndAlso m_CallQueueDataTable IsNot Nothing AndAlso
+            prvTrySelectCallRecSettings(m_Agent.ConnectedCallID, recMode, recStatus) AndAlso
+            recMode <> TeamQCallRecordingModes.None AndAlso recMode <> TeamQCallRecordingModes.Disabled
+
+        If canRecord AndAlso recMode = TeamQCallRecordingModes.Envision Then
+            Dim recording As Boolean = m_EnvisionClient IsNot Nothing AndAlso m_EnvisionClient.IsRecording
+            Dim paused As Boolean = recording AndAlso m_EnvisionClient.IsPaused
+            ToolStripButtonStartRec.Enabled = m_EnvisionClient IsNot Nothing
+            ToolStripButtonStartRec.Text = If(paused, "Resume", If(recording, "Pause", "Start"))
+            ToolStripButtonStartRec.Image = If(recording AndAlso Not paused, My.Resources.RecPause, My.Resources.RecStart)
+            ToolStripButtonStopRec.Enabled = recording
+            ToolStripButtonEraseRec.Enabled = False
+            ToolStripButtonSaveRec.Enabled = False
+            ToolStripCallRecordingLabel.Image = If(paused, My.Resources.RecStopped, If(recording, My.Resources.RecStarted, My.Resources.RecNone))
+        Else
+            If Not canRecord Then recStatus = TeamQCallRecordingStatus.None
+            Dim saved As Boolean = canRecord AndAlso prvSelectCallRecordBooleanValue(m_Agent.ConnectedCallID, "RecSaveRecording")
+            ToolStripButtonStartRec.Enabled = canRecord AndAlso (recStatus = TeamQCallRecordingStatus.None OrElse recStatus = TeamQCallRecordingStatus.Stopped OrElse recStatus = TeamQCallRecordingStatus.Paused)
+            ToolStripButtonStartRec.Text = If(recStatus = TeamQCallRecordingStatus.Paused, "Resume", "Start")
+            ToolStripButtonStartRec.Image = My.Resources.RecStart
+            ToolStripButtonStopRec.Enabled = canRecord AndAlso recStatus = TeamQCallRecordingStatus.Started
+            ToolStripButtonEraseRec.Enabled = canRecord AndAlso (recStatus = TeamQCallRecordingStatus.Started OrElse recStatus = TeamQCallRecordingStatus.Stopped OrElse recStatus = TeamQCallRecordingStatus.Paused)
+            ToolStripButtonSaveRec.Enabled = canRecord AndAlso recStatus <> TeamQCallRecordingStatus.None AndAlso recStatus <> TeamQCallRecordingStatus.ErasePending
+            ToolStripButtonSaveRec.Checked = saved
+            ToolStripButtonSaveRec.Text = If(saved, "Saved", "Save")
+            ToolStripButtonSaveRec.Image = If(saved, My.Resources.RecSave, My.Resources.RecUnsave)
+            Select Case recStatus
+                Case TeamQCallRecordingStatus.Started
+                    ToolStripCallRecordingLabel.Image = My.Resources.RecStarted
+                Case TeamQCallRecordingStatus.StartPending, TeamQCallRecordingStatus.ResumePending
+                    ToolStripCallRecordingLabel.Image = My.Resources.RecStartPending
+                Case TeamQCallRecordingStatus.Stopped, TeamQCallRecordingStatus.Paused
+                    ToolStripCallRecordingLabel.Image = My.Resources.RecStopped
+                Case TeamQCallRecordingStatus.StopPending, TeamQCallRecordingStatus.PausePending, TeamQCallRecordingStatus.ErasePending
+                    ToolStripCallRecordingLabel.Image = My.Resources.RecStopPending
+                Case Else
+                    ToolStripCallRecordingLabel.Image = My.Resources.RecNone
+            End Select
+        End If
+        ToolStripCallRecordingLabel.Text = If(canRecord, "Recording: " & If(recMode = TeamQCallRecordingModes.Envision, "Envision", recStatus.ToString), "Recording")
+    End Sub
+
 #End Region
 
 #End Region

@@ -9,11 +9,6 @@ Partial Public Class MainForm
   Inherits System.Windows.Forms.Form
 
 #Region "Declarations"
-  ''' <summary>
-  ''' A wait that times out skips that refresh and writes a warning; nothing is thrown.
-  ''' </summary>
-  Private Const DATA_SEM_WAIT As Integer = 10000
-  Private Const XACT_MAX_RETRY_DELAY As Integer = 1000  ' Milliseconds to randomly delay prior to retrying a deadlocked transaction
 
 #Region "SQL Dependency Objects Section"
 
@@ -155,6 +150,88 @@ Partial Public Class MainForm
       m_cmdGetCodeAssignmentsNotification = Nothing
     End If
     TeamQTrace.TraceVerbose(MethodBase.GetCurrentMethod.Name + " Done")
+  End Sub
+
+  ''' <summary>
+  ''' Opens the database with the stored connection string, its password decrypted, and starts the
+  ''' query notification listener on the same string; prvStopDatabaseConnection stops both.
+  ''' </summary>
+  Private Sub prvStartDatabaseConnection()
+    TeamQTrace.TraceDebug(MethodBase.GetCurrentMethod.Name)
+    m_decryptedConnectionString = prvGetDecryptedConnectionString()
+    Dim client As New TeamQDesktopClient With {.TraceMessageMethod = AddressOf TeamQTrace.TraceDebug}
+    client.Startup(m_decryptedConnectionString)
+    m_objTQClient = client
+    m_objDB = client.DesktopData
+    Dim connectionInfo As New System.Data.SqlClient.SqlConnectionStringBuilder(m_decryptedConnectionString)
+    m_DatabaseUserName = If(connectionInfo.IntegratedSecurity, Environment.UserName, connectionInfo.UserID)
+    System.Data.SqlClient.SqlDependency.Start(m_decryptedConnectionString)
+    m_DependencyStarted = True
+    m_DependencyConnectionString = m_decryptedConnectionString
+  End Sub
+
+  Private Sub prvStopDatabaseConnection()
+    TeamQTrace.TraceDebug(MethodBase.GetCurrentMethod.Name)
+    prvStopQueryNotification()
+    If m_objTQClient IsNot Nothing Then m_objTQClient.Shutdown()
+    m_objTQClient = Nothing
+    m_objDB = Nothing
+  End Sub
+
+  ''' <summary>
+  ''' Stops the query notification listener with the string it was started with.
+  ''' </summary>
+  Private Sub prvStopQueryNotification()
+    If m_DependencyStarted Then
+      TeamQTrace.TraceDebug(MethodBase.GetCurrentMethod.Name)
+      Try
+        System.Data.SqlClient.SqlDependency.Stop(m_DependencyConnectionString)
+      Catch ex As Exception
+        TeamQTrace.TraceWarning(MethodBase.GetCurrentMethod.Name & " " & ex.Message)
+      End Try
+      m_DependencyStarted = False
+      m_DependencyConnectionString = ""
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' Detaches the change handlers, so a notification still arriving for a dependency being torn
+  ''' down starts no refresh.
+  ''' </summary>
+  Private Sub prvDeactivateSqlDependencySubscriptions()
+    If m_CallQueueDependency IsNot Nothing Then RemoveHandler m_CallQueueDependency.OnChange, AddressOf CallQueueDependency_OnChange
+    If m_AgentsDependency IsNot Nothing Then RemoveHandler m_AgentsDependency.OnChange, AddressOf AgentsDependency_OnChange
+    If m_MembershipsDependency IsNot Nothing Then RemoveHandler m_MembershipsDependency.OnChange, AddressOf MembershipsDependency_OnChange
+    If m_TeamsDependency IsNot Nothing Then RemoveHandler m_TeamsDependency.OnChange, AddressOf TeamsDependency_OnChange
+    If m_CodeAssignmentsDependency IsNot Nothing Then RemoveHandler m_CodeAssignmentsDependency.OnChange, AddressOf CodeAssignmentsDependency_OnChange
+  End Sub
+
+  ''' <summary>
+  ''' Builds the agents and call queue tables with their binding sources (the callbacks grid has its
+  ''' own view of the call queue), subscribes to the teams, memberships and busy code changes, fills
+  ''' the grids and starts the refresh timers. Calls already queued at this point raise no new-call
+  ''' notification.
+  ''' </summary>
+  Private Sub prvEnableAndFillGrids()
+    TeamQTrace.TraceDebug(MethodBase.GetCurrentMethod.Name)
+    m_AgentsDataTable = New DataTable("Agents")
+    m_CallQueueDataTable = New DataTable("CallQueue")
+    m_AgentsTableBindingSource = New BindingSource(New DataView(m_AgentsDataTable), Nothing)
+    m_CallQueueTableBindingSource = New BindingSource(New DataView(m_CallQueueDataTable), Nothing)
+    m_CallbacksBindingSource = New BindingSource(New DataView(m_CallQueueDataTable), Nothing)
+    m_waitEventObject = New ManualResetEventSlim(False)
+    AddHandler m_AgentsDataTable.RowChanged, AddressOf AgentsDataTable_RowChanged
+
+    prvRefreshTeamsData()
+    prvRefreshMembershipsData(False)
+    prvRefreshBusyCodeAssignmentsData()
+    prvRefreshCallQueueGridData(True)
+    m_NotifyList.PrePopulate(m_CallQueueDataTable, "CallID", "StartTime", "NotifyThreshold", m_ServerTimeOffset)
+    AddHandler m_CallQueueDataTable.RowChanged, AddressOf CallQueueDataTable_RowChanged
+    prvRefreshAgentGridData(True)
+
+    GridRefreshTimer.Enabled = True
+    ServerTimeRefreshTimer.Enabled = True
   End Sub
 
   Private Sub prvProtectedTimerGridRefresh()

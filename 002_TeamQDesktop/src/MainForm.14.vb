@@ -290,7 +290,7 @@ Partial Public Class MainForm
                     From el In document.Descendants(elementSound)
                     Where (el.FirstAttribute IsNot Nothing) AndAlso
                             (el.FirstAttribute.Value = TeamID)
-                    Select el.LastNode.ToString()
+                    Select fileName = el.LastNode.ToString()
 
                 ' Was a specific match found?
                 If fileNameQuery.Count > 0 Then
@@ -303,7 +303,7 @@ Partial Public Class MainForm
                     ' Otherwise, use the first Sound element.
                     fileNameQuery =
                     From el In document.Descendants(elementSound)
-                    Select el.LastNode.ToString()
+                    Select fileName = el.LastNode.ToString()
 
                     If (fileNameQuery.Count > 0) Then
                         result = fileNameQuery(0)

@@ -6,7 +6,6 @@ Imports System.Reflection
 Partial Public Class MainForm
     Inherits Form
 
-    Private Const XACT_MAX_RETRY_DELAY As Integer = 1000 'milliseconds
 
 #Region "Private Properties"
 

@@ -429,7 +429,8 @@ Partial Public Class MainForm
         Dim ctr As Integer = -1
 
         Dim retCallRecordingState = Await Task.Run(Function()
-                                                       Return _joinProcessRecordingStart
+                                                       _joinProcessStartRecording(m_Agent.ConnectedCallID)
+                                                       Return m_LineJoinSupport.LineJoinIsRecording
                                                    End Function)
     End Sub
 

@@ -7,7 +7,6 @@ Partial Public Class MainForm
 
 #Region " Member Variables "
 
-    Private Const XACT_MAX_RETRY_DELAY As Int32 = 1000 ' in ms
 
 #End Region ' Member Variables
 
@@ -90,7 +89,7 @@ Partial Public Class MainForm
             Return (m_CallList(CallID).NotifiedOverdueCount > 0)
         End Function ' WasNotifiedOverdue 
 
-        Friend Property NotifiedOverdueCount(ByVal CallID As Int32) As Int64
+        Default Friend Property Item(ByVal CallID As Int32) As Int64
             Get
                 Return m_CallList(CallID).NotifiedOverdueCount
             End Get

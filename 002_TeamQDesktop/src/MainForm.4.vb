@@ -269,6 +269,22 @@ Partial Public Class MainForm
         TeamQTrace.TraceVerbose(MethodBase.GetCurrentMethod().Name & " Exit")
     End Sub
 
+    ''' <summary>
+    ''' Runs as a task: waits, up to ten seconds, until the call the agent is connected to is in
+    ''' the call queue table, then selects it in the grids on the form's thread.
+    ''' </summary>
+    Private Sub prvTaskInitiateDisposeCall()
+        Dim callID As Integer = m_Agent.ConnectedCallID
+        For attempt As Integer = 1 To 20
+            m_waitEventObject.Wait(500)
+            m_waitEventObject.Reset()
+            If CBool(Me.Invoke(Function() m_CallQueueDataTable IsNot Nothing AndAlso m_CallQueueDataTable.Select("CallID = " & callID).Length > 0)) Then
+                Me.BeginInvoke(Sub() prvSelectCallInCallGrids(callID))
+                Exit For
+            End If
+        Next
+    End Sub
+
     Private Function prvServerTimeDurationSeconds(ServerDateTimeValue As DateTime) As Long
         ' Seconds since a server-clock time, measured on the client clock and shifted by the
         ' offset. With a start of 10:00:00 server time, a client clock of 10:01:00 and an offset

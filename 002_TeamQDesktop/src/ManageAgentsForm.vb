@@ -334,7 +334,7 @@ Public Class ManageAgentsForm
     Private Sub DataGridViewAgents_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles DataGridViewAgents.UserDeletingRow
         TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod().Name & " Index=" & e.Row.Index.ToString & ", AgentID=" & e.Row.Cells("AgentID").Value.ToString)
         'Delete agent only if not signed in
-        If CType(e.Row.Cells("Status").Value, BELNETIA.TeamQClient.TeamQAgentStatuses) = BELNETIA.TeamQClient.TeamQAgentStatuses.SignedOut Then
+        If CType(e.Row.Cells("Status").Value, TeamQAgentStatus) = TeamQAgentStatus.SignedOut Then
             'Delete memberships for agent
             Dim agentDataRows As DataRow()
             ' The handler is detached so that each Delete below does not re-run
@@ -552,7 +552,7 @@ Public Class ManageAgentsForm
                     e.Row.RowError = "AgentID cannot be blank"
                 ' v_Original is empty for rows that were never saved, so a new agent can change
                 ' its AgentID freely.
-                Case Not String.IsNullOrEmpty(v_Original) AndAlso Not v_Original.Equals(v_Proposed) AndAlso CType(e.Row.Item("Status"), TeamQAgentStatuses) <> TeamQAgentStatuses.SignedOut
+                Case Not String.IsNullOrEmpty(v_Original) AndAlso Not v_Original.Equals(v_Proposed) AndAlso CType(e.Row.Item("Status"), TeamQAgentStatus) <> TeamQAgentStatus.SignedOut
                     'If changing an AgentID, agent must be signed out
                     e.Row.RowError = String.Format("Cannot change {0} for agent {1} while agent is signed in", "AgentID", v_Original)
                 ' Find searches the agents loaded into this form through the unfiltered agents
@@ -595,7 +595,7 @@ Public Class ManageAgentsForm
         e.Row.Item("AgentPhone") = ""
         e.Row.Item("TransferType") = TeamQTransferTypes.Supervised
         e.Row.Item("DialTransferType") = TeamQTransferTypes.Supervised
-        e.Row.Item("Status") = TeamQAgentStatuses.SignedOut
+        e.Row.Item("Status") = TeamQAgentStatus.SignedOut
         e.Row.Item("StatusStartTime") = Convert.ToDateTime(Now)
         AddHandler m_AgentsDataTable.ColumnChanging, AddressOf m_AgentsDataTable_ColumnChanging
     End Sub

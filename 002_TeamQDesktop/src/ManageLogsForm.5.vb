@@ -1,3 +1,4 @@
+Imports BELNETIA.TeamQClient
 Partial Public Class ManageLogsForm
     Inherits System.Windows.Forms.Form
 
@@ -80,19 +81,19 @@ Partial Public Class ManageLogsForm
 
         itemList1 = New System.Collections.ArrayList From
                     {
-                        New ClientFormGlobals.ComboBoxListItem("SignedOut", CInt(TeamQClient.ClientStatus_enum.SignedOut)),
-                        New ClientFormGlobals.ComboBoxListItem("Idle", CInt(TeamQClient.ClientStatus_enum.Idle)),
-                        New ClientFormGlobals.ComboBoxListItem("Waiting", CInt(TeamQClient.ClientStatus_enum.Waiting)),
-                        New ClientFormGlobals.ComboBoxListItem("Connected", CInt(TeamQClient.ClientStatus_enum.Connected)),
-                        New ClientFormGlobals.ComboBoxListItem("WrapUp", CInt(TeamQClient.ClientStatus_enum.WrapUp)),
-                        New ClientFormGlobals.ComboBoxListItem("Busy", CInt(TeamQClient.ClientStatus_enum.Busy)),
-                        New ClientFormGlobals.ComboBoxListItem("Pending", CInt(TeamQClient.ClientStatus_enum.Pending)),
-                        New ClientFormGlobals.ComboBoxListItem("Monitoring", CInt(TeamQClient.ClientStatus_enum.Monitoring)),
-                        New ClientFormGlobals.ComboBoxListItem("Reconnecting", CInt(TeamQClient.ClientStatus_enum.Reconnecting)),
-                        New ClientFormGlobals.ComboBoxListItem("Forced", CInt(TeamQClient.ClientStatus_enum.Forced)),
-                        New ClientFormGlobals.ComboBoxListItem("Taking", CInt(TeamQClient.ClientStatus_enum.Taking)),
-                        New ClientFormGlobals.ComboBoxListItem("TransferAborted", CInt(TeamQClient.ClientStatus_enum.TransferAborted)),
-                        New ClientFormGlobals.ComboBoxListItem("Making", CInt(TeamQClient.ClientStatus_enum.Making))
+                        New ClientFormGlobals.ComboBoxListItem("SignedOut", CInt(TeamQAgentStatus.SignedOut)),
+                        New ClientFormGlobals.ComboBoxListItem("Idle", CInt(TeamQAgentStatus.Idle)),
+                        New ClientFormGlobals.ComboBoxListItem("Waiting", CInt(TeamQAgentStatus.Waiting)),
+                        New ClientFormGlobals.ComboBoxListItem("Connected", CInt(TeamQAgentStatus.Connected)),
+                        New ClientFormGlobals.ComboBoxListItem("WrapUp", CInt(TeamQAgentStatus.WrapUp)),
+                        New ClientFormGlobals.ComboBoxListItem("Busy", CInt(TeamQAgentStatus.Busy)),
+                        New ClientFormGlobals.ComboBoxListItem("Pending", CInt(TeamQAgentStatus.Pending)),
+                        New ClientFormGlobals.ComboBoxListItem("Monitoring", CInt(TeamQAgentStatus.Monitoring)),
+                        New ClientFormGlobals.ComboBoxListItem("Reconnecting", CInt(TeamQAgentStatus.Reconnecting)),
+                        New ClientFormGlobals.ComboBoxListItem("Forced", CInt(TeamQAgentStatus.Forced)),
+                        New ClientFormGlobals.ComboBoxListItem("Taking", CInt(TeamQAgentStatus.Taking)),
+                        New ClientFormGlobals.ComboBoxListItem("TransferAborted", CInt(TeamQAgentStatus.TransferAborted)),
+                        New ClientFormGlobals.ComboBoxListItem("Making", CInt(TeamQAgentStatus.Making))
                     }
 
         DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn
@@ -146,9 +147,9 @@ Partial Public Class ManageLogsForm
         itemList2 = New System.Collections.ArrayList From
                     {
                         New ClientFormGlobals.ComboBoxListItem("Unassigned", -1),
-                        New ClientFormGlobals.ComboBoxListItem("Incoming", CInt(TeamQClient.CallType_enum.Incoming)),
-                        New ClientFormGlobals.ComboBoxListItem("Outgoing", CInt(TeamQClient.CallType_enum.Outgoing)),
-                        New ClientFormGlobals.ComboBoxListItem("Callback", CInt(TeamQClient.CallType_enum.Callback))
+                        New ClientFormGlobals.ComboBoxListItem("Incoming", CInt(TeamQCallType.Incoming)),
+                        New ClientFormGlobals.ComboBoxListItem("Outgoing", CInt(TeamQCallType.Outgoing)),
+                        New ClientFormGlobals.ComboBoxListItem("Callback", CInt(TeamQCallType.Callback))
                     }
 
         ' The list includes -1 as "Unassigned", so a row with no call type shows a name instead of
@@ -467,14 +468,14 @@ Partial Public Class ManageLogsForm
         itemList1 = New System.Collections.ArrayList From
                     {
                         New ClientFormGlobals.ComboBoxListItem("None", -1),
-                        New ClientFormGlobals.ComboBoxListItem("Disconnect", CInt(TeamQClient.QueueEndStatus_enum.Disconnect)),
-                        New ClientFormGlobals.ComboBoxListItem("Agent", CInt(TeamQClient.QueueEndStatus_enum.Agent)),
-                        New ClientFormGlobals.ComboBoxListItem("Message", CInt(TeamQClient.QueueEndStatus_enum.Message)),
-                        New ClientFormGlobals.ComboBoxListItem("Redirect", CInt(TeamQClient.QueueEndStatus_enum.Redirect)),
-                        New ClientFormGlobals.ComboBoxListItem("CallBack", CInt(TeamQClient.QueueEndStatus_enum.CallBack)),
-                        New ClientFormGlobals.ComboBoxListItem("NoAgents", CInt(TeamQClient.QueueEndStatus_enum.NoAgents)),
-                        New ClientFormGlobals.ComboBoxListItem("Overflowed", CInt(TeamQClient.QueueEndStatus_enum.Overflowed)),
-                        New ClientFormGlobals.ComboBoxListItem("Terminated", CInt(TeamQClient.QueueEndStatus_enum.Terminated))
+                        New ClientFormGlobals.ComboBoxListItem("Disconnect", CInt(TeamQCallEndStatus.Disconnected)),
+                        New ClientFormGlobals.ComboBoxListItem("Agent", CInt(TeamQCallEndStatus.AgentTransfer)),
+                        New ClientFormGlobals.ComboBoxListItem("Message", CInt(TeamQCallEndStatus.MessageTaken)),
+                        New ClientFormGlobals.ComboBoxListItem("Redirect", CInt(TeamQCallEndStatus.Redirected)),
+                        New ClientFormGlobals.ComboBoxListItem("CallBack", CInt(TeamQCallEndStatus.CallBackRequested)),
+                        New ClientFormGlobals.ComboBoxListItem("NoAgents", CInt(TeamQCallEndStatus.NoAgents)),
+                        New ClientFormGlobals.ComboBoxListItem("Overflowed", CInt(TeamQCallEndStatus.Overflowed)),
+                        New ClientFormGlobals.ComboBoxListItem("Terminated", CInt(TeamQCallEndStatus.Terminated))
                     }
 
         ' "None" maps -1 in the same way. Every other CallEndStatus value in the data must be one
@@ -497,21 +498,21 @@ Partial Public Class ManageLogsForm
 
         itemList2 = New System.Collections.ArrayList From
                     {
-                        New ClientFormGlobals.ComboBoxListItem("CallStart", CInt(TeamQClient.QueueActionType_enum.CallStart)),
-                        New ClientFormGlobals.ComboBoxListItem("ActionList", CInt(TeamQClient.QueueActionType_enum.ActionList)),
-                        New ClientFormGlobals.ComboBoxListItem("GetInput", CInt(TeamQClient.QueueActionType_enum.GetInput)),
-                        New ClientFormGlobals.ComboBoxListItem("QueueForTeam", CInt(TeamQClient.QueueActionType_enum.QueueForTeam)),
-                        New ClientFormGlobals.ComboBoxListItem("SpeakPhrase", CInt(TeamQClient.QueueActionType_enum.SpeakPhrase)),
-                        New ClientFormGlobals.ComboBoxListItem("SpeakQueuePosition", CInt(TeamQClient.QueueActionType_enum.SpeakQueuePosition)),
-                        New ClientFormGlobals.ComboBoxListItem("SpeakEstimatedWait", CInt(TeamQClient.QueueActionType_enum.SpeakEstimatedWait)),
-                        New ClientFormGlobals.ComboBoxListItem("LeaveMessage", CInt(TeamQClient.QueueActionType_enum.LeaveMessage)),
-                        New ClientFormGlobals.ComboBoxListItem("RequestCallback", CInt(TeamQClient.QueueActionType_enum.RequestCallback)),
-                        New ClientFormGlobals.ComboBoxListItem("ExitQueue", CInt(TeamQClient.QueueActionType_enum.ExitQueue)),
-                        New ClientFormGlobals.ComboBoxListItem("OfferANI", CInt(TeamQClient.QueueActionType_enum.OfferANI)),
-                        New ClientFormGlobals.ComboBoxListItem("SetSelection", CInt(TeamQClient.QueueActionType_enum.SetSelection)),
-                        New ClientFormGlobals.ComboBoxListItem("Redirect", CInt(TeamQClient.QueueActionType_enum.Redirect)),
-                        New ClientFormGlobals.ComboBoxListItem("GoToListItem", CInt(TeamQClient.QueueActionType_enum.GoToListItem)),
-                        New ClientFormGlobals.ComboBoxListItem("CallEnd", CInt(TeamQClient.QueueActionType_enum.CallEnd))
+                        New ClientFormGlobals.ComboBoxListItem("CallStart", CInt(TeamQQueueLogActionTypes.CallStart)),
+                        New ClientFormGlobals.ComboBoxListItem("ActionList", CInt(TeamQQueueLogActionTypes.ActionList)),
+                        New ClientFormGlobals.ComboBoxListItem("GetInput", CInt(TeamQQueueLogActionTypes.GetInput)),
+                        New ClientFormGlobals.ComboBoxListItem("QueueForTeam", CInt(TeamQQueueLogActionTypes.QueueForTeam)),
+                        New ClientFormGlobals.ComboBoxListItem("SpeakPhrase", CInt(TeamQQueueLogActionTypes.SpeakPhrase)),
+                        New ClientFormGlobals.ComboBoxListItem("SpeakQueuePosition", CInt(TeamQQueueLogActionTypes.SpeakQueuePosition)),
+                        New ClientFormGlobals.ComboBoxListItem("SpeakEstimatedWait", CInt(TeamQQueueLogActionTypes.SpeakEstimatedWait)),
+                        New ClientFormGlobals.ComboBoxListItem("LeaveMessage", CInt(TeamQQueueLogActionTypes.LeaveMessage)),
+                        New ClientFormGlobals.ComboBoxListItem("RequestCallback", CInt(TeamQQueueLogActionTypes.RequestCallback)),
+                        New ClientFormGlobals.ComboBoxListItem("ExitQueue", CInt(TeamQQueueLogActionTypes.ExitQueue)),
+                        New ClientFormGlobals.ComboBoxListItem("OfferANI", CInt(TeamQQueueLogActionTypes.OfferANI)),
+                        New ClientFormGlobals.ComboBoxListItem("SetSelection", CInt(TeamQQueueLogActionTypes.SetSelection)),
+                        New ClientFormGlobals.ComboBoxListItem("Redirect", CInt(TeamQQueueLogActionTypes.Redirect)),
+                        New ClientFormGlobals.ComboBoxListItem("GoToListItem", CInt(TeamQQueueLogActionTypes.GoToListItem)),
+                        New ClientFormGlobals.ComboBoxListItem("CallEnd", CInt(TeamQQueueLogActionTypes.CallEnd))
                     }
 
         ' ActionType has no fallback entry either, so every action value in the data must appear
@@ -534,22 +535,22 @@ Partial Public Class ManageLogsForm
 
         itemList3 = New System.Collections.ArrayList From
                     {
-                        New ClientFormGlobals.ComboBoxListItem("Unknown", CInt(TeamQClient.InputType_enum.Unknown)),
-                        New ClientFormGlobals.ComboBoxListItem("QueueMenu", CInt(TeamQClient.InputType_enum.QueueMenu)),
-                        New ClientFormGlobals.ComboBoxListItem("CallbackNumber", CInt(TeamQClient.InputType_enum.CallbackNumber)),
-                        New ClientFormGlobals.ComboBoxListItem("Identification", CInt(TeamQClient.InputType_enum.Identification)),
-                        New ClientFormGlobals.ComboBoxListItem("Selection", CInt(TeamQClient.InputType_enum.Selection)),
-                        New ClientFormGlobals.ComboBoxListItem("User0", CInt(TeamQClient.InputType_enum.User0)),
-                        New ClientFormGlobals.ComboBoxListItem("User1", CInt(TeamQClient.InputType_enum.User1)),
-                        New ClientFormGlobals.ComboBoxListItem("User2", CInt(TeamQClient.InputType_enum.User2)),
-                        New ClientFormGlobals.ComboBoxListItem("User3", CInt(TeamQClient.InputType_enum.User3)),
-                        New ClientFormGlobals.ComboBoxListItem("User4", CInt(TeamQClient.InputType_enum.User4)),
-                        New ClientFormGlobals.ComboBoxListItem("User5", CInt(TeamQClient.InputType_enum.User5)),
-                        New ClientFormGlobals.ComboBoxListItem("User6", CInt(TeamQClient.InputType_enum.User6)),
-                        New ClientFormGlobals.ComboBoxListItem("User7", CInt(TeamQClient.InputType_enum.User7)),
-                        New ClientFormGlobals.ComboBoxListItem("User8", CInt(TeamQClient.InputType_enum.User8)),
-                        New ClientFormGlobals.ComboBoxListItem("User9", CInt(TeamQClient.InputType_enum.User9)),
-                        New ClientFormGlobals.ComboBoxListItem("OfferANI", CInt(TeamQClient.InputType_enum.OfferANI))
+                        New ClientFormGlobals.ComboBoxListItem("Unknown", CInt(TeamQInputTypes.Unknown)),
+                        New ClientFormGlobals.ComboBoxListItem("QueueMenu", CInt(TeamQInputTypes.QueueMenu)),
+                        New ClientFormGlobals.ComboBoxListItem("CallbackNumber", CInt(TeamQInputTypes.CallbackNumber)),
+                        New ClientFormGlobals.ComboBoxListItem("Identification", CInt(TeamQInputTypes.Identification)),
+                        New ClientFormGlobals.ComboBoxListItem("Selection", CInt(TeamQInputTypes.Selection)),
+                        New ClientFormGlobals.ComboBoxListItem("User0", CInt(TeamQInputTypes.User0)),
+                        New ClientFormGlobals.ComboBoxListItem("User1", CInt(TeamQInputTypes.User1)),
+                        New ClientFormGlobals.ComboBoxListItem("User2", CInt(TeamQInputTypes.User2)),
+                        New ClientFormGlobals.ComboBoxListItem("User3", CInt(TeamQInputTypes.User3)),
+                        New ClientFormGlobals.ComboBoxListItem("User4", CInt(TeamQInputTypes.User4)),
+                        New ClientFormGlobals.ComboBoxListItem("User5", CInt(TeamQInputTypes.User5)),
+                        New ClientFormGlobals.ComboBoxListItem("User6", CInt(TeamQInputTypes.User6)),
+                        New ClientFormGlobals.ComboBoxListItem("User7", CInt(TeamQInputTypes.User7)),
+                        New ClientFormGlobals.ComboBoxListItem("User8", CInt(TeamQInputTypes.User8)),
+                        New ClientFormGlobals.ComboBoxListItem("User9", CInt(TeamQInputTypes.User9)),
+                        New ClientFormGlobals.ComboBoxListItem("OfferANI", CInt(TeamQInputTypes.OfferANI))
                     }
 
         ' Unlike CallType and CallEndStatus, this list has no -1 entry. An InputType value outside

@@ -229,7 +229,7 @@ Partial Public Class ManageQueuesForm
                 ' If the parameter value has been cleared, try to reset it to the original value, if it was valid
 
                 If String.IsNullOrEmpty(boundActionListItem.ActionParameter) AndAlso boundActionListItem.HasVersion(DataRowVersion.Original) Then
-                    Dim OriginalValue = CStr(boundActionListItem(DataRowVersion.Original))
+                    Dim OriginalValue = CStr(boundActionListItem.ActionParameter(DataRowVersion.Original))
                     boundActionListItem.ActionParameter = OriginalValue
                     If prvIsValidTeam(OriginalValue) Then
                         boundActionListItem.ActionParameter = OriginalValue
@@ -244,7 +244,7 @@ Partial Public Class ManageQueuesForm
                 ' If the parameter value has been cleared, try to reset it to the original value, if it exists
 
                 If String.IsNullOrEmpty(boundActionListItem.ActionParameter) AndAlso boundActionListItem.HasVersion(DataRowVersion.Original) Then
-                    boundActionListItem.ActionParameter = CStr(boundActionListItem(DataRowVersion.Original))
+                    boundActionListItem.ActionParameter = CStr(boundActionListItem.ActionParameter(DataRowVersion.Original))
                     parameterTextBox.DataBindings(0).ReadValue()
                 End If
 

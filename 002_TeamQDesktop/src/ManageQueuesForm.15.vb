@@ -203,7 +203,7 @@ Partial Public Class ManageQueuesForm
                     _initialMenuInputItemTimeoutActionItem,
                     _initialMenuPromptSpeechItem,
                     DEFAULT_INITIALMENU_PROMPT,
-                    TeamQActionTypes.QueueMenu) Then
+                    TeamQListItems.QueueInitialMenuInput) Then
             prvSetInitialMenuMenuItemsFilter()
             ' Setting Checked in code does not raise MouseUp, so each handler is called directly
             ' to create the matching action. These handlers do not read e, which is why Nothing is

@@ -818,7 +818,7 @@ Partial Public Class ManageQueuesForm
             NumericUpDownCallbackNumberDigitCount.Value = CDec(
                m_InputItemsDataTable.Select(
                   "GUID='" & _callbackNumberInputItem.GUID.ToString & "'"
-               ).Item(0).Item("InputDigitCount", DataRowVersion.Original)
+               )(0).Item("InputDigitCount", DataRowVersion.Original)
             )
 
          Catch ex

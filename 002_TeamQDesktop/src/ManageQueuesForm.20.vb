@@ -5,11 +5,6 @@ Imports BELNETIA.TeamQClient
 Partial Public Class ManageQueuesForm
     Inherits System.Windows.Forms.Form
 
-    Private Property m_QueuesBindingSource As BindingSource
-
-    Private Property m_ActionListsDataTable As DataTable
-    Private Property m_ActionListItemsDataTable As DataTable
-
 #Region " Selection Input items "
 #End Region
 

@@ -406,7 +406,6 @@ Partial Public Class ManageQueuesForm
             ' AutoGenerateColumns must be False before DataSource is assigned. Otherwise the grid
             ' would add its own column for every field beside the ones defined here.
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             ' Supervisors may still edit existing queues. Only adding and deleting rows is turned
             ' off for them.
@@ -451,6 +450,9 @@ Partial Public Class ManageQueuesForm
             .Columns(.Columns.Add(col_PromptOnHold)).Visible = False
             .Columns(.Columns.Add(col_MaxCallsWaiting)).Visible = False
             .Columns(.Columns.Add(col_MaxCallsActionList)).Visible = False
+            ' Set after the columns: Mono's grid sizes the new-row placeholder before it gets the
+            ' cell of a column being added.
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
 
         ' The binding source is attached last, after every column exists and auto-generation is

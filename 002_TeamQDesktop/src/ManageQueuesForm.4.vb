@@ -277,7 +277,7 @@ Partial Public Class ManageQueuesForm
         Select Case e.Column.ColumnName
             ' Renaming a queue renames every linked action list and input item that already
             ' exists, giving each "<new QueueID> <suffix>". For example, QueueID "Sales" turns the
-            ' max-wait list into "Sales MaxWait". An item whose GUID is Guid.Empty has not been
+            ' max-wait list into "Sales Max Wait". An item whose GUID is Guid.Empty has not been
             ' created yet and is left alone.
             Case "QueueID"
                 'If required items have been created, keep them in synch with the QueueID
@@ -288,7 +288,7 @@ Partial Public Class ManageQueuesForm
                     Me._callbackNumberInputItem.ItemID = e.ProposedValue & " CallbackNumber"
                 End If
                 If Me._callbackNumberOfferAniInputItem.GUID <> Guid.Empty Then
-                    Me._callbackNumberOfferAniInputItem.ItemID = e.ProposedValue & " CallbackNumber"
+                    Me._callbackNumberOfferAniInputItem.ItemID = e.ProposedValue & " OfferCallingParty"
                 End If
                 If Me._holdingMenuActionList.GUID <> Guid.Empty Then
                     Me._holdingMenuActionList.Name = e.ProposedValue & " HoldingMenu"
@@ -300,22 +300,22 @@ Partial Public Class ManageQueuesForm
                     Me._identificationActionList.Name = e.ProposedValue & " Identification"
                 End If
                 If Me._identificationInputItem.GUID <> Guid.Empty Then
-                    Me._identificationInputItem.ItemID = e.ProposedValue & " HoldingMenu"
+                    Me._identificationInputItem.ItemID = e.ProposedValue & " Identification"
                 End If
                 If Me._initialMenuActionList.GUID <> Guid.Empty Then
                     Me._initialMenuActionList.Name = e.ProposedValue & " InitialMenu"
                 End If
                 If Me._initialMenuInputItem.GUID <> Guid.Empty Then
-                    Me._initialMenuInputItem.ItemID = e.ProposedValue & " HoldingMenu"
+                    Me._initialMenuInputItem.ItemID = e.ProposedValue & " InitialMenu"
                 End If
                 If Me._maxWaitActionList.GUID <> Guid.Empty Then
-                    Me._maxWaitActionList.Name = e.ProposedValue & " MaxWait"
+                    Me._maxWaitActionList.Name = e.ProposedValue & " Max Wait"
                 End If
                 If Me._maxCallsActionList.GUID <> Guid.Empty Then
-                    Me._maxCallsActionList.Name = e.ProposedValue & " MaxCalls"
+                    Me._maxCallsActionList.Name = e.ProposedValue & " Max Calls"
                 End If
                 If Me._noAgentsActionList.GUID <> Guid.Empty Then
-                    Me._noAgentsActionList.Name = e.ProposedValue & " NoAgents"
+                    Me._noAgentsActionList.Name = e.ProposedValue & " No Agents"
                 End If
                 If Me._queueActionList.GUID <> Guid.Empty Then
                     Me._queueActionList.Name = e.ProposedValue & " Queue"
@@ -324,19 +324,19 @@ Partial Public Class ManageQueuesForm
                     Me._selectionActionList.Name = e.ProposedValue & " Selection"
                 End If
                 If Me._selectionInputItem.GUID <> Guid.Empty Then
-                    Me._selectionInputItem.ItemID = e.ProposedValue & " HoldingMenu"
+                    Me._selectionInputItem.ItemID = e.ProposedValue & " Selection"
                 End If
                 If Me._user0ActionList.GUID <> Guid.Empty Then
                     Me._user0ActionList.Name = e.ProposedValue & " User0"
                 End If
                 If Me._user0InputItem.GUID <> Guid.Empty Then
-                    Me._user0InputItem.ItemID = e.ProposedValue & " HoldingMenu"
+                    Me._user0InputItem.ItemID = e.ProposedValue & " User0"
                 End If
                 If Me._user1ActionList.GUID <> Guid.Empty Then
                     Me._user1ActionList.Name = e.ProposedValue & " User1"
                 End If
                 If Me._user1InputItem.GUID <> Guid.Empty Then
-                    Me._user1InputItem.ItemID = e.ProposedValue & " HoldingMenu"
+                    Me._user1InputItem.ItemID = e.ProposedValue & " User1"
                 End If
 
                 ' The hold-music list is looked up by the queue's HoldMusicList GUID and takes the

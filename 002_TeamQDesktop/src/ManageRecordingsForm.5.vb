@@ -144,8 +144,8 @@ Partial Public Class ManageRecordingsForm
                 If .Items.Count > 0 Then .SelectedIndex = 0
             End With
             m_CallRecBindingSource.Filter = ""
-            If OptionShowUnsavedToolStripMenuItem.Checked Then
-                ' In show-unsaved mode a reset still keeps the list limited to [SaveRecording]=1.
+            If Not OptionShowUnsavedToolStripMenuItem.Checked Then
+                ' Unless unsaved recordings are shown, a reset keeps the list limited to [SaveRecording]=1.
                 m_CallRecBindingSource.Filter = prvModifyDataFilter(m_CallRecBindingSource.Filter, "[SaveRecording]", 1)
             End If
             m_CallRecBindingSource.MoveFirst()

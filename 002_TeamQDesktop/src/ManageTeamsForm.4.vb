@@ -57,7 +57,7 @@ Partial Public Class ManageTeamsForm
     End Function
 
     ''' <summary>
-    ''' Loads the agents list once; the filtered query returns only AgentID and AgentName.
+    ''' Loads the agents list once: GUID, AgentID, AgentName, for all agents or a supervisor's team members.
     ''' </summary>
     Private Sub prvInitializeAgentsDataTable()
         TeamQTrace.TraceVerbose(Reflection.MethodBase.GetCurrentMethod().Name)
@@ -67,11 +67,11 @@ Partial Public Class ManageTeamsForm
         Else
             ' Agents in any team where the supervisor has Supervisor = 1; GROUP BY collapses an
             ' agent who shares several such teams with the supervisor into one row.
-            _sql = "SELECT Agents.AgentID, Agents.AgentName " & _
+            _sql = "SELECT Agents.GUID, Agents.AgentID, Agents.AgentName " & _
                     "FROM Agents INNER JOIN Memberships AS Memberships_1 ON Agents.GUID = Memberships_1.AgentGUID INNER JOIN " & _
                     "Memberships ON Memberships_1.TeamGUID = Memberships.TeamGUID " & _
                     "WHERE (Memberships.Supervisor = 1) AND (Memberships.AgentGUID = @SupervisorGUID) " & _
-                    "GROUP BY Agents.AgentID, Agents.AgentName " & _
+                    "GROUP BY Agents.GUID, Agents.AgentID, Agents.AgentName " & _
                     "ORDER BY Agents.AgentID;"
         End If
         m_AgentsDataAdapter = New SqlDataAdapter(_sql, m_ConnectionString)
@@ -316,11 +316,11 @@ Partial Public Class ManageTeamsForm
         With _oRecModeItems
             ' Ids come from the CallRecordingMode enum so DefaultCallRecMode stays numerically
             ' equal to the enum values.
-            .Add(New ClientFormGlobals.ComboBoxListItem("Disabled", CInt(BELNETIA.TeamQClient.CallRecordingMode.Disabled)))
-            .Add(New ClientFormGlobals.ComboBoxListItem("OnDemand", CInt(BELNETIA.TeamQClient.CallRecordingMode.OnDemand)))
-            .Add(New ClientFormGlobals.ComboBoxListItem("Provisional", CInt(BELNETIA.TeamQClient.CallRecordingMode.Provisional)))
-            .Add(New ClientFormGlobals.ComboBoxListItem("Active", CInt(BELNETIA.TeamQClient.CallRecordingMode.Active)))
-            .Add(New ClientFormGlobals.ComboBoxListItem("External", CInt(BELNETIA.TeamQClient.CallRecordingMode.External)))
+            .Add(New ClientFormGlobals.ComboBoxListItem("Disabled", CInt(BELNETIA.TeamQClient.TeamQCallRecordingModes.Disabled)))
+            .Add(New ClientFormGlobals.ComboBoxListItem("OnDemand", CInt(BELNETIA.TeamQClient.TeamQCallRecordingModes.OnDemand)))
+            .Add(New ClientFormGlobals.ComboBoxListItem("Provisional", CInt(BELNETIA.TeamQClient.TeamQCallRecordingModes.Provisional)))
+            .Add(New ClientFormGlobals.ComboBoxListItem("Active", CInt(BELNETIA.TeamQClient.TeamQCallRecordingModes.Active)))
+            .Add(New ClientFormGlobals.ComboBoxListItem("External", CInt(BELNETIA.TeamQClient.TeamQCallRecordingModes.External)))
         End With
         With ComboBoxRecordingMode
             .DataSource = _oRecModeItems

@@ -92,8 +92,8 @@ Partial Public Class ManageTeamsForm
                         e.Cancel = True
                 End Select
             Else
-                ' When there are no errors, Yes saves the team and member data, No closes without
-                ' saving, and Cancel keeps the form open.
+                ' When there are no errors, Yes saves the team, member and code assignment data,
+                ' No closes without saving, and Cancel keeps the form open.
                 Select Case ClientFormGlobals.MessageDialog("Save changes to database?",
                                                             Me.Text,
                                                             MessageBoxForm.MessageButtonConstants.YesNoCancel,
@@ -103,6 +103,7 @@ Partial Public Class ManageTeamsForm
                     Case DialogResult.Yes
                         prvSaveTeamsData()
                         prvSaveMembersData()
+                        prvSaveAssignmentsData()
                         ' If the save leaves any row with errors, the close is cancelled so the
                         ' user can see and correct them. Answering No skips this block, and the
                         ' form closes without saving.

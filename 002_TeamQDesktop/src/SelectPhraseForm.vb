@@ -269,7 +269,6 @@ Public Class SelectPhraseForm
             ' Only the three columns below are shown. The table must contain GUID, PhraseName and
             ' Description, because DataPropertyName binds by those names.
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             .MultiSelect = False
@@ -278,7 +277,9 @@ Public Class SelectPhraseForm
             .Columns.Add(colGUID)
             .Columns.Add(colPhraseName)
             .Columns.Add(colDescription)
-            '
+            ' Set after the columns: Mono's grid sizes the new-row placeholder before it gets the
+            ' cell of a column being added.
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
 
         DataGridViewSelectPhrase.DataSource = m_PhraseCatalogBindingSource

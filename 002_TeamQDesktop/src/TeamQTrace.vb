@@ -12,6 +12,7 @@ Friend Module TeamQTrace
         TraceLevelEvent
         TraceLevelDebug
         TraceLevelVerbose
+        NoTrace = TraceLevelNone
     End Enum
 
     Private Const EVENT_LOG_SOURCE As String = "TeamQDesktop"

@@ -46,6 +46,18 @@ Public Class ToolStripSettingsForm
     End Structure
 #End Region
 
+    ''' <summary>
+    ''' Opens the dialog on a copy of a toolstrip's settings; the title names the toolstrip. The two
+    ''' image sizes are the Small and Large choices.
+    ''' </summary>
+    Public Sub New(settings As ToolStripSettings, title As String)
+        InitializeComponent()
+        m_Settings = settings
+        m_SizeSmall = New System.Drawing.Size(16, 16)
+        m_SizeLarge = New System.Drawing.Size(32, 32)
+        Text = title & " " & Text
+    End Sub
+
 #Region "Public Properties"
     ''' <summary>
     ''' Set this before showing the dialog, because Load reads it to preselect each combo box. The

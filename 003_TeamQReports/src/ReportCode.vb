@@ -6,7 +6,7 @@ Imports System.Xml
 ''' </summary>
 Friend Module ReportCode
 
-    Function GetAgentStatusName(agentStatusValue As Object) As String
+    Function GetAgentStatusName(agentStatusValue As Integer?) As String
         If Not agentStatusValue.HasValue Then Return "Unknown"
         Select Case agentStatusValue.Value
             Case 0 : Return "SignedOut"
@@ -73,7 +73,7 @@ Friend Module ReportCode
         Dim durationTime As System.TimeSpan
         If endTime.HasValue Then
             durationTime = New System.TimeSpan(
-                0, 0, DateDiff(DateInterval.Second, startTime, endTime))
+                0, 0, DateDiff(DateInterval.Second, startTime, endTime.Value))
         Else
             durationTime = New System.TimeSpan(
                 0, 0, DateDiff(Microsoft.VisualBasic.DateInterval.Second, startTime, Microsoft.VisualBasic.Now))
@@ -110,7 +110,7 @@ Friend Module ReportCode
         Dim durationTime As System.TimeSpan
         If endTime.HasValue Then
             durationTime = New System.TimeSpan(
-                0, 0, DateDiff(DateInterval.Second, startTime, endTime))
+                0, 0, DateDiff(DateInterval.Second, startTime, endTime.Value))
         Else
             durationTime = New System.TimeSpan(
                 0, 0, DateDiff(DateInterval.Second, startTime, Microsoft.VisualBasic.Now))

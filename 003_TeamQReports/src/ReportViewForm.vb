@@ -394,7 +394,7 @@ Public Class ReportViewForm
             Case "SingleCallDetail"
                 'Get the value of the CallGuid parameter 
                 Dim callGuidParamValue As ReportParameter = (From p As ReportParameter In localReport.OriginalParametersToDrillthrough
-                                                             Where p.Name = "CallGuid" Select p).First()
+                                                             Where p.Name = "CallGuid" Select p).FirstOrDefault()
                 If callGuidParamValue Is Nothing Then
                     Throw New ArgumentException("CallGuid parameter must be supplied.")
                 End If
@@ -451,7 +451,7 @@ Public Class ReportViewForm
             Case "CallHistory"
                 'Get the value of the CallGuid parameter 
                 Dim callGuidParamValue As ReportParameter = (From p As ReportParameter In localReport.OriginalParametersToDrillthrough
-                                                             Where p.Name = "CallGuid" Select p).First()
+                                                             Where p.Name = "CallGuid" Select p).FirstOrDefault()
                 If callGuidParamValue Is Nothing Then
                     Throw New ArgumentException("CallGuid parameter must be supplied.")
                 End If
@@ -470,24 +470,24 @@ Public Class ReportViewForm
                 Dim toID As String = Nothing
                 Dim p As ReportParameter
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                     Where x.Name = "FromDate" Select x).First()
+                     Where x.Name = "FromDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     ' DateTime.Parse uses the current culture, so the date text passed by the
                     ' parent report must be in a form that culture accepts.
                     fromDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                     Where x.Name = "ToDate" Select x).First()
+                     Where x.Name = "ToDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "FromID" Select x).First()
+                 Where x.Name = "FromID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     fromID = p.Values(0)
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "ToID" Select x).First()
+                 Where x.Name = "ToID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toID = p.Values(0)
                 End If
@@ -510,22 +510,22 @@ Public Class ReportViewForm
                 Dim toID As String = Nothing
                 Dim p As ReportParameter
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                     Where x.Name = "FromDate" Select x).First()
+                     Where x.Name = "FromDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     fromDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                     Where x.Name = "ToDate" Select x).First()
+                     Where x.Name = "ToDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "FromID" Select x).First()
+                 Where x.Name = "FromID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     fromID = p.Values(0)
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "ToID" Select x).First()
+                 Where x.Name = "ToID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toID = p.Values(0)
                 End If
@@ -543,22 +543,22 @@ Public Class ReportViewForm
                 Dim toID As String = Nothing
                 Dim p As ReportParameter
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                     Where x.Name = "FromDate" Select x).First()
+                     Where x.Name = "FromDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     fromDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                     Where x.Name = "ToDate" Select x).First()
+                     Where x.Name = "ToDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "FromID" Select x).First()
+                 Where x.Name = "FromID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     fromID = p.Values(0)
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "ToID" Select x).First()
+                 Where x.Name = "ToID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toID = p.Values(0)
                 End If
@@ -576,17 +576,17 @@ Public Class ReportViewForm
                 Dim likeID As String = Nothing
                 Dim p As ReportParameter
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                    Where x.Name = "FromDate" Select x).First()
+                    Where x.Name = "FromDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     fromDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                    Where x.Name = "ToDate" Select x).First()
+                    Where x.Name = "ToDate" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     toDate = DateTime.Parse(p.Values(0))
                 End If
                 p = (From x As ReportParameter In localReport.OriginalParametersToDrillthrough
-                 Where x.Name = "LikeID" Select x).First()
+                 Where x.Name = "LikeID" Select x).FirstOrDefault()
                 If Not p Is Nothing Then
                     likeID = p.Values(0)
                 End If
@@ -1089,6 +1089,7 @@ Public Class ReportViewForm
             End If
         End If
         If Not FromID.Equals(ToID) Then
+            If Not String.IsNullOrEmpty(bs.Filter) Then bs.Filter &= " AND"
             bs.Filter &= " IsFirstTeam = 1"
         End If
         ad.Fill(data.TeamStatusStatistics, sqlFromDate, sqlToDate, FromID, ToID, _userIsAdministrator, _supervisorGuid)
