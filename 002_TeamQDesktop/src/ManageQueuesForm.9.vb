@@ -319,7 +319,7 @@ Partial Public Class ManageQueuesForm
       TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " Index=" & e.RowIndex.ToString)
 
       If Not Me.DataGridViewQueues.Rows(e.RowIndex).IsNewRow Then
-         Dim QueueID As String = Me.DataGridViewQueues.Rows(e.RowIndex).Cells("QueueID").Value.ToString
+         Dim QueueID As String = Convert.ToString(Me.DataGridViewQueues.Rows(e.RowIndex).Cells("QueueID").Value)
 
          TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " QueueID=" & QueueID)
       Else

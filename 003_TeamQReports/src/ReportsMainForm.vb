@@ -39,12 +39,17 @@ Public Class ReportsMainForm
         TeamQClientTrace.TraceLevel = TeamQClientTrace.TraceLevelConstants.TraceLevelVerbose
         TeamQClientTrace.TraceStart(Application.LocalUserAppDataPath)
         _reportInputItemLabels = DeserializeInputItemLabelsXml(My.Settings.InputItemLabels)
-        Using logon As New LogonForm
-            If logon.ShowDialog() <> DialogResult.OK Then
-                Me.Close()
-                Return
-            End If
-        End Using
+        Dim logonResult As DialogResult
+        Do
+            ' A refused logon ends with Retry: the dialog is shown again.
+            Using logon As New LogonForm
+                logonResult = logon.ShowDialog()
+            End Using
+        Loop While logonResult = DialogResult.Retry
+        If logonResult <> DialogResult.OK Then
+            Me.Close()
+            Return
+        End If
         Do Until _openDatabase()
             ' The user may correct the connection in the settings and try again.
             If _showSettings() <> DialogResult.OK Then

@@ -45,7 +45,7 @@ Module IvrHost
 
             Dim status As TeamQCallStatus = qcall.QueueForAgent("HoldMusic", CInt(opt("timeout")))
             If status <> TeamQCallStatus.AgentReady AndAlso status <> TeamQCallStatus.Message AndAlso status <> TeamQCallStatus.Route AndAlso opt("overflow") <> "" Then
-                Say(status.ToString & ": overflow to team " & opt("overflow"))
+                Say("no agent took the call: overflow to team " & opt("overflow"))
                 If qcall.Overflow(opt("overflow"), -1) Then status = qcall.QueueForAgent("HoldMusic", CInt(opt("timeout")))
             End If
 
@@ -60,7 +60,7 @@ Module IvrHost
                     Case TeamQCallStatus.Route
                         Say("redirect the caller to " & .TransferExtension)
                     Case Else
-                        Say(status.ToString & ": no agent took the call; a callback to " & caller.DisplayValue & " is requested")
+                        Say(If(status = TeamQCallStatus.NoAgents, "no agent is signed in", If(status = TeamQCallStatus.OnHold, "the agent holds the call", "the hold time ran out")) & "; a callback to " & caller.DisplayValue & " is requested")
                         qcall.RequestCallback()
                 End Select
             End With

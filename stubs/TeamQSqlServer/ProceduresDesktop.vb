@@ -6,7 +6,8 @@ Partial Public Class Procedures
     Public Shared Function AgentSignIn(c As ProcCall) As Integer
         Dim agent = AgentByID(c, Str(c, "@AgentID"))
         If agent IsNot Nothing Then
-            c.Exec("UPDATE Agents SET AgentPhone = ?2, TransferType = ?3 WHERE GUID = ?1", agent("GUID"), Str(c, "@AgentPhone"), Num(c, "@TransferType"))
+            c.Exec("UPDATE Agents SET AgentPhone = CASE WHEN IFNULL(?2, '') = '' THEN AgentPhone ELSE ?2 END, TransferType = ?3 WHERE GUID = ?1",
+                   agent("GUID"), Str(c, "@AgentPhone"), Num(c, "@TransferType"))
             If CInt(agent("Status")) <= AgentSignedOut Then SetAgentStatus(c, agent("GUID"), AgentWaiting, Nothing, Nothing)
         End If
         c.Results.Add(c.Query("SELECT GUID AS AgentGUID, AgentID, AgentName, Status, StatusStartTime, DialTransferType " &
@@ -50,6 +51,8 @@ Partial Public Class Procedures
     Public Shared Function AgentTakeCall(c As ProcCall) As Integer
         Dim cq = CallByID(c, Num(c, "@CallID")), agent = AgentByGuid(c, Gd(c, "@AgentGUID"))
         If cq Is Nothing OrElse agent Is Nothing OrElse CInt(agent("Status")) <= AgentSignedOut Then Return 1
+        ' An agent takes one call at a time (from wrap-up he may take the next).
+        If OnCall(CInt(agent("Status"))) AndAlso CInt(agent("Status")) <> AgentWrapUp Then Return 1
         Dim st = CInt(cq("Status")), holder = F(cq, "AgentGUID")
         If Not (st = CallWaiting OrElse (st = CallOnHold AndAlso (holder Is Nothing OrElse holder.Equals(agent("GUID"))))) Then Return 1
         ' An incoming call is being taken (the script transfers it); a callback the agent makes himself.
@@ -138,7 +141,7 @@ Partial Public Class Procedures
         Return 0
     End Function
 
-    ' Not reached: the callback ends, or with @Reschedule goes back to the queue for later.
+    ' The callback's party was not reached: the callback ends, or with @Reschedule waits in the queue again.
     Public Shared Function AgentCallbackDisconnect(c As ProcCall) As Integer
         Dim cq = CallByGuid(c, Gd(c, "@CallGuid")), agent = AgentByGuid(c, Gd(c, "@AgentGuid"))
         If cq Is Nothing Then Return 1

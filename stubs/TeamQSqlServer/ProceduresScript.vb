@@ -184,14 +184,14 @@ Partial Public Class Procedures
         Return 0
     End Function
 
-    ' Accepted (0) for a waiting call, which leaves the queue (Timeout), and for a held one, which stays
-    ' held but is not signalled again; refused (1) when an agent has it by now.
+    ' The script's hold loop gives the call back to the script (to prompt the caller, then queue it again).
+    ' Accepted (0) while the call waits, keeping its place, or is held (a held call is not signalled again);
+    ' refused (1) when an agent has it by now, which the next poll shows.
     Public Shared Function ScriptSignalTimeout(c As ProcCall) As Integer
         Dim cq = CallByGuid(c, Gd(c, "@CallGuid"))
         If cq Is Nothing Then Return 1
         Select Case CInt(cq("Status"))
             Case CallWaiting
-                SetCallStatus(c, cq("GUID"), CallTimeout)
             Case CallOnHold
                 c.Exec("UPDATE CallQueue SET PriorStatus = ?2 WHERE GUID = ?1", cq("GUID"), CallOnHold)
             Case Else

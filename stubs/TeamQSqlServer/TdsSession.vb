@@ -34,15 +34,23 @@ Public Class TdsSession
                 Dim data = ReadMessage(type, status)
                 If data Is Nothing Then Exit Do
                 If (status And &H8) <> 0 Then browse = False : fmtOnly = False
-                Select Case type
-                    Case &H12 : Prelogin()
-                    Case &H10 : If Not Login7(data) Then Exit Do
-                    Case 1 : Batch(data)
-                    Case 3 : Rpc(data)
-                    Case &HE : TransactionRequest(data)
-                    Case 6
-                        Dim w As New TdsWriter() : w.Done(TdsWriter.DoneAttn, 0) : Send(w)
-                End Select
+                Try
+                    Select Case type
+                        Case &H12 : Prelogin()
+                        Case &H10 : If Not Login7(data) Then Exit Do
+                        Case 1 : Batch(data)
+                        Case 3 : Rpc(data)
+                        Case &HE : TransactionRequest(data)
+                        Case 6
+                            Dim w As New TdsWriter() : w.Done(TdsWriter.DoneAttn, 0) : Send(w)
+                    End Select
+                Catch ex As Exception When Not (TypeOf ex Is IOException OrElse TypeOf ex Is SocketException OrElse TypeOf ex Is ObjectDisposedException)
+                    Console.WriteLine("request failed: " & ex.ToString())
+                    Dim w As New TdsWriter()
+                    WriteError(w, ex) : w.Done(TdsWriter.DoneError, 0)
+                    Send(w)
+                    If login Is Nothing OrElse db Is Nothing Then Exit Do
+                End Try
             Loop
         Catch ex As IOException
         Catch ex As SocketException
@@ -471,9 +479,12 @@ Public Class TdsSession
                             .BaseTable = If(baseTable.StartsWith("tvf_"), Nothing, baseTable), .BaseColumn = decl.BaseColumn}
                     End If
                 End If
-                If c Is Nothing AndAlso Not IsDBNull(row("DataTypeName")) Then c = ColInfo.FromDeclared("", CStr(row("DataTypeName")))
+                Dim dtn = If(IsDBNull(row("DataTypeName")), "", CStr(row("DataTypeName")).ToUpperInvariant())
+                If c Is Nothing AndAlso Not {"", "BLOB", "INTEGER", "REAL", "TEXT", "NUMERIC"}.Contains(dtn) Then c = ColInfo.FromDeclared("", dtn)
                 If c Is Nothing Then c = New ColInfo With {.Type = Nothing}
                 c.Name = r.GetName(i)
+                ' SQL Server leaves an expression without alias unnamed.
+                If baseCol Is Nothing AndAlso Not Regex.IsMatch(c.Name, "^[\w@#$]+$") Then c.Name = ""
                 rs.Columns.Add(c)
             Next
             While r.Read()
@@ -482,10 +493,14 @@ Public Class TdsSession
                 rs.Rows.Add(vals)
             End While
         End Using
-        ' Expression columns: typed by their values.
+        ' Expression columns: typed by their values. A value longer than its column's declared size goes as MAX.
         For i = 0 To rs.Columns.Count - 1
             Dim c = rs.Columns(i)
-            If c.Type IsNot Nothing Then Continue For
+            If c.Type IsNot Nothing Then
+                Dim k = i
+                If c.MaxLen > 0 AndAlso rs.Rows.Any(Function(x) (TypeOf x(k) Is String AndAlso CStr(x(k)).Length > c.MaxLen) OrElse (TypeOf x(k) Is Byte() AndAlso DirectCast(x(k), Byte()).Length > c.MaxLen)) Then c.MaxLen = -1
+                Continue For
+            End If
             Dim vals = rs.Rows.Select(Function(x) x(i)).Where(Function(v) v IsNot Nothing AndAlso Not TypeOf v Is DBNull).ToList()
             If vals.Count = 0 Then
                 c.Type = GetType(String)
