@@ -176,10 +176,12 @@ Partial Class MainForm
         Me.ToolStripStandard.Name = "ToolStripStandard"
         Me.ToolStripStandard.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStripStandard.Location = New System.Drawing.Point(3, 0)
+        Me.ToolStripStandard.Stretch = True
         Me.ToolStripCallRecording.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripCallRecordingLabel, Me.ToolStripButtonStartRec, Me.ToolStripButtonStopRec, Me.ToolStripButtonEraseRec, Me.ToolStripButtonSaveRec, Me.ToolStripButtonConfigureCallRecording})
         Me.ToolStripCallRecording.Name = "ToolStripCallRecording"
         Me.ToolStripCallRecording.Dock = System.Windows.Forms.DockStyle.None
-        Me.ToolStripCallRecording.Location = New System.Drawing.Point(3, 60)
+        Me.ToolStripCallRecording.Location = New System.Drawing.Point(3, 25)
+        Me.ToolStripCallRecording.Stretch = True
         '
         'Grids and TabControl
         '

@@ -1045,7 +1045,6 @@ Public Class ManageAgentsForm
             ' AutoGenerateColumns must be off before DataSource is set. Otherwise StatusStartTime
             ' and ConnectedCallGUID would get columns of their own.
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             ' Supervisors may edit agents but cannot add or delete them.
@@ -1061,6 +1060,7 @@ Public Class ManageAgentsForm
             .Columns.Add(v_DialTransferColumn)
             .Columns.Add(v_StatusColumn)
             .Columns.Add(v_GuidColumn)
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
 
         'Set grid data source to binding source
@@ -1320,7 +1320,6 @@ Public Class ManageAgentsForm
         With Me.DataGridViewMemberships()
             .AllowUserToResizeRows = False
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             ' EditOnKeystrokeOrF2 is the resting mode; CellClick switches between modes.
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
@@ -1333,6 +1332,7 @@ Public Class ManageAgentsForm
             .Columns.Add(v_AllowPendingColumn)
             .Columns.Add(v_CallRecModeColumn)
             .Columns.Add(v_GuidColumn)
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
 
         'Set grid data sources to the binding source(s)

@@ -991,7 +991,6 @@ Public Class ManageBusyCodesForm
             With Me.DataGridViewBusyCodes
                 .AllowUserToResizeRows = False
                 .AutoGenerateColumns = False
-                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
                 .BorderStyle = BorderStyle.Fixed3D
                 .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
 
@@ -1000,6 +999,7 @@ Public Class ManageBusyCodesForm
                 .Columns.Add(BusyCodeDescription)
                 .Columns.Add(CodesEnabled)
                 .Columns.Add(CodesGUID)
+                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             End With
 
             'Bind the grid to the binding source
@@ -1176,7 +1176,6 @@ Public Class ManageBusyCodesForm
             With Me.DataGridViewAssignments
                 .AllowUserToResizeRows = False
                 .AutoGenerateColumns = False
-                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
                 .BorderStyle = BorderStyle.Fixed3D
                 .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
 
@@ -1187,6 +1186,7 @@ Public Class ManageBusyCodesForm
                 ' BusyCodeGUID must stay a hidden grid column because RowsAdded reads it from the
                 ' row's cells.
                 .Columns.Add(BusyCodeGUID)
+                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             End With
 
             'Register a data grid formatting routine

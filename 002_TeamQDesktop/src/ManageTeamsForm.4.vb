@@ -220,7 +220,6 @@ Partial Public Class ManageTeamsForm
             ' Without this, binding would add a column for every table field, including
             ' BusyCodeGUID, which is not added below.
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             .Columns.Add(_codeColumn)
@@ -228,6 +227,7 @@ Partial Public Class ManageTeamsForm
             .Columns.Add(_enabledColumn)
             .Columns.Add(_teamGuidColumn)
             .Columns.Add(_guidColumn)
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
         ' Attached before DataSource is set so the rows created by the initial binding also raise
         ' RowsAdded.

@@ -299,7 +299,6 @@ Partial Public Class ManageTeamsForm
             .AutoGenerateColumns = False
             ' Columns with their own Fill AutoSizeMode override this grid-wide setting. For
             ' example, AgentID and AgentName share the spare width 40:60.
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             'Setting the EditMode for the entire grid asserts that agent ID columns are editable first time 
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
@@ -314,6 +313,7 @@ Partial Public Class ManageTeamsForm
             .Columns.Add(columnAllowPending)
             .Columns.Add(columnCallRecMode)
             .Columns.Add(columnUniqueKey)
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
 
         ' bind the grid views to the binding source

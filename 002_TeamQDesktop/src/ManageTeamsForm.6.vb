@@ -405,7 +405,6 @@ Partial Public Class ManageTeamsForm
         With DataGridViewTeams
             .AllowUserToResizeRows = False
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             ' A supervisor-restricted view may edit the listed teams but cannot create or delete
@@ -430,6 +429,7 @@ Partial Public Class ManageTeamsForm
             .Columns.Add(forcedThreshold_GridViewColumn)
             .Columns.Add(wrapupThreshold_GridViewColumn)
             .Columns.Add(GUID_GridViewColumn)
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
         ' Bound last, so the grid uses the columns built above.
         DataGridViewTeams.DataSource = m_TeamsBindingSource

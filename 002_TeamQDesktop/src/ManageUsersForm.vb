@@ -207,7 +207,6 @@ Public Class ManageUsersForm
             .AllowUserToResizeRows = False
             '
             .AutoGenerateColumns = False
-            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
             .BorderStyle = BorderStyle.Fixed3D
             .ReadOnly = True
             .RowHeadersVisible = False
@@ -220,6 +219,7 @@ Public Class ManageUsersForm
             .Columns.Add(objIsAdmin)
             .Columns.Add(objIsAgent)
             .Columns.Add(objIsSupervisor)
+            .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         End With
 
         ' Bind the data source the Data Grid now...

@@ -77,6 +77,7 @@ Namespace Microsoft.Reporting.WinForms
             Dim lines As New List(Of String) From {_title.Text}
             For Each c As Control In _body.Controls
                 If TypeOf c Is DataGridView Then
+                    lines.Add(String.Join(" | ", CType(c, DataGridView).Columns.Cast(Of DataGridViewColumn).Select(Function(x) x.HeaderText)))
                     For Each r As DataGridViewRow In CType(c, DataGridView).Rows
                         lines.Add(String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(x) CStr(x.FormattedValue))))
                     Next
@@ -90,7 +91,7 @@ Namespace Microsoft.Reporting.WinForms
         ''' <summary>Opens the drillthrough target of a row's link, as a click on it does.</summary>
         Public Sub PerformDrillthrough(reportName As String, rowIndex As Integer)
             For Each grid As DataGridView In _body.Controls.OfType(Of DataGridView)()
-                If grid.Columns.Contains("->" & reportName) Then
+                If grid.Columns.Cast(Of DataGridViewColumn).Any(Function(c) c.DataPropertyName = "->" & reportName) Then
                     Dim tag = CType(grid.Tag, Tuple(Of List(Of DataRow), List(Of XElement), RenderContext))
                     DoDrillthrough(tag.Item2.First(Function(a) Target(a) = reportName), tag.Item1(rowIndex), tag.Item3)
                     Return
@@ -212,28 +213,30 @@ Namespace Microsoft.Reporting.WinForms
                 Dim caption As String = If(header Is Nothing, Nothing, CStr(Eval(header.Value, Nothing, ctx)))
                 shown.Columns.Add(f).Caption = If(String.IsNullOrEmpty(caption), f, caption)
             Next
+            ' A drillthrough action is a column of links that show the target report's name.
+            Dim actions = Elems(tablix, "Action").ToList()
+            For Each a As XElement In actions
+                shown.Columns.Add("->" & Target(a)).Caption = ""
+            Next
             For Each r As DataRow In rows
-                shown.Rows.Add(fields.Select(Function(f) ToText(r(f))).ToArray())
+                shown.Rows.Add(fields.Select(Function(f) ToText(r(f))).Concat(actions.Select(Function(a) Target(a))).ToArray())
             Next
             Dim grid As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells, .BackgroundColor = Color.White,
                 .Margin = New Padding(4 + 20 * ctx.Indent, 2, 4, 6)}
-            Dim actions = Elems(tablix, "Action").ToList()
-            For Each a As XElement In actions
-                grid.Columns.Add(New DataGridViewLinkColumn With {.Name = "->" & Target(a), .HeaderText = "", .Text = Target(a), .UseColumnTextForLinkValue = True})
-            Next
             grid.Tag = Tuple.Create(rows, actions, ctx)
             _body.Controls.Add(grid)
             grid.DataSource = shown
             For Each c As DataGridViewColumn In grid.Columns
-                If c.DataPropertyName <> "" Then c.HeaderText = shown.Columns(c.DataPropertyName).Caption
+                c.HeaderText = shown.Columns(c.DataPropertyName).Caption
+                If c.DataPropertyName.StartsWith("->") Then c.DefaultCellStyle = New DataGridViewCellStyle With {.ForeColor = Color.Blue, .Font = New Font(grid.Font, FontStyle.Underline)}
             Next
             grid.Width = Math.Max(200, Me.ClientSize.Width - 40 - 20 * ctx.Indent)
-            grid.Height = Math.Min(360, grid.ColumnHeadersHeight + rows.Count * grid.RowTemplate.Height + 4)
-            AddHandler grid.CellContentClick,
+            grid.Height = Math.Min(360, grid.ColumnHeadersHeight + rows.Count * grid.RowTemplate.Height + SystemInformation.HorizontalScrollBarHeight + 4)
+            AddHandler grid.CellClick,
                 Sub(sender, e)
-                    If e.RowIndex >= 0 AndAlso grid.Columns(e.ColumnIndex).Name.StartsWith("->") Then
-                        DoDrillthrough(actions.First(Function(a) "->" & Target(a) = grid.Columns(e.ColumnIndex).Name), rows(e.RowIndex), ctx)
+                    If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso grid.Columns(e.ColumnIndex).DataPropertyName.StartsWith("->") Then
+                        DoDrillthrough(actions.First(Function(a) "->" & Target(a) = grid.Columns(e.ColumnIndex).DataPropertyName), rows(e.RowIndex), ctx)
                     End If
                 End Sub
         End Sub
@@ -292,7 +295,7 @@ Namespace Microsoft.Reporting.WinForms
 
         Private Shared Function ToText(value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return Nothing
-            Return CStr(value)
+            Return value.ToString()
         End Function
 
         Private Shared Function RowsOf(value As Object) As List(Of DataRow)

@@ -400,6 +400,14 @@ Public Class TdsSession
                 w.Done(TdsWriter.DoneMore Or TdsWriter.DoneCount, n, doneToken)
             End If
         End Using
+        For Each t In tvfTables
+            Using cmd = db.CreateCommand()
+                cmd.CommandText = "DROP TABLE temp.""" & t & """"
+                cmd.Transaction = tx
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+        tvfTables.Clear()
         Return True
     End Function
 
@@ -413,6 +421,8 @@ Public Class TdsSession
         ElseIf tv <> "" Then
             timeout = CInt(tv)
         End If
+        ' The client's own command timeout (30 s by default) would cancel a longer wait: answer empty before it.
+        If timeout < 0 OrElse timeout > 20000 Then timeout = 20000
         Log("receive from " & queue & " timeout " & timeout)
         Dim stop_ = False
         Dim body = Notifications.Receive(queue, timeout, Function()
@@ -495,13 +505,12 @@ Public Class TdsSession
         End Using
         ' Expression columns: typed by their values. A value longer than its column's declared size goes as MAX.
         For i = 0 To rs.Columns.Count - 1
-            Dim c = rs.Columns(i)
+            Dim c = rs.Columns(i), k = i
             If c.Type IsNot Nothing Then
-                Dim k = i
                 If c.MaxLen > 0 AndAlso rs.Rows.Any(Function(x) (TypeOf x(k) Is String AndAlso CStr(x(k)).Length > c.MaxLen) OrElse (TypeOf x(k) Is Byte() AndAlso DirectCast(x(k), Byte()).Length > c.MaxLen)) Then c.MaxLen = -1
                 Continue For
             End If
-            Dim vals = rs.Rows.Select(Function(x) x(i)).Where(Function(v) v IsNot Nothing AndAlso Not TypeOf v Is DBNull).ToList()
+            Dim vals = rs.Rows.Select(Function(x) x(k)).Where(Function(v) v IsNot Nothing AndAlso Not TypeOf v Is DBNull).ToList()
             If vals.Count = 0 Then
                 c.Type = GetType(String)
             ElseIf vals.All(Function(v) TypeOf v Is Long) Then
@@ -536,6 +545,7 @@ Public Class TdsSession
         Next
         Dim dt = DirectCast(mi.Invoke(Nothing, {c}), DataTable)
         Dim tmp = "tvf_" & name & "_" & Threading.Interlocked.Increment(txCounter)
+        tvfTables.Add(tmp)
         Dim cols = dt.Columns.Cast(Of DataColumn)().ToList()
         c.Exec("CREATE TEMP TABLE """ & tmp & """ (" & String.Join(", ", cols.Select(Function(x) """" & x.ColumnName & """ " & SqlTypeName(x.DataType))) & ")")
         Dim ins = "INSERT INTO """ & tmp & """ VALUES (" & String.Join(", ", cols.Select(Function(x, k) "?" & (k + 1))) & ")"
@@ -571,6 +581,7 @@ Public Class TdsSession
     ' -- RPC --
 
     Private currentParams As Dictionary(Of String, Object)
+    Private ReadOnly tvfTables As New List(Of String)
 
     Private Class RpcParam
         Public Name As String, Status As Integer, Col As ColInfo, Value As Object
@@ -640,7 +651,7 @@ Public Class TdsSession
             Return False
         End If
         Dim c As New ProcCall(db, login, tx)
-        For Each p In ps
+        For Each p In ps.Where(Function(x) (x.Status And 2) = 0)
             c.Params(If(p.Name.StartsWith("@"), p.Name, "@" & p.Name)) = p.Value
         Next
         Dim rc As Integer

@@ -2,16 +2,16 @@ Imports System.Net.Sockets
 
 ''' <summary>
 ''' Starts the two stand-ins (stubs/TeamQSqlServer on 127.0.0.1:1433, stubs/CXServer on 127.0.0.1:18276)
-''' from their build output when nothing listens on their port yet, with a fresh database file, and stops
-''' them when the test run ends.
+''' from their build output when nothing listens on their port yet, the database on a fresh file. They keep
+''' running after the tests, for the next run (.ci/run stops them). Two test assemblies that start the same
+''' one at once are harmless: the second cannot take the port and ends, and both use the first.
 ''' </summary>
 Public Module StandIns
     Public Const DatabaseConnectionString As String = "Data Source=127.0.0.1,1433;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false"
     Private ReadOnly m_lock As New Object
-    Private ReadOnly m_started As New List(Of Process)
 
     Public Sub EnsureDatabase()
-        Start("TeamQSqlServer", 1433, "--port 1433 --db """ & IO.Path.Combine(IO.Path.GetTempPath(), "teamq-tests-" & Guid.NewGuid().ToString("N") & ".db") & """")
+        Start("TeamQSqlServer", 1433, "--port 1433 --db " & IO.Path.Combine(IO.Path.GetTempPath(), "teamq-tests-" & Guid.NewGuid().ToString("N") & ".db"))
     End Sub
 
     Public Sub EnsureCXServer()
@@ -23,12 +23,14 @@ Public Module StandIns
             If IsListening(port) Then Return
             Dim dll As String = IO.Path.Combine(RepositoryRoot(), "stubs", name, "bin", "Debug", "net10.0", name & ".dll")
             If Not IO.File.Exists(dll) Then Throw New IO.FileNotFoundException("Build the stand-in first: " & dll)
-            Dim info As New ProcessStartInfo("dotnet", """" & dll & """ " & arguments) With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(dll)}
-            m_started.Add(Process.Start(info))
-            If m_started.Count = 1 Then AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf StopAll
+            ' Detached, its output in a log file, so that it holds no pipe of the test run open.
+            Dim log As String = IO.Path.Combine(IO.Path.GetTempPath(), name & ".log")
+            Dim command As String = String.Format("exec dotnet '{0}' {1} >'{2}' 2>&1 </dev/null", dll, arguments, log)
+            Dim info As New ProcessStartInfo("setsid", "-f sh -c """ & command & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(dll)}
+            Process.Start(info).WaitForExit()
             Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
             Do Until IsListening(port)
-                If DateTime.Now > deadline Then Throw New TimeoutException(name & " did not start on port " & port)
+                If DateTime.Now > deadline Then Throw New TimeoutException(name & " did not start on port " & port & ", see " & log)
                 Threading.Thread.Sleep(200)
             Loop
         End SyncLock
@@ -52,13 +54,4 @@ Public Module StandIns
         Loop
         Return dir
     End Function
-
-    Private Sub StopAll(sender As Object, e As EventArgs)
-        For Each p As Process In m_started
-            Try
-                p.Kill()
-            Catch ex As Exception
-            End Try
-        Next
-    End Sub
 End Module

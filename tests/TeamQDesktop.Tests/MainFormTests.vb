@@ -1,0 +1,62 @@
+Imports System.Reflection
+
+' The main window's jobs as the program joins them: MainForm logs the seeded agent on through its own
+' LogonForm (CX stand-in) and database connection, and a call the IVR script API queues (database
+' stand-in) reaches the calls grid through the query notification, with no refresh by the user.
+Public Class MainFormTests
+
+    Private Shared Sub Pump(until As Func(Of Boolean), seconds As Integer)
+        Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
+        Do Until until() OrElse DateTime.Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub LoggedOnAgentSeesAQueuedCallArriveByItself()
+        StandIns.EnsureDatabase()
+        StandIns.EnsureCXServer()
+        Dim connection As New System.Data.SqlClient.SqlConnectionStringBuilder(StandIns.DatabaseConnectionString)
+        connection.Password = New Crypto3Des("").EncryptData(connection.Password)
+        With TeamQDesktop.My.MySettings.Default
+            .DBConnectionString = connection.ConnectionString
+            .CXUserMailbox = "1001"
+            .UserExtension = "201"
+            .ShowLogonOnStartup = False
+        End With
+        ' Answers the logon dialog with the security code and every message box with Yes.
+        Dim answerer As New Timer With {.Interval = 100}
+        AddHandler answerer.Tick, Sub()
+                                      For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                          If TypeOf f Is LogonForm Then
+                                              DirectCast(f, LogonForm).txtPassword.Text = "1234"
+                                              DirectCast(f, LogonForm).btnOK.PerformClick()
+                                          ElseIf TypeOf f Is MessageBoxForm Then
+                                              f.DialogResult = DialogResult.Yes
+                                          End If
+                                      Next
+                                  End Sub
+        answerer.Start()
+        Dim script As New TeamQScriptClient With {.StatusPollingInterval = 200}
+        Using form As New MainForm()
+            form.Show()
+            Application.DoEvents()
+            GetType(MainForm).GetMethod("prvAgentLogon", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
+            Assert.True(form.FileLogoffToolStripMenuItem.Enabled, "the agent is logged on")
+
+            script.Startup(StandIns.DatabaseConnectionString)
+            Dim queued As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550161"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
+            queued.Initialize()
+            Dim inGrid = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CInt(r.Cells("CallID").Value) = queued.CallID)
+            Pump(inGrid, 15)
+            Assert.True(inGrid(), "call " & queued.CallID & " arrived in the calls grid")
+
+            queued.Disconnect()
+            form.Close()
+        End Using
+        answerer.Dispose()
+        script.Shutdown()
+    End Sub
+
+End Class

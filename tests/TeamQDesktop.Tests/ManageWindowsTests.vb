@@ -1,0 +1,195 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+
+' The manage windows' jobs through their own code: each window is opened as MainForm opens it, edited
+' through its bound grids and buttons, and the database stand-in is read back.
+Public Class ManageWindowsTests
+    Implements IDisposable
+
+    Private Const Cs As String = "Data Source=127.0.0.1,14337;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false" 'MANAGE-DEV
+    Private ReadOnly m_client As New TeamQDesktopClient()
+    Private ReadOnly Settings As TeamQDesktop.My.MySettings = TeamQDesktop.My.MySettings.Default
+    Private m_systemSettings As TeamQSystemSettings
+    Private ReadOnly m_messages As New List(Of String)
+    Private ReadOnly m_answerer As New Timer With {.Interval = 50}
+    Private m_answer As DialogResult = DialogResult.Yes
+
+    Public Sub New()
+        StandIns.EnsureDatabase()
+        m_client.Startup(Cs)
+        ' The windows reach the database helper through the main form, as the program joins them.
+        Dim data = GetType(TeamQDesktopClient).GetProperty("DesktopData", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(m_client)
+        m_systemSettings = DirectCast(GetType(TeamQDesktopClient).GetProperty("SystemSettings", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(m_client), TeamQSystemSettings)
+        GetType(MainForm).GetField("m_objDB", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(TeamQDesktop.My.MyProject.Forms.MainForm, data)
+        ' Answers each modal dialog the windows open and keeps the text of their own message boxes.
+        AddHandler m_answerer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                            If TypeOf f Is MessageBoxForm Then m_messages.Add(DirectCast(f, MessageBoxForm).LabelMessageText.Text)
+                                            f.DialogResult = If(TypeOf f Is MessageBoxForm, m_answer, DialogResult.OK)
+                                        Next
+                                    End Sub
+        m_answerer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_answerer.Dispose()
+        IO.File.AppendAllLines("/tmp/manage_msgs.txt", m_messages) 'MANAGE-DEV
+    End Sub
+
+    Private Shared Function Scalar(sql As String, ParamArray values As Object()) As Object
+        Using cn As New SqlConnection(Cs), cmd As New SqlCommand(sql, cn)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            cn.Open()
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    Private Shared Function Shown(Of T As Form)(form As T) As T
+        form.Show()
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Return form
+    End Function
+
+    ' Raises the button's Click as a user's click does; the windows enable their data buttons from grid edits.
+    Private Shared Sub Click(button As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(button, {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    ' Adds a row to the table behind the grid, as the grid's new row does (the window's TableNewRow
+    ' and ColumnChanging handlers run), and makes it the grid's current row.
+    Private Shared Function AddRow(grid As DataGridView, ParamArray values As Object()) As DataRow
+        Dim source = DirectCast(grid.DataSource, BindingSource)
+        Dim table = DirectCast(source.List, DataView).Table
+        Dim row = table.NewRow()
+        For i = 0 To values.Length - 1 Step 2
+            row(CStr(values(i))) = values(i + 1)
+        Next
+        table.Rows.Add(row)
+        source.Position = source.IndexOf(DirectCast(source.List, DataView).Cast(Of DataRowView)().FirstOrDefault(Function(v) v.Row Is row))
+        Return row
+    End Function
+
+    ' Teams: a team is created, renamed and deleted; a duplicate TeamID is marked on its row.
+    <Fact>
+    Public Sub TeamIsCreatedRenamedAndDeleted()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            AddRow(form.DataGridViewTeams, "TeamID", "71", "TeamName", "Test Team")
+            Click(form.ButtonAccept)
+            Assert.Equal("Test Team", Scalar("SELECT TeamName FROM Teams WHERE TeamID = '71'"))
+            Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
+            Dim duplicate = AddRow(form.DataGridViewTeams, "TeamID", "71")
+            Assert.Equal("TeamID 71 already exists", duplicate.RowError)
+            teams.Position = 0
+            Click(form.ButtonReject)
+            DirectCast(teams(teams.Find("TeamID", "71")), DataRowView)("TeamName") = "Renamed Team"
+            teams.EndEdit()
+            Click(form.ButtonAccept)
+            Assert.Equal("Renamed Team", Scalar("SELECT TeamName FROM Teams WHERE TeamID = '71'"))
+            teams.RemoveAt(teams.Find("TeamID", "71"))
+            Click(form.ButtonAccept)
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Teams WHERE TeamID = '71'")))
+        End Using
+    End Sub
+
+    ' Agents: a new agent is created and made a member of team 10.
+    <Fact>
+    Public Sub AgentIsCreatedWithAMembership()
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            AddRow(form.DataGridViewAgents, "AgentID", "4711", "AgentName", "Test Agent")
+            AddRow(form.DataGridViewMemberships, "TeamID", "10")
+            Click(form.ButtonAccept)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Memberships INNER JOIN Agents ON Agents.GUID = Memberships.AgentGUID " &
+                                        "INNER JOIN Teams ON Teams.GUID = Memberships.TeamGUID WHERE AgentID = '4711' AND TeamID = '10'")))
+        End Using
+    End Sub
+
+    ' Busy codes: a new code is created and assigned to team 10.
+    <Fact>
+    Public Sub BusyCodeIsCreatedAndAssigned()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            AddRow(form.DataGridViewBusyCodes, "Code", 77, "Description", "Training")
+            Click(form.ButtonAccept)
+            DirectCast(form.DataGridViewBusyCodes.DataSource, BindingSource).Position = DirectCast(form.DataGridViewBusyCodes.DataSource, BindingSource).Find("Code", 77)
+            AddRow(form.DataGridViewAssignments, "TeamID", "10")
+            Click(form.ButtonAccept)
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes INNER JOIN BusyCodes ON BusyCodes.GUID = TeamBusyCodes.BusyCodeGUID WHERE Code = 77")))
+        End Using
+    End Sub
+
+    ' Users: a database user added through EditUserForm can log on, and once deleted cannot.
+    <Fact>
+    Public Sub DatabaseUserIsAddedAndDeleted()
+        Dim login As String = Cs.Replace("User ID=teamqadmin;Password=TeamQ-Admin1", "User ID=tq_tester;Password=Tester-1")
+        Using edit = Shown(New EditUserForm With {.UserDataRow = Nothing})
+            edit.TextBoxUserName.Text = "tq_tester"
+            edit.TextBoxPassword.Text = "Tester-1"
+            edit.RadioButtonSupervisor.Checked = True
+            Click(edit.ButtonOK)
+        End Using
+        Using cn As New SqlConnection(login)
+            cn.Open()
+        End Using
+        Using form = Shown(New ManageUsersForm())
+            form.DataGridViewUsers.CurrentCell = form.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("name").Value) = "tq_tester").Cells(0)
+            Click(form.ButtonDeleteUser)
+        End Using
+        Assert.Throws(Of SqlException)(Sub() Call New SqlConnection(login).Open())
+    End Sub
+
+    ' Logs: the call log lists a call of today; the purge deletes what is older than its date.
+    <Fact>
+    Public Sub CallLogListsAndPurges()
+        Const insert As String = "INSERT INTO CallLog (GUID, CallGuid, CallID, CallType, StartTime, EndStatus, TeamID, AgentID) VALUES (@p0, @p1, @p2, 0, @p3, 1, '10', '1001')"
+        Scalar(insert, Guid.NewGuid(), Guid.NewGuid(), 9001, DateTime.Now)
+        Scalar(insert, Guid.NewGuid(), Guid.NewGuid(), 9002, DateTime.Now.AddDays(-40))
+        Using form = Shown(New ManageLogsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True})
+            Assert.Contains(form.DataGridViewCallLog.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("CallID").FormattedValue) = "9001")
+        End Using
+        Using purge = Shown(New PurgeCallLogForm())
+            Click(purge.ButtonOK)
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM CallLog WHERE CallID = 9002")))
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CallLog WHERE CallID = 9001")))
+    End Sub
+
+    ' Recordings: a recording on the CX stand-in is downloaded and opened by the player, and marked to keep.
+    <Fact>
+    Public Sub RecordingIsPlayedAndKept()
+        StandIns.EnsureCXServer()
+        Dim callGuid As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO CallRecordings (CallGuid, CallID, CallStartTime, CallType, AgentID, AgentName, TeamID, TeamName, QueueID, QueueName, SessionStatus, Recording, SaveRecording) " &
+               "VALUES (@p0, 9101, @p1, 0, '1001', 'Admin Agent', '10', 'Support', '500', 'Support Queue', 3, @p2, 0)", callGuid, DateTime.Now,
+               "<Recording><Segment><SpeechFolder>MIT_1\Content\Contacts\Voice</SpeechFolder><MixedObjectID>100000001</MixedObjectID></Segment></Recording>")
+        Settings.CallRecsShowUnsaved = True
+        Using form = Shown(New ManageRecordingsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True, .UserSecurityCode = "1234"})
+            Dim recordings = DirectCast(form.DataGridViewCallRecordings.DataSource, BindingSource)
+            recordings.Position = recordings.Find("CallID", 9101)
+            Assert.True(form.FileSaveAsToolStripMenuItem.Enabled)
+            Assert.DoesNotContain("*", form.LabelMediaLength.Text)
+            Assert.NotEqual("Length: 00:00", form.LabelMediaLength.Text)
+            DirectCast(recordings.Current, DataRowView)("SaveRecording") = True
+            recordings.EndEdit()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.True(CBool(Scalar("SELECT SaveRecording FROM CallRecordings WHERE CallGuid = @p0", callGuid)))
+    End Sub
+
+    ' Columns: unticking a column of the calls grid hides it in the saved column settings.
+    <Fact>
+    Public Sub ColumnsFormHidesACallsColumn()
+        Settings.CallsGridColumnSettings = "<ColumnSettings><Column><Name>ANI</Name><HeaderText>ANI</HeaderText><Visible>True</Visible></Column></ColumnSettings>"
+        Settings.AgentGridColumnSettings = "<ColumnSettings><Column><Name>AgentID</Name><HeaderText>AgentID</HeaderText><Visible>True</Visible></Column></ColumnSettings>"
+        Using form = Shown(New ColumnsForm())
+            form.CheckBoxColumnANI.Checked = False
+            Click(form.ButtonOK)
+        End Using
+        Assert.Equal("False", XElement.Parse(Settings.CallsGridColumnSettings).Element("Column").Element("Visible").Value)
+    End Sub
+
+End Class

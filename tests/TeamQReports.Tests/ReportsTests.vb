@@ -1,0 +1,152 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' The reports program's jobs against the two stand-ins: logon, opening the database, each kind of
+''' report window with its subreports, drillthrough and Back, and the user field labels.
+''' Each run writes its own calls and agent statuses under fresh agent, team and queue IDs.
+''' </summary>
+Public Class ReportsTests
+    Private Shared ReadOnly Suffix As String = (New Random().Next(100000, 999999)).ToString()
+    Private Shared ReadOnly AgentId As String = "8" & Suffix
+    Private Shared ReadOnly TeamId As String = "7" & Suffix
+    Private Shared ReadOnly QueueId As String = "6" & Suffix
+    Private Shared ReadOnly FirstCall As Guid = Guid.NewGuid()
+    Private Shared ReadOnly SecondCall As Guid = Guid.NewGuid()
+    Private Shared _seeded As Boolean
+
+    Public Sub New()
+        StandIns.EnsureDatabase()
+        StandIns.EnsureCXServer()
+        SyncLock GetType(ReportsTests)
+            If Not _seeded Then Seed()
+            _seeded = True
+        End SyncLock
+        _reportInputItemLabels = New ReportFormUtils.ReportInputItemLabels With {.User0 = "Color"}
+    End Sub
+
+    ''' <summary>Two calls of the test agent, the second transferred from the first, and two statuses.</summary>
+    Private Shared Sub Seed()
+        Dim started As Date = Date.Now.AddMinutes(-30)
+        Dim notes As String = "<CallNotes><CallNote><Created>2026-01-01T10:00:00</Created><NoteText>first note</NoteText></CallNote></CallNotes>"
+        Using cn As New SqlConnection(StandIns.DatabaseConnectionString)
+            cn.Open()
+            For Each c In {New With {.Guid = FirstCall, .Id = 1, .Hold = 10, .Ani = "555" & Suffix, .Parent = CType(Nothing, Object), .Child = CObj(SecondCall), .Notes = notes},
+                           New With {.Guid = SecondCall, .Id = 2, .Hold = 40, .Ani = "444" & Suffix, .Parent = CObj(FirstCall), .Child = CType(Nothing, Object), .Notes = notes.Replace("first", "second")}}
+                Using cmd As New SqlCommand("INSERT INTO CallLog (GUID, CallGuid, CallID, CallType, StartTime, EndTime, HoldSeconds, ConnectSeconds, WrapSeconds, AgentID, AgentName, EndStatus, TeamID, TeamName, QueueID, QueueName, ANI, F0, CallNotes, ParentCallGuid, ChildCallGuid) " &
+                                            "VALUES (@GUID, @CallGuid, @CallID, 0, @StartTime, @EndTime, @Hold, 100, 5, @AgentID, 'Test Agent', 0, @TeamID, 'Test Team', @QueueID, 'Test Queue', @ANI, 'blue', @Notes, @Parent, @Child)", cn)
+                    cmd.Parameters.AddWithValue("@GUID", Guid.NewGuid())
+                    cmd.Parameters.AddWithValue("@CallGuid", c.Guid)
+                    cmd.Parameters.AddWithValue("@CallID", c.Id)
+                    cmd.Parameters.AddWithValue("@StartTime", started.AddMinutes(c.Id))
+                    cmd.Parameters.AddWithValue("@EndTime", started.AddMinutes(c.Id + 2))
+                    cmd.Parameters.AddWithValue("@Hold", c.Hold)
+                    cmd.Parameters.AddWithValue("@AgentID", AgentId)
+                    cmd.Parameters.AddWithValue("@TeamID", TeamId)
+                    cmd.Parameters.AddWithValue("@QueueID", QueueId)
+                    cmd.Parameters.AddWithValue("@ANI", c.Ani)
+                    cmd.Parameters.AddWithValue("@Notes", c.Notes)
+                    cmd.Parameters.AddWithValue("@Parent", If(c.Parent, DBNull.Value))
+                    cmd.Parameters.AddWithValue("@Child", If(c.Child, DBNull.Value))
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            For Each s In {New With {.Status = 1, .Start = -20, .Stop = -10}, New With {.Status = 8, .Start = -10, .Stop = -5}}
+                Using cmd As New SqlCommand("INSERT INTO AgentLog (GUID, AgentGuid, AgentID, AgentName, AgentStatus, StatusStartTime, StatusEndTime, CallType) VALUES (@GUID, @AgentGuid, @AgentID, 'Test Agent', @Status, @Start, @Stop, 0)", cn)
+                    cmd.Parameters.AddWithValue("@GUID", Guid.NewGuid())
+                    cmd.Parameters.AddWithValue("@AgentGuid", Guid.NewGuid())
+                    cmd.Parameters.AddWithValue("@AgentID", AgentId)
+                    cmd.Parameters.AddWithValue("@Status", s.Status)
+                    cmd.Parameters.AddWithValue("@Start", Date.Now.AddMinutes(s.Start))
+                    cmd.Parameters.AddWithValue("@Stop", Date.Now.AddMinutes(s.Stop))
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>Opens the report window as the main window does and views the report for today.</summary>
+    Private Shared Function ViewReport(reportName As String, id As String, showDetail As Boolean, Optional likeId As String = "") As ReportViewForm
+        Dim client As New TeamQReportsClient
+        client.Startup(StandIns.DatabaseConnectionString)
+        Dim form As New ReportViewForm With {.ReportName = reportName, .DatabaseConnection = client.ReportsData.Connection,
+                                             .UserIsAdministrator = client.ReportsData.IsAdministrator(), .ShowDetailDefault = showDetail,
+                                             .Size = New Drawing.Size(1600, 900)}
+        form.Show()
+        form.DateTimePickerFromDate.Value = Date.Today.AddDays(-1)
+        form.DateTimePickerToDate.Value = Date.Today
+        form.TextBoxFromID.Text = id
+        form.TextBoxToID.Text = id
+        form.TextBoxLikeID.Text = likeId
+        form.ButtonViewReport.PerformClick()
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub Logon_RefusesAWrongCodeAndReadsTheRoleOfTheSeededUser()
+        Using cx As New CXWebServices.CCXAPI("127.0.0.1")
+            Assert.Throws(Of Web.Services.Protocols.SoapException)(Function() cx.LogonMaibox("1001", "9999", ""))
+        End Using
+        Using cx As New CXWebServices.CCXAPI("127.0.0.1")
+            Assert.True(cx.LogonMaibox("1001", "1234", ""))
+            Assert.True(cx.GetTeamQRole("1001") > 0)
+            cx.Logoff()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AgentCallActivity_ShowsTheAgentsCallsWithTheirSummary_AndDrillsThroughAndBack()
+        Using form = ViewReport("AgentCallActivity", AgentId, True)
+            Dim text As String = form.ReportViewerMain.GetText()
+            Assert.Contains("CallLogDataSet: 2 row(s)", text)
+            Assert.Contains("AgentCallStatsCountsDataSet: 1 row(s)", text)
+            form.ReportViewerMain.PerformDrillthrough("SingleCallDetail", 0)
+            Assert.Matches("(first|second) note", form.ReportViewerMain.GetText())
+            Assert.False(form.TableLayoutPanelViewReport.Enabled)
+            form.ReportViewerMain.PerformBack()
+            Assert.StartsWith("AgentCallActivity", form.ReportViewerMain.GetText())
+            form.ReportViewerMain.PerformDrillthrough("CallHistory", 0)
+            Assert.Contains("CallLogDataSet: 2 row(s)", form.ReportViewerMain.GetText())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ActivityReports_HideTheCallRowsUnlessDetailsAreExpanded()
+        Using form = ViewReport("QueueCallActivity", QueueId, False)
+            Dim text As String = form.ReportViewerMain.GetText()
+            Assert.Contains("(details not expanded)", text)
+            Assert.Contains("QueueCallStatsDurationsDataSet: 1 row(s)", text)
+            Assert.DoesNotContain("555" & Suffix, text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TeamCallStatistics_CountsTheTeamsCallsByHoldTime()
+        Using form = ViewReport("TeamCallStatistics", TeamId, True)
+            Dim text As String = form.ReportViewerMain.GetText()
+            Assert.Contains("TeamCallStatsCountsDataSet: 1 row(s)", text)
+            ' Hold times of 10 and 40 seconds fall in the first two 30-second bands.
+            Assert.Contains("0 | 1 | 1 | 0 | 0", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AgentStatusActivity_ShowsTheAgentsStatusesAndTheirStatistics()
+        Using form = ViewReport("AgentStatusActivity", AgentId, True)
+            Dim text As String = form.ReportViewerMain.GetText()
+            Assert.Contains("AgentStatusActivityDataSet: 2 row(s)", text)
+            Assert.Contains("AgentStatusStatisticsDataSet: 2 row(s)", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ContactListing_FindsTheCallsOfACallingParty_UnderTheUserFieldLabels()
+        Using form = ViewReport("ContactCallListingByCallingParty", "", True, "555" & Suffix)
+            Dim text As String = form.ReportViewerMain.GetText()
+            Assert.Contains("CallLogDataSet: 1 row(s)", text)
+            Assert.Contains("Color", text)
+            Assert.Contains("blue", text)
+        End Using
+        Dim saved As String = SerializeInputItemLabelsToXml(_reportInputItemLabels)
+        Assert.Equal("Color", DeserializeInputItemLabelsXml(saved).User0)
+    End Sub
+End Class
