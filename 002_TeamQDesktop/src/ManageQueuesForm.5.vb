@@ -478,6 +478,8 @@ Partial Public Class ManageQueuesForm
         e.Row.Item("PromptOnHold") = 0
         e.Row.Item("MaxCallsWaiting") = 0
         e.Row.Item("MaxCallsActionList") = maxCallsActionListGuidValue
+        ' On again for the user's edits (Mono's grid raises RowEnter before, not after, adding the row).
+        AddHandler m_QueuesDataTable.ColumnChanging, AddressOf m_QueuesDataTable_ColumnChanging
 
         TeamQTrace.TraceDebug(Reflection.MethodBase.GetCurrentMethod.Name & " Exit")
 

@@ -52,7 +52,7 @@ Partial Public Class ManageRecordingsForm
             Else
                 displayName = prvRow.itemName.ToString()
             End If
-            targetComboBox.Items.Add(New ClientFormGlobals.ComboBoxListItem2(Of String, String)(String.Concat(prvRow.itemID, " (", displayName, ")"), prvRow.itemID.ToString()))
+            targetComboBox.Items.Add(New ClientFormGlobals.ComboBoxListItem2(Of String, String)(String.Concat(prvRow.itemID.ToString(), " (", displayName, ")"), prvRow.itemID.ToString()))
         Next
         ' The previous selection is restored, and added back if the new rows no longer contain it,
         ' so the selection survives a refresh.

@@ -36,7 +36,7 @@ Public Class ReportsMainForm
 
     Private Sub ReportsMainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = My.Resources.Reports
-        TeamQClientTrace.TraceLevel = TeamQClientTrace.TraceLevelConstants.TraceLevelVerbose
+        TeamQClientTrace.TraceLevel = TeamQClientTrace.TraceLevelConstants.TraceLevelEvent
         TeamQClientTrace.TraceStart(Application.LocalUserAppDataPath)
         _reportInputItemLabels = DeserializeInputItemLabelsXml(My.Settings.InputItemLabels)
         Dim logonResult As DialogResult

@@ -22,8 +22,7 @@ Namespace Microsoft.Reporting.WinForms
     Public Class ReportViewer
         Inherits UserControl
 
-        Private ReadOnly _top As New LocalReport
-        Private _current As LocalReport
+        Private _current As New LocalReport
         Private ReadOnly _history As New Stack(Of LocalReport)
         Private ReadOnly _back As New Button With {.Text = "< Back", .AutoSize = True, .Visible = False}
         Private ReadOnly _title As New Label With {.AutoSize = True, .Padding = New Padding(4, 6, 4, 4)}
@@ -47,7 +46,6 @@ Namespace Microsoft.Reporting.WinForms
         End Class
 
         Public Sub New()
-            _current = _top
             Dim bar As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
             bar.Controls.AddRange(New Control() {_back, _title})
             Me.Controls.Add(_body)
@@ -55,20 +53,18 @@ Namespace Microsoft.Reporting.WinForms
             AddHandler _back.Click, Sub() GoBack()
         End Sub
 
-        ''' <summary>The top-level report; a drillthrough report is shown in its own LocalReport.</summary>
+        ''' <summary>The report shown: the top-level one, or the drillthrough report opened from it.</summary>
         Public ReadOnly Property LocalReport As LocalReport
             Get
-                Return _top
+                Return _current
             End Get
         End Property
 
         Public Property DocumentMapWidth As Integer
         Public ReadOnly Property DisplayMode As DisplayMode = DisplayMode.Normal
 
-        ''' <summary>Shows the top-level report again with its current data and parameters.</summary>
+        ''' <summary>Shows the report again with its current data and parameters.</summary>
         Public Sub RefreshReport()
-            _history.Clear()
-            _current = _top
             Render()
         End Sub
 

@@ -63,7 +63,6 @@ Public Module Program
         c.CreateFunction("sysdatetimeoffset", Function() ProcCall.ToStorage(DateTimeOffset.Now))
         c.CreateFunction("newid", Function() Guid.NewGuid().ToString("D").ToUpperInvariant())
         c.CreateFunction("suser_sname", Function() login)
-        c.CreateFunction("isnull", Function(a As Object, b As Object) If(a Is Nothing OrElse TypeOf a Is DBNull, b, a))
         c.CreateFunction("len", Function(a As Object) If(a Is Nothing OrElse TypeOf a Is DBNull, Nothing, CObj(CLng(a.ToString().TrimEnd().Length))))
         c.CreateFunction("datediff", Function(u As String, a As Object, b As Object) DateDiff(u, a, b))
         c.CreateFunction("dateadd", Function(u As String, n As Object, d As Object) DateAdd(u, n, d))

@@ -178,7 +178,9 @@ Public Module SqlTranslator
             Dim t = toks(i2)
             Dim nxt = NextTok(toks, i2 + 1)
             Dim isCall = t.Kind = TokKind.Ident AndAlso nxt < toks.Count AndAlso toks(nxt).Text = "("
-            If t.Is_("@@ROWCOUNT") Then
+            If isCall AndAlso t.Is_("ISNULL") Then
+                toks(i2) = New Tok(TokKind.Ident, "ifnull")
+            ElseIf t.Is_("@@ROWCOUNT") Then
                 toks(i2) = New Tok(TokKind.Ident, "changes()")
             ElseIf isCall AndAlso t.Is_("SCOPE_IDENTITY") Then
                 toks(i2) = New Tok(TokKind.Ident, "last_insert_rowid")

@@ -243,12 +243,12 @@ Public Class TdsSession
             Select Case req
                 Case 5 : BeginTx(w)
                 Case 7
-                    r.B() : r.BVarChar()
+                    r.BVarChar()
                     Dim flags = If(r.Remaining > 0, r.B(), 0)
                     EndTx(w, True)
                     If (flags And 1) <> 0 Then BeginTx(w)
                 Case 8
-                    r.B() : r.BVarChar()
+                    r.BVarChar()
                     Dim flags = If(r.Remaining > 0, r.B(), 0)
                     EndTx(w, False)
                     If (flags And 1) <> 0 Then BeginTx(w)
@@ -360,7 +360,7 @@ Public Class TdsSession
         If Regex.IsMatch(words, "^(COMMIT|ROLLBACK)") Then EndTx(w, words.StartsWith("COMMIT")) : w.Done(TdsWriter.DoneMore, 0, doneToken) : Return True
         m = Regex.Match(stmt, "^\s*WAITFOR\s*\(\s*RECEIVE\b.*?\bFROM\s+(\[[^\]]+\]|[^\s\)]+)\s*\)\s*(?:,\s*TIMEOUT\s+(@\w+|\d+))?", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
         If m.Success Then Return Receive(m, params, w, doneToken)
-        If Regex.IsMatch(words, "^(CREATE|DROP|ALTER|END CONVERSATION|BEGIN CONVERSATION|BEGIN DIALOG|RECEIVE|IF|DECLARE|GRANT|EXEC|EXECUTE)\b") AndAlso Not Regex.IsMatch(words, "^(CREATE|DROP|ALTER) (TABLE|INDEX|VIEW)") Then
+        If Regex.IsMatch(words, "^(CREATE|DROP|ALTER|END CONVERSATION|BEGIN CONVERSATION|GRANT)\b") AndAlso Not Regex.IsMatch(words, "^(CREATE|DROP|ALTER) (TABLE|INDEX|VIEW)") Then
             ' Service Broker set-up of SqlDependency and the like: nothing to do here.
             w.Done(TdsWriter.DoneMore, 0, doneToken)
             Return True
@@ -512,7 +512,8 @@ Public Class TdsSession
             End If
             Dim vals = rs.Rows.Select(Function(x) x(k)).Where(Function(v) v IsNot Nothing AndAlso Not TypeOf v Is DBNull).ToList()
             If vals.Count = 0 Then
-                c.Type = GetType(String)
+                Dim guess = GuessType(cmd.CommandText, c.Name)
+                c.Type = If(guess Is Nothing, GetType(String), guess.Type)
             ElseIf vals.All(Function(v) TypeOf v Is Long) Then
                 c.Type = If(vals.All(Function(v) CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue), GetType(Integer), GetType(Long))
             ElseIf vals.All(Function(v) TypeOf v Is Long OrElse TypeOf v Is Double) Then
@@ -528,6 +529,24 @@ Public Class TdsSession
             End If
         Next
         Return rs
+    End Function
+
+    ' The type of an expression column "f(x, ...) AS name" when no row shows it: that of column x for
+    ' ifnull/coalesce/min/max/sum, int for count/datediff/datepart/len.
+    Private Function GuessType(sql As String, name As String) As ColInfo
+        If name = "" Then Return Nothing
+        Dim m = Regex.Match(sql, "\b(\w+)\(\s*([^()]*?)\)\s+AS\s+['""]?" & Regex.Escape(name) & "\b", RegexOptions.IgnoreCase)
+        If Not m.Success Then Return Nothing
+        Dim f = m.Groups(1).Value.ToLowerInvariant()
+        If {"count", "datediff", "datepart", "len"}.Contains(f) Then Return New ColInfo With {.Type = GetType(Integer)}
+        If Not {"ifnull", "coalesce", "min", "max", "sum"}.Contains(f) Then Return Nothing
+        Dim arg = m.Groups(2).Value.Split(","c)(0).Trim().Replace("""", "")
+        arg = arg.Substring(arg.LastIndexOf("."c) + 1)
+        For Each t In TablesNamed(sql)
+            Dim c = TableColumns(t).FirstOrDefault(Function(x) x.BaseColumn.Equals(arg, StringComparison.OrdinalIgnoreCase))
+            If c IsNot Nothing Then Return c
+        Next
+        Return Nothing
     End Function
 
     ' FROM Name(args) of a table-valued function of class Procedures: its rows go into a TEMP table.

@@ -131,6 +131,7 @@ Public Class TdsWriter
     End Sub
 
     Public Sub ReturnValue(ordinal As Integer, name As String, col As ColInfo, v As Object)
+        If TypeOf v Is String AndAlso col.MaxLen > 0 AndAlso CStr(v).Length > col.MaxLen Then col.MaxLen = -1
         B(&HAC) : U16(ordinal) : BVarChar(name) : B(1) : I32(0) : U16(1)
         TypeInfo(col)
         Me.Value(col, v)

@@ -16,7 +16,9 @@ Public Class MainFormTests
     <Fact>
     Public Sub LoggedOnAgentSeesAQueuedCallArriveByItself()
         StandIns.EnsureDatabase()
+            IO.File.AppendAllText("/tmp/mft.log", "step 1 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
         StandIns.EnsureCXServer()
+            IO.File.AppendAllText("/tmp/mft.log", "step 2 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
         Dim connection As New System.Data.SqlClient.SqlConnectionStringBuilder(StandIns.DatabaseConnectionString)
         connection.Password = New Crypto3Des("").EncryptData(connection.Password)
         With TeamQDesktop.My.MySettings.Default
@@ -38,18 +40,25 @@ Public Class MainFormTests
                                       Next
                                   End Sub
         answerer.Start()
+            IO.File.AppendAllText("/tmp/mft.log", "step 3 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
         Dim script As New TeamQScriptClient With {.StatusPollingInterval = 200}
         Using form As New MainForm()
+            IO.File.AppendAllText("/tmp/mft.log", "step 4 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             form.Show()
+            IO.File.AppendAllText("/tmp/mft.log", "step 5 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Application.DoEvents()
             GetType(MainForm).GetMethod("prvAgentLogon", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
+            IO.File.AppendAllText("/tmp/mft.log", "step 6 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Assert.True(form.FileLogoffToolStripMenuItem.Enabled, "the agent is logged on")
 
             script.Startup(StandIns.DatabaseConnectionString)
+            IO.File.AppendAllText("/tmp/mft.log", "step 7 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Dim queued As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550161"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
             queued.Initialize()
+            IO.File.AppendAllText("/tmp/mft.log", "step 8 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Dim inGrid = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CInt(r.Cells("CallID").Value) = queued.CallID)
             Pump(inGrid, 15)
+            IO.File.AppendAllText("/tmp/mft.log", "step 9 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Assert.True(inGrid(), "call " & queued.CallID & " arrived in the calls grid")
 
             queued.Disconnect()

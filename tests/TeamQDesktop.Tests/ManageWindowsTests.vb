@@ -61,31 +61,35 @@ Public Class ManageWindowsTests
         Application.DoEvents()
     End Sub
 
-    ' Adds a row to the table behind the grid, as the grid's new row does (the window's TableNewRow
-    ' and ColumnChanging handlers run), and makes it the grid's current row.
-    Private Shared Function AddRow(grid As DataGridView, ParamArray values As Object()) As DataRow
-        Dim source = DirectCast(grid.DataSource, BindingSource)
-        Dim table = DirectCast(source.List, DataView).Table
-        Dim row = table.NewRow()
+    ' The binding sources behind the window's grids, with the grids taken off them: Mono's DataGridView
+    ' fails on list changes it did not start itself, while the windows' own handlers hang on the sources.
+    Private Shared Function Sources(ParamArray grids As DataGridView()) As BindingSource()
+        Return grids.Select(Function(g)
+                                Dim source = DirectCast(g.DataSource, BindingSource)
+                                g.DataSource = Nothing
+                                Return source
+                            End Function).ToArray()
+    End Function
+
+    ' Adds a row as the grid's new row does: the window's TableNewRow and ColumnChanging handlers run.
+    Private Shared Function AddRow(source As BindingSource, ParamArray values As Object()) As DataRow
+        Dim row = DirectCast(source.AddNew(), DataRowView)
         For i = 0 To values.Length - 1 Step 2
             row(CStr(values(i))) = values(i + 1)
         Next
-        table.Rows.Add(row)
-        source.Position = source.IndexOf(DirectCast(source.List, DataView).Cast(Of DataRowView)().FirstOrDefault(Function(v) v.Row Is row))
-        Return row
+        row.EndEdit()
+        Return row.Row
     End Function
 
     ' Teams: a team is created, renamed and deleted; a duplicate TeamID is marked on its row.
     <Fact>
     Public Sub TeamIsCreatedRenamedAndDeleted()
         Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
-            AddRow(form.DataGridViewTeams, "TeamID", "71", "TeamName", "Test Team")
+            Dim teams = Sources(form.DataGridViewTeams)(0)
+            Dim r0 = AddRow(teams, "TeamID", "71", "TeamName", "Test Team")
             Click(form.ButtonAccept)
             Assert.Equal("Test Team", Scalar("SELECT TeamName FROM Teams WHERE TeamID = '71'"))
-            Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
-            Dim duplicate = AddRow(form.DataGridViewTeams, "TeamID", "71")
-            Assert.Equal("TeamID 71 already exists", duplicate.RowError)
-            teams.Position = 0
+            Assert.Equal("TeamID 71 already exists", AddRow(teams, "TeamID", "71").RowError)
             Click(form.ButtonReject)
             DirectCast(teams(teams.Find("TeamID", "71")), DataRowView)("TeamName") = "Renamed Team"
             teams.EndEdit()
@@ -101,8 +105,9 @@ Public Class ManageWindowsTests
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
         Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
-            AddRow(form.DataGridViewAgents, "AgentID", "4711", "AgentName", "Test Agent")
-            AddRow(form.DataGridViewMemberships, "TeamID", "10")
+            Dim s = Sources(form.DataGridViewAgents, form.DataGridViewMemberships)
+            AddRow(s(0), "AgentID", "4711", "AgentName", "Test Agent")
+            AddRow(s(1), "TeamID", "10")
             Click(form.ButtonAccept)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Memberships INNER JOIN Agents ON Agents.GUID = Memberships.AgentGUID " &
                                         "INNER JOIN Teams ON Teams.GUID = Memberships.TeamGUID WHERE AgentID = '4711' AND TeamID = '10'")))
@@ -113,10 +118,9 @@ Public Class ManageWindowsTests
     <Fact>
     Public Sub BusyCodeIsCreatedAndAssigned()
         Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
-            AddRow(form.DataGridViewBusyCodes, "Code", 77, "Description", "Training")
-            Click(form.ButtonAccept)
-            DirectCast(form.DataGridViewBusyCodes.DataSource, BindingSource).Position = DirectCast(form.DataGridViewBusyCodes.DataSource, BindingSource).Find("Code", 77)
-            AddRow(form.DataGridViewAssignments, "TeamID", "10")
+            Dim s = Sources(form.DataGridViewBusyCodes, form.DataGridViewAssignments)
+            AddRow(s(0), "Code", 77, "Description", "Training")
+            AddRow(s(1), "TeamID", "10")
             Click(form.ButtonAccept)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes INNER JOIN BusyCodes ON BusyCodes.GUID = TeamBusyCodes.BusyCodeGUID WHERE Code = 77")))
         End Using

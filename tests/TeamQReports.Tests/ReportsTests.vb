@@ -84,7 +84,7 @@ Public Class ReportsTests
     <Fact>
     Public Sub Logon_RefusesAWrongCodeAndReadsTheRoleOfTheSeededUser()
         Using cx As New CXWebServices.CCXAPI("127.0.0.1")
-            Assert.Throws(Of Web.Services.Protocols.SoapException)(Function() cx.LogonMaibox("1001", "9999", ""))
+            Assert.Equal("SoapException", Assert.ThrowsAny(Of Exception)(Function() cx.LogonMaibox("1001", "9999", "")).GetType().Name)
         End Using
         Using cx As New CXWebServices.CCXAPI("127.0.0.1")
             Assert.True(cx.LogonMaibox("1001", "1234", ""))
