@@ -127,6 +127,8 @@ Public Class ProcCall
         For i = 0 To r.FieldCount - 1
             Dim decl As String = Nothing
             Try : decl = r.GetDataTypeName(i) : Catch : End Try
+            ' SQLite's own names (a computed column) say nothing: its values give the type.
+            If {"BLOB", "INTEGER", "REAL", "TEXT"}.Contains(If(decl, "").ToUpperInvariant()) Then decl = Nothing
             Dim t = TypeOfDeclared(decl)
             If t Is Nothing Then
                 For Each row In rows

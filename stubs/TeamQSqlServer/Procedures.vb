@@ -269,4 +269,26 @@ Partial Public Class Procedures
         Dim o = c.Scalar("SELECT UserType FROM Logins WHERE LoginName = ?1", login)
         Return If(o Is Nothing, -1, CInt(o))
     End Function
+
+    ' -- sys.sp_procedure_params_100_managed, which SqlCommandBuilder.DeriveParameters calls: the parameters
+    ' of the procedures whose callers derive them, as those callers send them --
+    Private Shared ReadOnly DerivedParameters As New Dictionary(Of String, (Name As String, Type As SqlDbType)())(StringComparer.OrdinalIgnoreCase) From {
+        {"GetCallLogRecords", {("@FromDateTime", SqlDbType.DateTime), ("@ToDateTime", SqlDbType.DateTime), ("@SupervisorGuid", SqlDbType.UniqueIdentifier)}}}
+
+    Public Shared Function sp_procedure_params_100_managed(c As ProcCall) As Integer
+        Dim t As New DataTable()
+        t.Columns.Add("PARAMETER_NAME", GetType(String))
+        t.Columns.Add("PARAMETER_TYPE", GetType(Short))       ' 1 input, 4 return value
+        t.Columns.Add("MANAGED_DATA_TYPE", GetType(Short))    ' SqlDbType
+        t.Columns.Add("CHARACTER_MAXIMUM_LENGTH", GetType(Integer))
+        Dim ps As (Name As String, Type As SqlDbType)() = Nothing
+        If DerivedParameters.TryGetValue(If(Str(c, "@procedure_name"), ""), ps) Then
+            t.Rows.Add("@RETURN_VALUE", 4S, CShort(SqlDbType.Int), DBNull.Value)
+            For Each p In ps
+                t.Rows.Add(p.Name, 1S, CShort(p.Type), DBNull.Value)
+            Next
+        End If
+        c.Results.Add(t)
+        Return 0
+    End Function
 End Class

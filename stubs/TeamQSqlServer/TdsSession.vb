@@ -592,7 +592,7 @@ Public Class TdsSession
         Dim t = GetType(TdsSession).Assembly.GetType("TeamQSqlServer.Procedures")
         If t Is Nothing Then Return Nothing
         name = name.Replace("[", "").Replace("]", "")
-        If name.StartsWith("dbo.", StringComparison.OrdinalIgnoreCase) Then name = name.Substring(4)
+        name = name.Substring(name.LastIndexOf("."c) + 1)   ' [db].[dbo]. or [db].[sys]. before the name
         Return t.GetMethods(BindingFlags.Public Or BindingFlags.Static).FirstOrDefault(
             Function(x) x.Name.Equals(name, StringComparison.OrdinalIgnoreCase) AndAlso x.GetParameters().Length = 1 AndAlso x.GetParameters()(0).ParameterType Is GetType(ProcCall))
     End Function

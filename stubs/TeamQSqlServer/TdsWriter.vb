@@ -53,7 +53,10 @@ Public Class ResultSet
                 Dim v = dt.Rows.Cast(Of DataRow)().Select(Function(r) r(c)).FirstOrDefault(Function(x) x IsNot Nothing AndAlso Not TypeOf x Is DBNull)
                 t = If(v Is Nothing, GetType(String), v.GetType())
             End If
-            rs.Columns.Add(New ColInfo With {.Name = If(String.IsNullOrEmpty(c.Caption), c.ColumnName, c.Caption), .Type = t,
+            ' A column of XElement values goes out as XML.
+            Dim isXml = t Is GetType(Xml.Linq.XElement)
+            If isXml Then t = GetType(String)
+            rs.Columns.Add(New ColInfo With {.Name = If(String.IsNullOrEmpty(c.Caption), c.ColumnName, c.Caption), .Type = t, .IsXml = isXml,
                                             .MaxLen = If(t Is GetType(String) OrElse t Is GetType(Byte()), -1, 0)})
         Next
         For Each r As DataRow In dt.Rows
