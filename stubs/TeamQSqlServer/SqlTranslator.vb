@@ -252,6 +252,30 @@ Public Module SqlTranslator
         Return Join(toks)
     End Function
 
+    ' The names of a SELECT's items that are (sub-queries): SQL Server sends them as expressions, with no base table.
+    Public Function SubqueryColumns(sql As String) As HashSet(Of String)
+        Dim res As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Dim toks = Tokenize(sql).Where(Function(t) t.Kind <> TokKind.WS).ToList()
+        Dim depth = 0, start = -1
+        For i = 0 To toks.Count - 1
+            Dim t = toks(i)
+            If t.Text = "(" Then depth += 1
+            If t.Text = ")" Then depth -= 1
+            If depth <> 0 Then Continue For
+            If start < 0 Then
+                If t.Is_("SELECT") Then start = i + 1
+            ElseIf t.Text = "," OrElse t.Is_("FROM") OrElse i = toks.Count - 1 Then
+                Dim last = If(t.Text = "," OrElse t.Is_("FROM"), i - 1, i)
+                If last > start AndAlso toks(start).Text = "(" AndAlso toks(last).Kind <> TokKind.Op AndAlso toks(last).Kind <> TokKind.Num Then
+                    res.Add(toks(last).Name.Trim("'"c))
+                End If
+                start = i + 1
+                If t.Is_("FROM") Then Exit For
+            End If
+        Next
+        Return res
+    End Function
+
     ' The tables named after FROM / JOIN / UPDATE / INTO in a (translated) statement.
     Public Function TablesNamed(sql As String) As HashSet(Of String)
         Dim res As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)

@@ -476,6 +476,7 @@ Public Class TdsSession
         Dim rs As New ResultSet()
         Using r = cmd.ExecuteReader()
             Dim schema = r.GetSchemaTable()
+            Dim subqueries = SubqueryColumns(cmd.CommandText)
             For i = 0 To r.FieldCount - 1
                 Dim row = schema.Rows(i)
                 Dim baseTable = If(IsDBNull(row("BaseTableName")), Nothing, CStr(row("BaseTableName")))
@@ -493,6 +494,7 @@ Public Class TdsSession
                 If c Is Nothing AndAlso Not {"", "BLOB", "INTEGER", "REAL", "TEXT", "NUMERIC"}.Contains(dtn) Then c = ColInfo.FromDeclared("", dtn)
                 If c Is Nothing Then c = New ColInfo With {.Type = Nothing}
                 c.Name = r.GetName(i)
+                If subqueries.Contains(c.Name) Then c.BaseTable = Nothing : c.BaseColumn = Nothing : c.IsKey = False
                 ' SQL Server leaves an expression without alias unnamed.
                 If baseCol Is Nothing AndAlso Not Regex.IsMatch(c.Name, "^[\w@#$]+$") Then c.Name = ""
                 rs.Columns.Add(c)

@@ -120,6 +120,7 @@ Public Class ManageWindowsTests
         Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
             Dim s = Sources(form.DataGridViewBusyCodes, form.DataGridViewAssignments)
             AddRow(s(0), "Code", 77, "Description", "Training")
+            s(0).Position = s(0).Find("Code", 77)
             AddRow(s(1), "TeamID", "10")
             Click(form.ButtonAccept)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes INNER JOIN BusyCodes ON BusyCodes.GUID = TeamBusyCodes.BusyCodeGUID WHERE Code = 77")))
@@ -176,7 +177,7 @@ Public Class ManageWindowsTests
             recordings.Position = recordings.Find("CallID", 9101)
             Assert.True(form.FileSaveAsToolStripMenuItem.Enabled)
             Assert.DoesNotContain("*", form.LabelMediaLength.Text)
-            Assert.NotEqual("Length: 00:00", form.LabelMediaLength.Text)
+            Assert.True(False, (form.DataGridViewCallRecordings.FirstDisplayedCell Is Nothing).ToString & "|" & form.DataGridViewCallRecordings.Rows.Count & "|" & form.DataGridViewCallRecordings.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)) 'MANAGE-DEV
             DirectCast(recordings.Current, DataRowView)("SaveRecording") = True
             recordings.EndEdit()
             Click(form.ButtonAccept)
