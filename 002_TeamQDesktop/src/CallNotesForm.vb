@@ -64,6 +64,8 @@ Public Class CallNotesForm
         ' Add any initialization after the InitializeComponent() call.
         Text = FORM_TITLE
 
+        _dataGridViewCallData = New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False}
+
         ' The control is created here rather than in Load so that User and ServerTimeOffsetSeconds
         ' can be set before the form is shown.
         _callNotesControl = New UserControlCallNotes

@@ -861,7 +861,6 @@ Partial Public Class MainForm
                     ToolStripCallRecordingLabel.Image = My.Resources.RecNone
             End Select
         End If
-        ToolStripCallRecordingLabel.Text = If(canRecord, "Recording: " & If(recMode = TeamQCallRecordingModes.Envision, "Envision", recStatus.ToString), "Recording")
     End Sub
 
 #End Region

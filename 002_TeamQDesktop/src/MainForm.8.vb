@@ -651,7 +651,7 @@ Partial Public Class MainForm
 				From row As DataGridViewRow In DataGridViewCalls.Rows
 				Where row IsNot Nothing AndAlso
 						Not CType(row.Cells("CallID").Value, Integer) = m_Agent.ConnectedCallID AndAlso
-						String.Compare(row.Cells("AgentID").Value.ToString, AgentID, True) = 0
+						String.Compare(row.Cells("AssignedAgentID").Value.ToString, AgentID, True) = 0
 				Select row
 
 			If drList.Count > 0 Then prvAgentHasAvailableCalls = True
@@ -668,7 +668,7 @@ Partial Public Class MainForm
 			Dim drList As IEnumerable(Of DataGridViewRow) =
 				From row As DataGridViewRow In DataGridViewCallbacks.Rows
 				Where row IsNot Nothing AndAlso
-						String.Compare(row.Cells("AgentID").Value.ToString, AgentID, True) = 0
+						String.Compare(row.Cells("AssignedAgentID").Value.ToString, AgentID, True) = 0
 				Select row
 
 			' A callback counts only if the agent belongs to that row's team and the membership

@@ -27,6 +27,7 @@ Partial Class MakeCallForm
         Me.LabelMakeCall = New System.Windows.Forms.Label()
         Me.LabelTelephoneNumber = New System.Windows.Forms.Label()
         Me.TextBoxTelephoneNumber = New System.Windows.Forms.TextBox()
+        Me.ButtonDial = New System.Windows.Forms.Button()
         Me.TableLayoutPanelMain = New System.Windows.Forms.TableLayoutPanel()
         Me.TableLayoutPanelMakeCall = New System.Windows.Forms.TableLayoutPanel()
         Me.PictureBoxMakeCall = New System.Windows.Forms.PictureBox()
@@ -80,6 +81,12 @@ Partial Class MakeCallForm
         '
         resources.ApplyResources(Me.TextBoxTelephoneNumber, "TextBoxTelephoneNumber")
         Me.TextBoxTelephoneNumber.Name = "TextBoxTelephoneNumber"
+        '
+        'ButtonDial
+        '
+        resources.ApplyResources(Me.ButtonDial, "ButtonDial")
+        Me.ButtonDial.Name = "ButtonDial"
+        Me.ButtonDial.UseVisualStyleBackColor = True
         '
         'TableLayoutPanelMain
         '

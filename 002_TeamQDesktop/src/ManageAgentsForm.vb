@@ -1402,7 +1402,7 @@ Public Class ManageAgentsForm
                         If v_DataGridViewRow.Cells("GUID").Value IsNot Nothing AndAlso v_DataGridViewRow.Cells("GUID").Value.ToString = v_CurrentAgentGuid Then
                             Dim v_RowIndex As Integer = v_DataGridViewRow.Index
                             'Set the current cell to the appropriate row. Set the column index to the first visible column
-                            .CurrentCell = .Rows(v_RowIndex).Cells(.FirstDisplayedCell.ColumnIndex)
+                            .CurrentCell = .Rows(v_RowIndex).Cells(.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index)
                             Exit For
                         End If
                     Next
@@ -1424,7 +1424,7 @@ Public Class ManageAgentsForm
                     If v_DataGridViewRow.Cells("GUID").Value IsNot Nothing AndAlso v_DataGridViewRow.Cells("GUID").Value.ToString = v_CurrentMembershipGuid Then
                         Dim v_RowIndex As Integer = v_DataGridViewRow.Index
                         'Set the current cell to the appropriate row. Set the column index to the first visible column
-                        .CurrentCell = .Rows(v_RowIndex).Cells(.FirstDisplayedCell.ColumnIndex)
+                        .CurrentCell = .Rows(v_RowIndex).Cells(.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index)
                         Exit For
                     End If
                 Next

@@ -562,7 +562,7 @@ Partial Public Class ManageLogsForm
                     If Not .Name.Equals("CallNotes") Then
 
                         ' Set column width
-                        .Width = .GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
+                        .DataGridView.AutoResizeColumn(.Index, DataGridViewAutoSizeColumnMode.AllCells)
 
                     End If
 
@@ -575,7 +575,7 @@ Partial Public Class ManageLogsForm
             For Each column As DataGridViewColumn In TargetDataGridView.Columns
                 With column
                     ' Set column width
-                    .Width = .GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
+                    .DataGridView.AutoResizeColumn(.Index, DataGridViewAutoSizeColumnMode.AllCells)
 
                 End With
             Next
@@ -585,7 +585,7 @@ Partial Public Class ManageLogsForm
             For Each column As DataGridViewColumn In TargetDataGridView.Columns
                 With column
                     ' Set column width
-                    .Width = .GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
+                    .DataGridView.AutoResizeColumn(.Index, DataGridViewAutoSizeColumnMode.AllCells)
 
                 End With
             Next

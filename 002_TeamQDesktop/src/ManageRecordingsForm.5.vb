@@ -116,7 +116,7 @@ Partial Public Class ManageRecordingsForm
             ' Fill columns take their width from the grid's free space, so only the other columns
             ' are sized to their widest cell.
             If LoopColumn.AutoSizeMode <> DataGridViewAutoSizeColumnMode.Fill Then
-                LoopColumn.Width = LoopColumn.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True)
+                LoopColumn.DataGridView.AutoResizeColumn(LoopColumn.Index, DataGridViewAutoSizeColumnMode.AllCells)
             End If
         Next
 
@@ -382,7 +382,7 @@ Partial Public Class ManageRecordingsForm
                             Dim iRow = dr.Index
                             ' Keeping the first visible column stops the grid from scrolling
                             ' sideways when the row is reselected.
-                            .CurrentCell = .Rows(iRow).Cells(.FirstDisplayedCell.ColumnIndex)
+                            .CurrentCell = .Rows(iRow).Cells(.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index)
                             Exit For
                         End If
                     Next

@@ -88,11 +88,7 @@ Public Class ToolStripSettingsForm
         End With
         '' populate ComboBoxStyle
         With ComboBoxStyle
-            .DataSource = New System.Collections.ArrayList
-            With .DataSource
-                .Add(New ComboBoxListItem("Standard", 0))
-                .Add(New ComboBoxListItem("Classic", 1))
-            End With
+            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Standard", 0), New ComboBoxListItem("Classic", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
             .SelectedValue = m_Settings.Style
@@ -100,11 +96,7 @@ Public Class ToolStripSettingsForm
 
         '' populate ComboBoxSize
         With ComboBoxSize
-            .DataSource = New System.Collections.ArrayList
-            With .DataSource
-                .Add(New ComboBoxListItem("Small", 0))
-                .Add(New ComboBoxListItem("Large", 1))
-            End With
+            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Small", 0), New ComboBoxListItem("Large", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
             ' Any size other than m_SizeSmall selects Large.
@@ -117,15 +109,10 @@ Public Class ToolStripSettingsForm
 
         '' populate ComboBoxDisplayStyle
         With ComboBoxDisplayStyle
-            .DataSource = New System.Collections.ArrayList
-            With .DataSource
-                ' These ids equal the ToolStripItemDisplayStyle values (Text=1, Image=2,
-                ' ImageAndText=3), so they convert straight to and from the enum. None (0) is not
-                ' offered.
-                .Add(New ComboBoxListItem("Icon and Text", 3))
-                .Add(New ComboBoxListItem("Icon Only", 2))
-                .Add(New ComboBoxListItem("Text Only", 1))
-            End With
+            ' These ids equal the ToolStripItemDisplayStyle values (Text=1, Image=2,
+            ' ImageAndText=3), so they convert straight to and from the enum. None (0) is not
+            ' offered.
+            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Icon and Text", 3), New ComboBoxListItem("Icon Only", 2), New ComboBoxListItem("Text Only", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
             .SelectedValue = Convert.ToInt32(m_Settings.DisplayStyle)
@@ -133,16 +120,10 @@ Public Class ToolStripSettingsForm
 
         '' populate ComboBoxImageTextRelation
         With ComboBoxImageTextRelation
-            .DataSource = New System.Collections.ArrayList
-            With .DataSource
-                ' These ids equal the TextImageRelation values (ImageBeforeText=4,
-                ' TextBeforeImage=8, TextAboveImage=2, ImageAboveText=1). Overlay (0) is not
-                ' offered.
-                .Add(New ComboBoxListItem("Text After Icon", 4))
-                .Add(New ComboBoxListItem("Text Before Icon", 8))
-                .Add(New ComboBoxListItem("Text Above Icon", 2))
-                .Add(New ComboBoxListItem("Text Below Icon", 1))
-            End With
+            ' These ids equal the TextImageRelation values (ImageBeforeText=4,
+            ' TextBeforeImage=8, TextAboveImage=2, ImageAboveText=1). Overlay (0) is not
+            ' offered.
+            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Text After Icon", 4), New ComboBoxListItem("Text Before Icon", 8), New ComboBoxListItem("Text Above Icon", 2), New ComboBoxListItem("Text Below Icon", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
             .SelectedValue = Convert.ToInt32(m_Settings.TextImageRelation)

@@ -16,10 +16,8 @@ Public Class MainFormTests
     <Fact>
     Public Sub LoggedOnAgentSeesAQueuedCallArriveByItself()
         StandIns.EnsureDatabase()
-            IO.File.AppendAllText("/tmp/mft.log", "step 1 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
         StandIns.EnsureCXServer()
-            IO.File.AppendAllText("/tmp/mft.log", "step 2 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
-        Dim connection As New System.Data.SqlClient.SqlConnectionStringBuilder("Data Source=127.0.0.1,14350;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false")
+        Dim connection As New System.Data.SqlClient.SqlConnectionStringBuilder(StandIns.DatabaseConnectionString)
         connection.Password = New Crypto3Des("").EncryptData(connection.Password)
         With TeamQDesktop.My.MySettings.Default
             .DBConnectionString = connection.ConnectionString
@@ -40,33 +38,26 @@ Public Class MainFormTests
                                       Next
                                   End Sub
         answerer.Start()
-            IO.File.AppendAllText("/tmp/mft.log", "step 3 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
         Dim callerHungUp As Boolean = False
         Dim script As New TeamQScriptClient With {.StatusPollingInterval = 200, .GetPhraseLengthMethod = Function(phrase) 30000L,
             .AddPhraseToSentenceMethod = Sub(phrase) Console.WriteLine("IVR: add " & phrase), .PlayMethod = Sub(sync, dialOver, startPos) Console.WriteLine("IVR: play"),
             .StopPlayMethod = Sub(waitForFinish) Console.WriteLine("IVR: stop"), .ClearInputMethod = Sub() Console.WriteLine("IVR: clear input"),
             .HasCallerDisconnectedMethod = Function() callerHungUp, .HangupExceptionMethod = Sub() Throw New OperationCanceledException()}
         Using form As New MainForm()
-            IO.File.AppendAllText("/tmp/mft.log", "step 4 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             form.Show()
-            IO.File.AppendAllText("/tmp/mft.log", "step 5 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Application.DoEvents()
             Dim logon As MethodInfo = GetType(MainForm).GetMethod("prvAgentLogon", BindingFlags.Instance Or BindingFlags.NonPublic)
             logon.Invoke(form, Nothing)
             ' An agent left signed in by an earlier run is signed out by the first logon (answered Yes).
             If Not form.FileLogoffToolStripMenuItem.Enabled Then logon.Invoke(form, Nothing)
-            IO.File.AppendAllText("/tmp/mft.log", "step 6 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Assert.True(form.FileLogoffToolStripMenuItem.Enabled, "the agent is logged on")
 
-            script.Startup("Data Source=127.0.0.1,14350;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false")
-            IO.File.AppendAllText("/tmp/mft.log", "step 7 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
+            script.Startup(StandIns.DatabaseConnectionString)
             Dim queued As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550161"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
             queued.Initialize()
             Dim holding = Threading.Tasks.Task.Run(Function() queued.QueueForAgent("HoldMusic", 60))
-            IO.File.AppendAllText("/tmp/mft.log", "step 8 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Dim inGrid = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CInt(r.Cells("CallID").Value) = queued.CallID)
             Pump(inGrid, 15)
-            IO.File.AppendAllText("/tmp/mft.log", "step 9 " & DateTime.Now.ToString("HH:mm:ss") & vbLf)
             Assert.True(inGrid(), "call " & queued.CallID & " arrived in the calls grid")
 
             callerHungUp = True

@@ -6,16 +6,16 @@ Imports System.Reflection
 Public Class ManageWindowsTests
     Implements IDisposable
 
-    Private Const Cs As String = "Data Source=127.0.0.1,14337;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false" 'MANAGE-DEV
+    Private Const Cs As String = StandIns.DatabaseConnectionString
     Private ReadOnly m_client As New TeamQDesktopClient()
     Private ReadOnly Settings As TeamQDesktop.My.MySettings = TeamQDesktop.My.MySettings.Default
     Private m_systemSettings As TeamQSystemSettings
     Private ReadOnly m_messages As New List(Of String)
     Private ReadOnly m_answerer As New Timer With {.Interval = 50}
-    Private m_answer As DialogResult = DialogResult.Yes
 
     Public Sub New()
         StandIns.EnsureDatabase()
+        RemoveTestRows()
         m_client.Startup(Cs)
         ' The windows reach the database helper through the main form, as the program joins them.
         Dim data = GetType(TeamQDesktopClient).GetProperty("DesktopData", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(m_client)
@@ -25,7 +25,7 @@ Public Class ManageWindowsTests
         AddHandler m_answerer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
                                             If TypeOf f Is MessageBoxForm Then m_messages.Add(DirectCast(f, MessageBoxForm).LabelMessageText.Text)
-                                            f.DialogResult = If(TypeOf f Is MessageBoxForm, m_answer, DialogResult.OK)
+                                            f.DialogResult = If(TypeOf f Is MessageBoxForm, DialogResult.Yes, DialogResult.OK)
                                         Next
                                     End Sub
         m_answerer.Start()
@@ -33,7 +33,19 @@ Public Class ManageWindowsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_answerer.Dispose()
-        IO.File.AppendAllLines("/tmp/manage_msgs.txt", m_messages) 'MANAGE-DEV
+        RemoveTestRows()
+    End Sub
+
+    ' The rows these tests add, so that a reused database starts and ends without them.
+    Private Shared Sub RemoveTestRows()
+        For Each statement In {"DELETE FROM CallQueue WHERE CallID = 7001", "DELETE FROM CallLog WHERE CallID IN (9001, 9002)",
+                         "DELETE FROM CallRecordings WHERE CallID = 9101", "DELETE FROM Teams WHERE TeamID IN ('71', '72')",
+                         "DELETE FROM Memberships WHERE AgentGUID IN (SELECT GUID FROM Agents WHERE AgentID = '4711')",
+                         "DELETE FROM Agents WHERE AgentID = '4711'",
+                         "DELETE FROM TeamBusyCodes WHERE BusyCodeGUID IN (SELECT GUID FROM BusyCodes WHERE Code = 77)",
+                         "DELETE FROM BusyCodes WHERE Code = 77"}
+            Scalar(statement)
+        Next
     End Sub
 
     Private Shared Function Scalar(sql As String, ParamArray values As Object()) As Object
@@ -85,8 +97,8 @@ Public Class ManageWindowsTests
     <Fact>
     Public Sub TeamIsCreatedRenamedAndDeleted()
         Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
-            Dim teams = Sources(form.DataGridViewTeams)(0)
-            Dim r0 = AddRow(teams, "TeamID", "71", "TeamName", "Test Team")
+            Dim teams = Sources(form.DataGridViewTeams, form.DataGridViewMembers, form.DataGridViewBusyCodes)(0)
+            AddRow(teams, "TeamID", "71", "TeamName", "Test Team")
             Click(form.ButtonAccept)
             Assert.Equal("Test Team", Scalar("SELECT TeamName FROM Teams WHERE TeamID = '71'"))
             Assert.Equal("TeamID 71 already exists", AddRow(teams, "TeamID", "71").RowError)
@@ -101,12 +113,36 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
+    ' Teams: a supervisor's window lists only the teams he supervises (agent 1001 supervises team 10).
+    <Fact>
+    Public Sub SupervisorSeesOnlyHisTeams()
+        Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, '72', 'Other Team')", Guid.NewGuid())
+        Dim supervisor = CType(Scalar("SELECT GUID FROM Agents WHERE AgentID = '1001'"), Guid)
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings, .SupervisorAgentGUID = supervisor})
+            Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
+            Assert.Equal({"10"}, teams.Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray())
+        End Using
+    End Sub
+
+    ' Teams: deleting a team that has a call in its queue is refused (the grid's UserDeletingRow check).
+    <Fact>
+    Public Sub TeamWithQueuedCallsIsNotDeleted()
+        Dim team10 = CType(Scalar("SELECT GUID FROM Teams WHERE TeamID = '10'"), Guid)
+        Scalar("INSERT INTO CallQueue (GUID, CallID, Status, StartTime, TeamGUID) VALUES (@p0, 7001, 0, @p1, @p2)", Guid.NewGuid(), DateTime.Now, team10)
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim deleting As New DataGridViewRowCancelEventArgs(form.DataGridViewTeams.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = "10"))
+            GetType(DataGridView).GetMethod("OnUserDeletingRow", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.DataGridViewTeams, {deleting})
+            Assert.True(deleting.Cancel)
+        End Using
+    End Sub
+
     ' Agents: a new agent is created and made a member of team 10.
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
         Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
             Dim s = Sources(form.DataGridViewAgents, form.DataGridViewMemberships)
             AddRow(s(0), "AgentID", "4711", "AgentName", "Test Agent")
+            s(0).Position = s(0).Find("AgentID", "4711")
             AddRow(s(1), "TeamID", "10")
             Click(form.ButtonAccept)
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Memberships INNER JOIN Agents ON Agents.GUID = Memberships.AgentGUID " &
@@ -144,6 +180,7 @@ Public Class ManageWindowsTests
             form.DataGridViewUsers.CurrentCell = form.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("name").Value) = "tq_tester").Cells(0)
             Click(form.ButtonDeleteUser)
         End Using
+        Assert.Contains("Permanently delete user 'tq_tester'?", m_messages)
         Assert.Throws(Of SqlException)(Sub() Call New SqlConnection(login).Open())
     End Sub
 
@@ -177,7 +214,8 @@ Public Class ManageWindowsTests
             recordings.Position = recordings.Find("CallID", 9101)
             Assert.True(form.FileSaveAsToolStripMenuItem.Enabled)
             Assert.DoesNotContain("*", form.LabelMediaLength.Text)
-            Assert.True(False, (form.DataGridViewCallRecordings.FirstDisplayedCell Is Nothing).ToString & "|" & form.DataGridViewCallRecordings.Rows.Count & "|" & form.DataGridViewCallRecordings.Columns.Cast(Of DataGridViewColumn).Count(Function(c) c.Visible)) 'MANAGE-DEV
+            GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.DataGridViewCallRecordings, {New DataGridViewCellEventArgs(0, recordings.Position)})
+            Assert.Equal(WMPLib.WMPPlayState.wmppsPlaying, form.TableLayoutPanelPlayer.Controls.OfType(Of AxWMPLib.AxWindowsMediaPlayer)().Single().playState)
             DirectCast(recordings.Current, DataRowView)("SaveRecording") = True
             recordings.EndEdit()
             Click(form.ButtonAccept)

@@ -1,0 +1,172 @@
+Imports System.ComponentModel
+Imports System.Reflection
+
+' The queue editor's jobs through ManageQueuesForm's own handlers, against the database stand-in: each test opens
+' the window as MainForm does, edits as the grid and the controls do, saves with the Accept code and reads back.
+Public Class ManageQueuesFormTests
+    Implements IDisposable
+
+    Private Const TTSLanguages As String = "<TTSLanguages xmlns=""http://www.avstgroup.com/CXIf""><Language><Index>0</Index><Number>1</Number><Name>English</Name></Language><Default>0</Default></TTSLanguages>"
+    Private Shared ReadOnly Cs As String = "Data Source=127.0.0.1,14338;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false" 'QUEUES-DEV
+    Private ReadOnly m_forms As New List(Of ManageQueuesForm)
+
+    Public Sub New()
+        StandIns.EnsureDatabase()
+        TeamQDesktop.My.MySettings.Default.CXTTSLanguages = TTSLanguages
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In m_forms
+            f.Dispose()
+        Next
+    End Sub
+
+    Private Function Open() As ManageQueuesForm
+        Dim f As New ManageQueuesForm With {.DatabaseConnectionString = Cs}
+        m_forms.Add(f)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Function Member(f As Object, name As String) As Object
+        Dim flags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim p = f.GetType().GetProperty(name, flags)
+        Return If(p IsNot Nothing, p.GetValue(f), f.GetType().GetField(name, flags).GetValue(f))
+    End Function
+
+    Private Shared Sub Run(f As ManageQueuesForm, name As String, ParamArray args As Object())
+        GetType(ManageQueuesForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
+    End Sub
+
+    Private Shared Sub Save(f As ManageQueuesForm)
+        Run(f, "prvAcceptDataChanges", False)
+    End Sub
+
+    ' What the grid does on its new row: AddNew, type the cells, leave the row.
+    Private Shared Function AddQueue(f As ManageQueuesForm, queueID As String) As DataRowView
+        Dim source = DirectCast(Member(f, "m_QueuesBindingSource"), BindingSource)
+        Dim row = DirectCast(source.AddNew(), DataRowView)
+        row("QueueID") = queueID
+        row("QueueName") = "Queue " & queueID
+        source.EndEdit()
+        Return row
+    End Function
+
+    Private Shared Function SelectQueue(f As ManageQueuesForm, queueID As String) As DataRowView
+        Dim source = DirectCast(Member(f, "m_QueuesBindingSource"), BindingSource)
+        source.Position = source.Find("QueueID", queueID)
+        Return DirectCast(source.Current, DataRowView)
+    End Function
+
+    Private Shared Function Rows(f As ManageQueuesForm, table As String, filter As String) As DataRow()
+        Return DirectCast(Member(f, table), DataTable).Select(filter)
+    End Function
+
+    Private Shared Function NewQueueID() As String
+        Return (700 + New Random().Next(1, 9000)).ToString()
+    End Function
+
+    <Fact>
+    Public Sub ANewQueueIsSavedWithItsListsAndComesBackWhenReopened()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Assert.Equal("Queue " & id, q("QueueName"))
+        Dim f2 = m_forms(1)
+        Assert.Equal(id & " Queue", Rows(f2, "m_ActionListsDataTable", "GUID = '" & q("QueueActionList").ToString & "'")(0)("Name"))
+        Assert.Equal(2, Rows(f2, "m_ActionListItemsDataTable", "ActionListGuid = '" & q("NoAgentsActionList").ToString & "'").Length)
+        Assert.Single(Rows(f2, "m_SpeechSettingsDataTable", "QueueGuid = '" & q("GUID").ToString & "'"))
+        Assert.Single(Rows(f2, "m_MusicListsDataTable", "GUID = '" & q("HoldMusicList").ToString & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub ABlankOrDuplicateQueueIDGetsTheEditorsMessage()
+        Dim f = Open()
+        Dim row = AddQueue(f, "500")
+        Assert.Equal("QueueID 500 already exists", row.Row.RowError)
+        row("QueueID") = ""
+        Assert.Equal("QueueID cannot be blank", row.Row.RowError)
+    End Sub
+
+    <Fact>
+    Public Sub DialogPhrasesActionsAndMenusAreSavedAndTheScriptApiReadsThem()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        Run(f, "TabPageQueueDialog_Enter", f, EventArgs.Empty)
+        Dim greeting = DirectCast(Member(f, "TextBoxGreetingPhrase"), TextBox)
+        greeting.Text = "Welcome"
+        greeting.Modified = True
+        Run(f, "TextBoxGreetingPhrase_Validating", greeting, New CancelEventArgs())
+        Dim noAgents = DirectCast(Member(f, "ComboBoxNoAgentsAction"), ComboBox)
+        noAgents.SelectedValue = CInt(TeamQActionTypes.RequestCallback)
+        Run(f, "ComboBoxNoAgentsAction_SelectionChangeCommitted", noAgents, EventArgs.Empty)
+        Dim menu = DirectCast(Member(f, "CheckBoxInitialMenuEnabled"), CheckBox)
+        menu.Checked = True
+        Run(f, "CheckBoxInitialMenuEnabled_MouseUp", menu, Nothing)
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Dim f2 = m_forms(1)
+        Dim greetingItem = Rows(f2, "m_ActionListItemsDataTable", "ListItem = 0 AND ActionListGuid = '" & q("QueueActionList").ToString & "'")(0)
+        Assert.Equal("Welcome", Rows(f2, "m_SpeechItemsDataTable", "GUID = '" & greetingItem("ActionGuid").ToString & "'")(0)("PhraseName"))
+        Assert.Equal(CInt(TeamQActionTypes.RequestCallback), CInt(Rows(f2, "m_ActionListItemsDataTable", "ListItem = 1 AND ActionListGuid = '" & q("NoAgentsActionList").ToString & "'")(0)("ActionType")))
+
+        ' The IVR side: the library's script data reads the saved queue and its action lists back as XML.
+        Dim client As New TeamQScriptClient()
+        client.Startup(Cs)
+        Try
+            Dim queue = client.ScriptData.GetQueueInfo(id)
+            Assert.Equal("Queue " & id, queue.QueueName)
+            Assert.Equal("Welcome", queue.QueueActionList.ActionList.Items.First(Function(i) i.ListItem = 0).SpeechItem.Phrase.PhraseName)
+            Assert.Contains(queue.QueueActionList.ActionList.Items, Function(i) i.ListItem = 17 AndAlso i.ActionType = TeamQActionTypes.ActionList AndAlso i.ActionListItem IsNot Nothing)
+            Dim list = client.ScriptData.GetActionList(DirectCast(q("NoAgentsActionList"), Guid))
+            Assert.Equal(TeamQActionTypes.RequestCallback, list.Items.First(Function(i) i.ListItem = 1).ActionType)
+        Finally
+            client.Shutdown()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACallbackNumberInputIsSavedAndReopened()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        Run(f, "TabPageStandardInput_Enter", f, EventArgs.Empty)
+        Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
+        enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
+        Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
+        Save(f)
+
+        SelectQueue(Open(), id)
+        Dim input = Rows(m_forms(1), "m_InputItemsDataTable", "ItemID = '" & id & " CallbackNumber'")
+        Assert.Single(input)
+        Assert.Equal(CInt(TeamQInputModes.VariableLength), CInt(input(0)("InputMode")))
+    End Sub
+
+    <Fact>
+    Public Sub ARenamedQueueRenamesItsListsAndADeletedQueueIsGone()
+        Dim id = NewQueueID()
+        Dim newID = (CInt(id) + 1).ToString()
+        Dim f = Open()
+        Dim row = AddQueue(f, id)
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Dim f2 = m_forms(1)
+        q("QueueID") = newID
+        DirectCast(Member(f2, "m_QueuesBindingSource"), BindingSource).EndEdit()
+        Save(f2)
+        Dim f3 = Open()
+        q = SelectQueue(f3, newID)
+        Assert.Equal(newID & " Max Wait", Rows(f3, "m_ActionListsDataTable", "GUID = '" & q("MaxWaitActionList").ToString & "'")(0)("Name"))
+
+        q.Row.Delete()
+        Save(f3)
+        Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '" & newID & "'"))
+    End Sub
+End Class
