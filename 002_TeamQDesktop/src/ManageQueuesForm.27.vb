@@ -420,8 +420,10 @@ Partial Public Class ManageQueuesForm
                         Dim rowIndex = qRow.Index
                         ' Keeping the first displayed column avoids scrolling sideways. Assigning
                         ' only when the cell differs avoids a needless row change.
-                        If .CurrentCell IsNot .Rows(rowIndex).Cells(.FirstDisplayedCell.ColumnIndex) Then
-                            .CurrentCell = .Rows(rowIndex).Cells(.FirstDisplayedCell.ColumnIndex)
+                        ' Mono's grid leaves FirstDisplayedCell unset; its first column is the frozen QueueID.
+                        Dim firstColumn As Integer = If(.FirstDisplayedCell Is Nothing, 0, .FirstDisplayedCell.ColumnIndex)
+                        If .CurrentCell IsNot .Rows(rowIndex).Cells(firstColumn) Then
+                            .CurrentCell = .Rows(rowIndex).Cells(firstColumn)
                         End If
                         ' In some weird cases with ServerVersion 2012 and later, the current record
                         ' is not updated when the Fill operation is called on the BindingSources,

@@ -150,7 +150,7 @@ Public Class SelectPhraseForm
             With DataGridViewSelectPhrase
                 ' The hidden GUID column cannot hold the current cell, so the first displayed
                 ' column is used instead.
-                .CurrentCell = .Rows(.NewRowIndex).Cells(.FirstDisplayedCell.ColumnIndex)
+                .CurrentCell = .Rows(.NewRowIndex).Cells(If(.FirstDisplayedCell Is Nothing, .Columns("PhraseName").Index, .FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                 .BeginEdit(True)
             End With
             '
@@ -325,7 +325,7 @@ Public Class SelectPhraseForm
             For Each row As DataGridViewRow In DataGridViewSelectPhrase.Rows
                 If Not (row.IsNewRow) Then
                     If (row.Cells("PhraseName").Value.Equals(m_SelectedPhrase.PhraseName)) Then
-                        DataGridViewSelectPhrase.CurrentCell = DataGridViewSelectPhrase.Rows(row.Index).Cells(DataGridViewSelectPhrase.FirstDisplayedCell.ColumnIndex)
+                        DataGridViewSelectPhrase.CurrentCell = row.Cells("PhraseName") ' the first displayed column (Mono leaves FirstDisplayedCell unset)
                         Exit For
                     End If
                 End If

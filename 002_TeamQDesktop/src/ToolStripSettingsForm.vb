@@ -86,12 +86,15 @@ Public Class ToolStripSettingsForm
             .SetHelpKeyword(Me, "1610") ' ToolStrip Settings
             .SetShowHelp(Me, True)
         End With
+        ' Binding a filled list selects its first item, and the selection handlers write that into
+        ' m_Settings, so the combo boxes are preselected from a copy taken before.
+        Dim initialSettings As ToolStripSettings = m_Settings
         '' populate ComboBoxStyle
         With ComboBoxStyle
             .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Standard", 0), New ComboBoxListItem("Classic", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
-            .SelectedValue = m_Settings.Style
+            .SelectedValue = initialSettings.Style
         End With
 
         '' populate ComboBoxSize
@@ -100,7 +103,7 @@ Public Class ToolStripSettingsForm
             .DisplayMember = "Name"
             .ValueMember = "Id"
             ' Any size other than m_SizeSmall selects Large.
-            If m_Settings.ImageSize = m_SizeSmall Then
+            If initialSettings.ImageSize = m_SizeSmall Then
                 .SelectedValue = 0
             Else
                 .SelectedValue = 1
@@ -115,7 +118,7 @@ Public Class ToolStripSettingsForm
             .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Icon and Text", 3), New ComboBoxListItem("Icon Only", 2), New ComboBoxListItem("Text Only", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
-            .SelectedValue = Convert.ToInt32(m_Settings.DisplayStyle)
+            .SelectedValue = Convert.ToInt32(initialSettings.DisplayStyle)
         End With
 
         '' populate ComboBoxImageTextRelation
@@ -126,7 +129,7 @@ Public Class ToolStripSettingsForm
             .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Text After Icon", 4), New ComboBoxListItem("Text Before Icon", 8), New ComboBoxListItem("Text Above Icon", 2), New ComboBoxListItem("Text Below Icon", 1)}
             .DisplayMember = "Name"
             .ValueMember = "Id"
-            .SelectedValue = Convert.ToInt32(m_Settings.TextImageRelation)
+            .SelectedValue = Convert.ToInt32(initialSettings.TextImageRelation)
         End With
     End Sub
 

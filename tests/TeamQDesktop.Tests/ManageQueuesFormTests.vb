@@ -9,13 +9,24 @@ Public Class ManageQueuesFormTests
     Private Const TTSLanguages As String = "<TTSLanguages xmlns=""http://www.avstgroup.com/CXIf""><Language><Index>0</Index><Number>1</Number><Name>English</Name></Language><Default>0</Default></TTSLanguages>"
     Private Shared ReadOnly Cs As String = "Data Source=127.0.0.1,14338;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false" 'QUEUES-DEV
     Private ReadOnly m_forms As New List(Of ManageQueuesForm)
+    Private ReadOnly m_messages As New List(Of String)
+    Private ReadOnly m_answerer As New Timer With {.Interval = 50}
 
     Public Sub New()
         StandIns.EnsureDatabase()
         TeamQDesktop.My.MySettings.Default.CXTTSLanguages = TTSLanguages
+        ' Keeps the text of each message the editor shows and closes it, as a user reading it would.
+        AddHandler m_answerer.Tick, Sub()
+                                        For Each m In Application.OpenForms.OfType(Of MessageBoxForm)().Where(Function(x) x.Modal).ToList()
+                                            m_messages.Add(m.LabelMessageText.Text)
+                                            m.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+        m_answerer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        m_answerer.Dispose()
         For Each f In m_forms
             f.Dispose()
         Next
@@ -25,7 +36,10 @@ Public Class ManageQueuesFormTests
         Dim f As New ManageQueuesForm With {.DatabaseConnectionString = Cs}
         m_forms.Add(f)
         f.Show()
-        Application.DoEvents()
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
         Return f
     End Function
 
@@ -39,19 +53,29 @@ Public Class ManageQueuesFormTests
         GetType(ManageQueuesForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
     End Sub
 
-    Private Shared Sub Save(f As ManageQueuesForm)
+    Private Sub Save(f As ManageQueuesForm)
         Run(f, "prvAcceptDataChanges", False)
+        Assert.Empty(m_messages)
     End Sub
 
-    ' What the grid does on its new row: AddNew, type the cells, leave the row.
-    Private Shared Function AddQueue(f As ManageQueuesForm, queueID As String) As DataRowView
-        Dim source = DirectCast(Member(f, "m_QueuesBindingSource"), BindingSource)
-        Dim row = DirectCast(source.AddNew(), DataRowView)
+    ' What the grid's new row does when it is committed: a new row (TableNewRow gives its defaults), the typed
+    ' cells, then the add (RowChanged builds the queue's lists). Mono's grid cannot take BindingSource.AddNew.
+    Private Shared Function AddQueue(f As ManageQueuesForm, queueID As String) As DataRow
+        Dim table = DirectCast(Member(f, "m_QueuesDataTable"), DataTable)
+        Dim row = table.NewRow()
         row("QueueID") = queueID
         row("QueueName") = "Queue " & queueID
-        source.EndEdit()
+        table.Rows.Add(row)
+        SelectQueue(f, queueID)
         Return row
     End Function
+
+    ' A user's click on a tab: the page shows and its Enter handler builds the page's controls.
+    Private Shared Sub OpenTab(f As ManageQueuesForm, page As String)
+        DirectCast(Member(f, "TabControlQueueSettings"), TabControl).SelectedTab = DirectCast(Member(f, page), TabPage)
+        Run(f, page & "_Enter", f, EventArgs.Empty)
+        Application.DoEvents()
+    End Sub
 
     Private Shared Function SelectQueue(f As ManageQueuesForm, queueID As String) As DataRowView
         Dim source = DirectCast(Member(f, "m_QueuesBindingSource"), BindingSource)
@@ -87,9 +111,9 @@ Public Class ManageQueuesFormTests
     Public Sub ABlankOrDuplicateQueueIDGetsTheEditorsMessage()
         Dim f = Open()
         Dim row = AddQueue(f, "500")
-        Assert.Equal("QueueID 500 already exists", row.Row.RowError)
+        Assert.Equal("QueueID 500 already exists", row.RowError)
         row("QueueID") = ""
-        Assert.Equal("QueueID cannot be blank", row.Row.RowError)
+        Assert.Equal("QueueID cannot be blank", row.RowError)
     End Sub
 
     <Fact>
@@ -97,7 +121,7 @@ Public Class ManageQueuesFormTests
         Dim id = NewQueueID()
         Dim f = Open()
         AddQueue(f, id)
-        Run(f, "TabPageQueueDialog_Enter", f, EventArgs.Empty)
+        OpenTab(f, "TabPageQueueDialog")
         Dim greeting = DirectCast(Member(f, "TextBoxGreetingPhrase"), TextBox)
         greeting.Text = "Welcome"
         greeting.Modified = True
@@ -136,7 +160,7 @@ Public Class ManageQueuesFormTests
         Dim id = NewQueueID()
         Dim f = Open()
         AddQueue(f, id)
-        Run(f, "TabPageStandardInput_Enter", f, EventArgs.Empty)
+        OpenTab(f, "TabPageStandardInput")
         Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
         enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
         Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
