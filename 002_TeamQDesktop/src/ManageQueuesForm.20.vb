@@ -531,10 +531,8 @@ Partial Public Class ManageQueuesForm
             TableLayoutPanelSelectionEnabled.Enabled = False
         Else
             TableLayoutPanelSelectionEnabled.Enabled = True
-            ' Only an Input action counts as enabled. An item created by
-            ' prvCreateSelectionInputActionList has type ActionList, so the options stay disabled
-            ' until that item becomes Input.
-            If _selectionQueueActionItem.ActionType = TeamQActionTypes.Input Then
+            ' Only an ActionList action (1, what enabling the input writes) counts as enabled.
+            If _selectionQueueActionItem.ActionType = TeamQActionTypes.ActionList Then
                 selectionIsEnabled = True
             End If
         End If

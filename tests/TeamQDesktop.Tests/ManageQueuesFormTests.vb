@@ -21,6 +21,12 @@ Public Class ManageQueuesFormTests
                                             m_messages.Add(m.LabelMessageText.Text)
                                             m.DialogResult = DialogResult.OK
                                         Next
+                                        ' The phrase picker: the user clicks the phrase, then OK.
+                                        For Each p In Application.OpenForms.OfType(Of SelectPhraseForm)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                            Dim grid = p.DataGridViewSelectPhrase
+                                            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "PleaseHold".Equals(r.Cells("PhraseName").Value)).Cells("PhraseName")
+                                            p.ButtonOK.PerformClick()
+                                        Next
                                     End Sub
         m_answerer.Start()
     End Sub
@@ -150,6 +156,49 @@ Public Class ManageQueuesFormTests
             Assert.Contains(queue.QueueActionList.ActionList.Items, Function(i) i.ListItem = 17 AndAlso i.ActionType = TeamQActionTypes.ActionList AndAlso i.ActionListItem IsNot Nothing)
             Dim list = client.ScriptData.GetActionList(DirectCast(q("NoAgentsActionList"), Guid))
             Assert.Equal(TeamQActionTypes.RequestCallback, list.Items.First(Function(i) i.ListItem = 1).ActionType)
+        Finally
+            client.Shutdown()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AHoldAudioPhrasePickedFromTheCatalogIsSavedInTheQueuesMusicList()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        Run(f, "ButtonHoldAudioPhraseAdd_Click", f, EventArgs.Empty)
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Dim item = Rows(m_forms(1), "m_MusicListItemsDataTable", "MusicListGuid = '" & q("HoldMusicList").ToString & "'")
+        Assert.Single(item)
+        Assert.Equal("PleaseHold", item(0)("PhraseName"))
+    End Sub
+
+    <Fact>
+    Public Sub ANewCatalogPhraseServesAsTheQueuesNoAgentsDialogPhrase()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        Dim catalog = DirectCast(Member(f, "m_PhraseCatalogDataTable"), DataTable)
+        Dim phrase = catalog.NewRow()
+        phrase("PhraseName") = "Closed" & id
+        phrase("Description") = "We are closed"
+        catalog.Rows.Add(phrase)
+        AddQueue(f, id)
+        OpenTab(f, "TabPageQueuePhrases")
+        Dim box = DirectCast(Member(f, "TextBoxPhraseNoAgents"), TextBox)
+        box.Text = "Closed" & id
+        box.Modified = True
+        Run(f, "TextBoxQueuePhraseName_Validating", box, New CancelEventArgs())
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Dim settings = Rows(m_forms(1), "m_SpeechSettingsDataTable", "QueueGuid = '" & q("GUID").ToString & "'")(0)
+        Assert.Equal("Closed" & id, settings("NoAgentsPhraseName"))
+        Dim client As New TeamQScriptClient()
+        client.Startup(Cs)
+        Try
+            Assert.Equal("We are closed", client.ScriptData.GetQueueInfo(id).SpeechSettings.NoAgents.SpeechItem.Phrase.Description)
         Finally
             client.Shutdown()
         End Try
