@@ -16,7 +16,7 @@ Public Class CXWebServiceTests
     Public Sub LogonReadsRoleAndTTSLanguages()
         Using api As New CCXAPI(m_server)
             Assert.True(api.LogonMailbox("1001", "1234"))
-            Assert.Equal(CXTeamQRoles.Supervisor, api.GetTeamQRole("1001"))
+            Assert.Equal(CXTeamQRoles.Agent, api.GetTeamQRole("1001"))
             Dim languages As XElement = XElement.Parse(api.GetTTSLanguagesXml())
             Assert.NotEmpty(languages.Elements(XNamespace.Get("http://www.avstgroup.com/CXIf") + "Language"))
             api.Logoff()

@@ -7,7 +7,7 @@ Public Class ManageQueuesFormTests
     Implements IDisposable
 
     Private Const TTSLanguages As String = "<TTSLanguages xmlns=""http://www.avstgroup.com/CXIf""><Language><Index>0</Index><Number>1</Number><Name>English</Name></Language><Default>0</Default></TTSLanguages>"
-    Private Shared ReadOnly Cs As String = "Data Source=127.0.0.1,14338;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1;Pooling=false" 'QUEUES-DEV
+    Private Shared ReadOnly Cs As String = StandIns.DatabaseConnectionString
     Private ReadOnly m_forms As New List(Of ManageQueuesForm)
     Private ReadOnly m_messages As New List(Of String)
     Private ReadOnly m_answerer As New Timer With {.Interval = 50}
@@ -59,8 +59,10 @@ Public Class ManageQueuesFormTests
         GetType(ManageQueuesForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
     End Sub
 
+    ' Accept without the reload (as closing the window saves): the tests reopen the window to read back, and
+    ' Mono's grid loses its rows when the form refills its tables in place.
     Private Sub Save(f As ManageQueuesForm)
-        Run(f, "prvAcceptDataChanges", False)
+        Run(f, "prvAcceptDataChanges", True)
         Assert.Empty(m_messages)
     End Sub
 
@@ -94,7 +96,7 @@ Public Class ManageQueuesFormTests
     End Function
 
     Private Shared Function NewQueueID() As String
-        Return (700 + New Random().Next(1, 9000)).ToString()
+        Return New Random().Next(1000, 999998).ToString()
     End Function
 
     <Fact>
@@ -111,6 +113,27 @@ Public Class ManageQueuesFormTests
         Assert.Equal(2, Rows(f2, "m_ActionListItemsDataTable", "ActionListGuid = '" & q("NoAgentsActionList").ToString & "'").Length)
         Assert.Single(Rows(f2, "m_SpeechSettingsDataTable", "QueueGuid = '" & q("GUID").ToString & "'"))
         Assert.Single(Rows(f2, "m_MusicListsDataTable", "GUID = '" & q("HoldMusicList").ToString & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub QueueSettingsAreSavedAndReopened()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        Dim tts = DirectCast(Member(f, "CheckBoxTTSEnabled"), CheckBox)
+        tts.Checked = True
+        Run(f, "CheckBoxTTSEnabled_MouseUp", tts, Nothing)
+        OpenTab(f, "TabPageQueueDialog")
+        Dim interval = DirectCast(Member(f, "NumericUpDownPromptInterval"), NumericUpDown)
+        interval.Value = 90
+        Run(f, "NumericUpDownPromptInterval_Validated", interval, EventArgs.Empty)
+        Dim maxCalls = DirectCast(Member(f, "CheckBoxMaxCallsWaiting"), CheckBox)
+        maxCalls.Checked = True
+        Run(f, "CheckBoxMaxCallsWaiting_MouseUp", maxCalls, Nothing)
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Assert.Equal({True, 90, 1}, {CBool(q("TTSEnabled")), CInt(q("PromptInterval")), CInt(q("MaxCallsWaiting"))})
     End Sub
 
     <Fact>
