@@ -52,17 +52,6 @@ Public Enum TeamQAgentStatus As Integer
     Forced = 10
     Pending = 11
     Making = 12
-    ' Names the desktop (002) reads for the states above
-    OffDuty = SignedOut : LoggedOff = SignedOut : NotSignedIn = SignedOut : LogoffInProgress = SignedOut : SignedOutDueToInactivity = SignedOut : AwaitingSignout = SignedOut : Scheduled = SignedOut
-    Paused = Idle : PauseInProgress = Idle : Away = Idle
-    Available = Waiting : AvailableForCalls = Waiting : ReadyToAnswer = Waiting : [Next] = Waiting
-    ConnectedAgent = Connected : InCall = Connected : BusyInbound = Connected
-    PostProcessWork = WrapUp : Summarizing = WrapUp
-    AbortTransfer = TransferAborted : Login = Monitoring : BreakOut = Busy
-    ServerUnavailable = Reconnecting : Unavailable = Reconnecting : RelayConnectionUnavailable = Reconnecting
-    PBXConnected = Forced : CallReserved = Forced : NextCall = Pending
-    DoNotDisturb = Making : BusyOutbound = Making
-    CxLoginWindows = Unknown : Resuming = Unknown : ResumeInProgress = Unknown : NoTeamsAssigned = Unknown : OutOfService = Unknown
 End Enum
 
 Friend Enum TeamQAllowHoldValues As Integer
@@ -147,12 +136,6 @@ Public Enum TeamQCallStatus As Integer
     OnHold = 6
     NoAgents = 7
     AgentWrapUp = 8
-    ' Names the desktop (002) reads for the states above
-    Available = Waiting : CallbackAvailable = Waiting : CallbackWaiting = Waiting
-    Pending = None : CallStatusUnknown = None : CallStatusCompleted = None : OutcallPrompting = None : Back = None : Visitor = None : ServerUnavailable = None
-    WaitCallerAttached = AgentReady : NoAnswer = Timeout : Routing = Route : Removed = Route : Active = Connected
-    MessageTaking = Message : RoutingMessage = Message : PromptingForMessage = Message
-    Held = OnHold : WaitAgentAttached = OnHold : WrapUp = AgentWrapUp : Closed = AgentWrapUp : ClosedByCCF = AgentWrapUp
 End Enum
 
 Public Enum TeamQCallType As Integer

@@ -225,8 +225,8 @@ Public Class CallNotesForm
             ' Closed, ClosedByCCF or Waiting. An unassigned call, or the user's own call, stays
             ' editable.
             If Not IsDBNull(_callDataGridViewRow.Cells("AssignedAgentID").Value) AndAlso _callDataGridViewRow.Cells("AssignedAgentID").Value <> _callNotesControl.DesktopUser.AgentID Then
-                If _callDataGridViewRow.Cells("Status").Value = TeamQCallStatus.Closed OrElse _
-                   _callDataGridViewRow.Cells("Status").Value = TeamQCallStatus.ClosedByCCF OrElse _
+                If _callDataGridViewRow.Cells("Status").Value = TeamQCallStatus.AgentWrapUp OrElse _
+                   _callDataGridViewRow.Cells("Status").Value = TeamQCallStatus.AgentWrapUp OrElse _
                    _callDataGridViewRow.Cells("Status").Value = TeamQCallStatus.Waiting Then
                     'only allow editing of the call note if it's my own call and it's not closed
                     TeamQTrace.TraceVerbose(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "." & Reflection.MethodInfo.GetCurrentMethod.Name & " CallNotesLocked = True")

@@ -661,13 +661,13 @@ Partial Public Class MainForm
         If m_AgentIsSupervisor Then
             ' AndAlso keeps m_Agent.Status from being read when there is no database connection.
             ' Once m_objDB is set, m_Agent must already exist or this line throws.
-            ManageToolStripMenuItem.Visible = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Unavailable)
-            ManageToolStripMenuItem.Enabled = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Unavailable)
+            ManageToolStripMenuItem.Visible = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Reconnecting)
+            ManageToolStripMenuItem.Enabled = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Reconnecting)
             ManageAgentsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
             ManageTeamsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
             ManageBusyCodesToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
             ManageLogFilesToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
-            ManageRecordingsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Unavailable)
+            ManageRecordingsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Reconnecting)
             ManageUsersToolStripMenuItem.Visible = False
             ManageUsersToolStripMenuItem.Enabled = False
             ManageQueuesToolStripMenuItem.Visible = False
@@ -679,7 +679,7 @@ Partial Public Class MainForm
             ManageTeamsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
             ManageBusyCodesToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
             ManageLogFilesToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
-            ManageRecordingsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Unavailable)
+            ManageRecordingsToolStripMenuItem.Enabled = (Not m_objDB Is Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.Reconnecting)
             ManageUsersToolStripMenuItem.Visible = (Not m_objDB Is Nothing)
             ManageUsersToolStripMenuItem.Enabled = (Not m_objDB Is Nothing)
             ManageQueuesToolStripMenuItem.Visible = (Not m_objDB Is Nothing)

@@ -263,7 +263,7 @@ Partial Public Class MainForm
             ' Only Voice and email rows are restyled; rows of other types keep their current
             ' style.
             If (eCallType = TeamQCallType.Voice) OrElse (eCallType = TeamQCallType.email) Then
-              If Not prvCallStatusConnected(eCallStatus) AndAlso eCallStatus <> TeamQCallStatus.Waiting AndAlso eCallStatus <> TeamQCallStatus.none AndAlso eCallStatus <> TeamQCallStatus.Visitor AndAlso iNotifThreshold > 0 AndAlso lngCallSeconds > iNotifThreshold Then
+              If Not prvCallStatusConnected(eCallStatus) AndAlso eCallStatus <> TeamQCallStatus.Waiting AndAlso eCallStatus <> TeamQCallStatus.none AndAlso eCallStatus <> TeamQCallStatus.None AndAlso iNotifThreshold > 0 AndAlso lngCallSeconds > iNotifThreshold Then
                 ' This call has been queued too long and is not connected and is not on hold and is not in the Bot. Change the row color and notify the agent if he's not already been notified
                 If eCallType = TeamQCallType.Voice Then
                   prvSetGridRowCellStyleHighlight(Me.DataGridViewCalls, dgrCall.Index, True)

@@ -120,11 +120,11 @@ Partial Public Class MainForm
                 ' CallStatusUnknown and not CallStatusCompleted.
                 Me.m_CallQueueTableBindingSource.Filter =
                     String.Format("{0} > {1:D} AND {0} <> {2:D} AND ({3} = {4:D} OR ({3} > {4:D} AND {5} > 0))",
-                                  "Status", TeamQCallStatus.CallStatusUnknown, TeamQCallStatus.CallStatusCompleted, "CallType", TeamQCallType.IncomingCall, "BlendCallbacks")
+                                  "Status", TeamQCallStatus.None, TeamQCallStatus.None, "CallType", TeamQCallType.IncomingCall, "BlendCallbacks")
 
                 Me.m_CallbacksBindingSource.Filter =
                     String.Format("{0} > {1:D} AND {2} > {3:D}",
-                                  "Status", TeamQCallStatus.CallStatusUnknown, "CallType", TeamQCallType.IncomingCall)
+                                  "Status", TeamQCallStatus.None, "CallType", TeamQCallType.IncomingCall)
             End If
         Else
             If ViewPendingCallsToolStripMenuItem.Checked Then
@@ -136,11 +136,11 @@ Partial Public Class MainForm
             Else
                 Me.m_CallQueueTableBindingSource.Filter =
                     String.Format("{0} > {1:D} AND {0} <> {2:D} AND {3} = {4:D}",
-                                  "Status", TeamQCallStatus.CallStatusUnknown, TeamQCallStatus.CallStatusCompleted, "CallType", TeamQCallType.IncomingCall)
+                                  "Status", TeamQCallStatus.None, TeamQCallStatus.None, "CallType", TeamQCallType.IncomingCall)
 
                 Me.m_CallbacksBindingSource.Filter =
                     String.Format("{0} > {1:D} AND {2} = {3:D}",
-                                  "Status", TeamQCallStatus.CallStatusUnknown, "CallType", TeamQCallType.OutgoingCall)
+                                  "Status", TeamQCallStatus.None, "CallType", TeamQCallType.OutgoingCall)
             End If
         End If
 
@@ -296,9 +296,9 @@ Partial Public Class MainForm
                 ' is one of the three working states. Any other status is left alone.
                 If Me.m_Agent.SigninStatus = TeamQAgentStatus.SignedOut Then
                     'Since agent is signed out, make sure the teamQ state is not 'available'
-                    If Me.m_Agent.Status = TeamQAgentStatus.AvailableForCalls OrElse
-                       Me.m_Agent.Status = TeamQAgentStatus.BusyInbound OrElse
-                       Me.m_Agent.Status = TeamQAgentStatus.BusyOutbound Then
+                    If Me.m_Agent.Status = TeamQAgentStatus.Waiting OrElse
+                       Me.m_Agent.Status = TeamQAgentStatus.Connected OrElse
+                       Me.m_Agent.Status = TeamQAgentStatus.Making Then
                         Me.m_objDB.UpdateAgentStatus(Me.m_Agent, Me.m_Agent.SigninStatus)
                     End If
                 End If
@@ -457,9 +457,9 @@ Partial Public Class MainForm
                 Me.m_Agent.SigninStatus = Me.m_objDB.GetAgentSigninStatus(Me.m_Agent)
                 If Me.m_Agent.SigninStatus = TeamQAgentStatus.SignedOut Then
                     'Since agent is signed out, make sure the teamQ state is not 'available'
-                    If Me.m_Agent.Status = TeamQAgentStatus.AvailableForCalls OrElse
-                       Me.m_Agent.Status = TeamQAgentStatus.BusyInbound OrElse
-                       Me.m_Agent.Status = TeamQAgentStatus.BusyOutbound Then
+                    If Me.m_Agent.Status = TeamQAgentStatus.Waiting OrElse
+                       Me.m_Agent.Status = TeamQAgentStatus.Connected OrElse
+                       Me.m_Agent.Status = TeamQAgentStatus.Making Then
                         Me.m_objDB.UpdateAgentStatus(Me.m_Agent, Me.m_Agent.SigninStatus)
                     End If
                 End If

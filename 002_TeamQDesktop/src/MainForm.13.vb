@@ -120,7 +120,7 @@ Partial Public Class MainForm
             With ToolStripButtonLogon
                 ' The button shows log-off but stays disabled while sign-off is in progress or the
                 ' agent is not signed in.
-                Dim AgentIsNotLoggedOn As Boolean = m_Agent.Status = TeamQAgentStatus.LogoffInProgress OrElse m_Agent.Status = TeamQAgentStatus.NotSignedIn
+                Dim AgentIsNotLoggedOn As Boolean = m_Agent.Status = TeamQAgentStatus.SignedOut OrElse m_Agent.Status = TeamQAgentStatus.SignedOut
                 .Enabled = Not AgentIsNotLoggedOn
 
                 .ImageKey = IMAGE_KEY_LOGOFF
@@ -181,7 +181,7 @@ Partial Public Class MainForm
         ElseIf StatusPauseToolStripMenuItem.Enabled Then
             ' In these states the pause menu item reads "Resume (Idle)", so the button shows
             ' Resume to match.
-            If (m_Agent.Status = TeamQAgentStatus.Resuming OrElse m_Agent.Status = TeamQAgentStatus.Summarizing OrElse m_Agent.Status = TeamQAgentStatus.PauseInProgress) Then
+            If (m_Agent.Status = TeamQAgentStatus.Unknown OrElse m_Agent.Status = TeamQAgentStatus.WrapUp OrElse m_Agent.Status = TeamQAgentStatus.Idle) Then
                 With ToolStripButtonNextCall
                     .Enabled = True
                     .ImageKey = IMAGE_KEY_RESUME
@@ -214,7 +214,7 @@ Partial Public Class MainForm
             End With
         Else
             With ToolStripButtonNextCall
-                Dim AgentIsNotLoggedOn As Boolean = m_Agent.Status = TeamQAgentStatus.LogoffInProgress OrElse m_Agent.Status = TeamQAgentStatus.NotSignedIn
+                Dim AgentIsNotLoggedOn As Boolean = m_Agent.Status = TeamQAgentStatus.SignedOut OrElse m_Agent.Status = TeamQAgentStatus.SignedOut
                 .Enabled = Not AgentIsNotLoggedOn
                 .ImageKey = IMAGE_KEY_EXIT
                 .Text = IMAGE_KEY_EXIT
@@ -274,7 +274,7 @@ Partial Public Class MainForm
         'Merely trace the current state before we make changes
         TeamQTrace.TraceVerbose(MethodInfo.GetCurrentMethod.Name & " AgentStatus=" & AgentStatus.ToString & " SelectedCallStatus=" & CallstatusObject.ToString & " SelectedCallType=" & CallType.ToString)
         'Initialize all agent menu items
-        prvInitializeMenuItems(AgentStatus <> TeamQAgentStatus.CxLoginWindows)
+        prvInitializeMenuItems(AgentStatus <> TeamQAgentStatus.Unknown)
 
         Dim CallAllowsMessage As Boolean = False
         Dim CallAllowsHold As Boolean = False
@@ -286,13 +286,13 @@ Partial Public Class MainForm
 
         'Setting initial menu states based on call status
         Select Case CallstatusObject
-            Case TeamQCallStatus.Available
+            Case TeamQCallStatus.Waiting
                 'Setting hold status
                 CallHoldToolStripMenuItem.Checked = False
                 AvailableCallSelected = True
             ' A supervisor or administrator sees the hold shown as checked on another agent's held
             ' call, but that call is not takeable.
-            Case TeamQCallStatus.Held
+            Case TeamQCallStatus.OnHold
                 'Setting hold menu item state to held
                 If CurrentRow.Cells("AssignedAgentID").Value.ToString.Equals(m_Agent.AgentID) Then
                     CallHoldToolStripMenuItem.Checked = True
@@ -307,7 +307,7 @@ Partial Public Class MainForm
                     CallHoldToolStripMenuItem.Checked = False
                     AvailableCallSelected = True
                 End If
-            Case TeamQCallStatus.CallbackAvailable, TeamQCallStatus.CallbackWaiting, TeamQCallStatus.Waiting, TeamQCallStatus.Connected
+            Case TeamQCallStatus.Waiting, TeamQCallStatus.Waiting, TeamQCallStatus.Waiting, TeamQCallStatus.Connected
                 CallHoldToolStripMenuItem.Checked = False ' do not allow the next call to be held
                 AvailableCallSelected = False
             Case Else
@@ -379,7 +379,7 @@ Partial Public Class MainForm
         End If
 
         ' Call notes are available in every status except CxLoginWindows.
-        If AgentStatus <> TeamQAgentStatus.CxLoginWindows Then
+        If AgentStatus <> TeamQAgentStatus.Unknown Then
             CallNotesToolStripMenuItem.Enabled = True
         End If
 
@@ -395,7 +395,7 @@ Partial Public Class MainForm
                 CallRedirectToolStripMenuItem.Enabled = CallAllowsRedirect
                 CallTakeCallToolStripMenuItem.Enabled = False
 
-            Case TeamQAgentStatus.Available
+            Case TeamQAgentStatus.Waiting
                 ' Next Call needs at least one team membership.
                 StatusNextCallToolStripMenuItem.Enabled = m_Agent.Memberships.Count > 0
                 StatusPauseToolStripMenuItem.Enabled = False
@@ -406,9 +406,9 @@ Partial Public Class MainForm
                 CallRedirectToolStripMenuItem.Enabled = CallAllowsRedirect
                 CallTakeCallToolStripMenuItem.Enabled = AvailableCallSelected
 
-            Case TeamQAgentStatus.PauseInProgress
+            Case TeamQAgentStatus.Idle
                 StatusNextCallToolStripMenuItem.Enabled = m_Agent.Memberships.Count > 0
-                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.ResumeInProgress
+                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Unknown
                 StatusBusyToolStripMenuItem.Enabled = m_Agent.AllowBusyStatus
                 If StatusPauseToolStripMenuItem.Enabled Then
                     StatusPauseToolStripMenuItem.Text = "Resume (Idle)"
@@ -420,11 +420,11 @@ Partial Public Class MainForm
                 CallTakeCallToolStripMenuItem.Enabled = False
                 ToolStripStatusLabel.ForeColor = Color.Red
 
-            Case TeamQAgentStatus.Paused
+            Case TeamQAgentStatus.Idle
                 ' While paused, Next Call is offered unless the sign-in status is Paused, and
                 ' Pause/Resume only when the sign-in status is Available.
-                StatusNextCallToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Paused
-                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus = TeamQAgentStatus.Available
+                StatusNextCallToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Idle
+                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus = TeamQAgentStatus.Waiting
                 StatusBusyToolStripMenuItem.Enabled = m_Agent.AllowBusyStatus
                 CallHangUpToolStripMenuItem.Enabled = False
                 CallHoldToolStripMenuItem.Enabled = CallAllowsHold
@@ -434,13 +434,13 @@ Partial Public Class MainForm
 
             ' prvInitializeMenuItems was called with False for this status. Apart from the red
             ' label when the database connection is closed, the items keep whatever it set.
-            Case TeamQAgentStatus.CxLoginWindows
+            Case TeamQAgentStatus.Unknown
                 'If DB is closed we have a connection problem
                 If m_objDB IsNot Nothing AndAlso m_objDB.Connection.State = ConnectionState.Closed Then
                     ToolStripStatusLabel.ForeColor = Color.Red
                 End If
 
-            Case TeamQAgentStatus.LogoffInProgress, TeamQAgentStatus.NotSignedIn
+            Case TeamQAgentStatus.SignedOut, TeamQAgentStatus.SignedOut
                 StatusNextCallToolStripMenuItem.Enabled = False
                 StatusPauseToolStripMenuItem.Enabled = False
                 StatusBusyToolStripMenuItem.Enabled = False
@@ -450,9 +450,9 @@ Partial Public Class MainForm
                 CallRedirectToolStripMenuItem.Enabled = False
                 CallTakeCallToolStripMenuItem.Enabled = False
 
-            Case TeamQAgentStatus.ResumeInProgress
+            Case TeamQAgentStatus.Unknown
                 StatusNextCallToolStripMenuItem.Enabled = False
-                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus = TeamQAgentStatus.Available
+                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus = TeamQAgentStatus.Waiting
                 StatusBusyToolStripMenuItem.Enabled = m_Agent.AllowBusyStatus
                 CallHangUpToolStripMenuItem.Enabled = False
                 CallHoldToolStripMenuItem.Enabled = CallAllowsHold
@@ -460,9 +460,9 @@ Partial Public Class MainForm
                 CallRedirectToolStripMenuItem.Enabled = CallAllowsRedirect
                 CallTakeCallToolStripMenuItem.Enabled = AvailableCallSelected
 
-            Case TeamQAgentStatus.Resuming
-                StatusNextCallToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Paused
-                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.ResumeInProgress
+            Case TeamQAgentStatus.Unknown
+                StatusNextCallToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Idle
+                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Unknown
                 StatusBusyToolStripMenuItem.Enabled = m_Agent.AllowBusyStatus
                 If StatusPauseToolStripMenuItem.Enabled Then
                     StatusPauseToolStripMenuItem.Text = "Resume (Idle)"
@@ -474,9 +474,9 @@ Partial Public Class MainForm
                 CallTakeCallToolStripMenuItem.Enabled = AvailableCallSelected
                 ToolStripStatusLabel.ForeColor = Color.Red
 
-            Case TeamQAgentStatus.Busy, TeamQAgentStatus.Summarizing
-                StatusNextCallToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Paused
-                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.ResumeInProgress
+            Case TeamQAgentStatus.Busy, TeamQAgentStatus.WrapUp
+                StatusNextCallToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Idle
+                StatusPauseToolStripMenuItem.Enabled = m_Agent.SigninStatus <> TeamQAgentStatus.Unknown
                 StatusBusyToolStripMenuItem.Enabled = m_Agent.AllowBusyStatus
                 ' Busy is checked only for Busy, not for Summarizing. The toolbar reads this check
                 ' to pick the busy image and the resume action.
@@ -493,7 +493,7 @@ Partial Public Class MainForm
 
             ' Only log-off and Manage are changed here. Every other item keeps its value from
             ' prvInitializeMenuItems.
-            Case TeamQAgentStatus.NoTeamsAssigned
+            Case TeamQAgentStatus.Unknown
                 FileLogoffToolStripMenuItem.Enabled = False
                 ManageToolStripMenuItem.Enabled = False
                 ToolStripStatusLabel.ForeColor = Color.Red
@@ -637,7 +637,7 @@ exit_function:
                     ' callback and sets the agent status to NotSignedIn.
                     Case Else 'cancel
                         If m_Agent IsNot Nothing Then
-                            m_Agent.Status = TeamQAgentStatus.NotSignedIn
+                            m_Agent.Status = TeamQAgentStatus.SignedOut
                             m_objDB.AgentCallbackAbort(m_Agent.AgentGUID, CallGUID)
                             ' The call ID is put back on the notify list only when the call's
                             ' start time is still later than the current server time.

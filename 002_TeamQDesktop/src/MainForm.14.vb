@@ -531,14 +531,14 @@ Partial Public Class MainForm
 
             Select Case currentStatus
 
-                Case TeamQCallStatus.Active,
-                     TeamQCallStatus.NoAnswer
+                Case TeamQCallStatus.Connected,
+                     TeamQCallStatus.Timeout
                     useCallQueueClosedCount += 1
 
-                Case TeamQCallStatus.Removed
+                Case TeamQCallStatus.Route
                     ' Do not include in any count.
 
-                Case TeamQCallStatus.Back
+                Case TeamQCallStatus.None
 
                 Case Else
                     ' Overdue means waited strictly longer than the row's threshold. A threshold
@@ -570,12 +570,12 @@ Partial Public Class MainForm
 
             Select Case currentStatus
 
-                Case TeamQCallStatus.Active,
-                     TeamQCallStatus.NoAnswer
+                Case TeamQCallStatus.Connected,
+                     TeamQCallStatus.Timeout
                     useCallbackQueueClosedCount += 1
 
-                Case TeamQCallStatus.Removed
-                Case TeamQCallStatus.Back
+                Case TeamQCallStatus.Route
+                Case TeamQCallStatus.None
 
                 Case Else
                     Dim callWaitSeconds As Long = prvServerTimeDurationSeconds(qRow.Cells(ClientFormGlobals.COL_NAME_CALL_DURATION).Value)
@@ -599,7 +599,7 @@ Partial Public Class MainForm
                 CType(qRow.Cells(ClientFormGlobals.COL_NAME_AGENT_STATUS_CODE).Value, TeamQAgentStatus)
             Select Case currentAgentStatus
                 Case TeamQAgentStatus.Idle,
-                    TeamQAgentStatus.Next
+                    TeamQAgentStatus.Waiting
                     useAgentAvailableCount += 1
             End Select
         Next
@@ -691,10 +691,10 @@ Partial Public Class MainForm
             ' NextCall, LoggedOff, Away and BreakOut use the Unavailable variant. Both the tray
             ' icon and the window icon are set, so the taskbar and the tray always match.
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.NextCall,
-                     TeamQAgentStatus.LoggedOff,
-                     TeamQAgentStatus.Away,
-                     TeamQAgentStatus.BreakOut
+                Case TeamQAgentStatus.Pending,
+                     TeamQAgentStatus.SignedOut,
+                     TeamQAgentStatus.Idle,
+                     TeamQAgentStatus.Busy
                     NotificationIcon.Icon = My.Resources.CM_Notify_None_Unavailable
                     Me.Icon = My.Resources.CM_Notify_None_Unavailable
                 Case Else
@@ -703,10 +703,10 @@ Partial Public Class MainForm
             End Select
         Else
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.NextCall,
-                     TeamQAgentStatus.LoggedOff,
-                     TeamQAgentStatus.Away,
-                     TeamQAgentStatus.BreakOut
+                Case TeamQAgentStatus.Pending,
+                     TeamQAgentStatus.SignedOut,
+                     TeamQAgentStatus.Idle,
+                     TeamQAgentStatus.Busy
                     NotificationIcon.Icon = My.Resources.Classic_Notify_None_Unavailable
                     Me.Icon = My.Resources.Classic_Notify_None_Unavailable
                 Case Else
@@ -723,10 +723,10 @@ Partial Public Class MainForm
         ' Same style and status selection as prvSetIconNormal, applied to the information icons.
         If My.Settings.ToolStripStyle = 0 Then
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.NextCall,
-                     TeamQAgentStatus.LoggedOff,
-                     TeamQAgentStatus.Away,
-                     TeamQAgentStatus.BreakOut
+                Case TeamQAgentStatus.Pending,
+                     TeamQAgentStatus.SignedOut,
+                     TeamQAgentStatus.Idle,
+                     TeamQAgentStatus.Busy
                     NotificationIcon.Icon = My.Resources.CM_Notify_Info_Unavailable
                     Me.Icon = My.Resources.CM_Notify_Info_Unavailable
                 Case Else
@@ -735,10 +735,10 @@ Partial Public Class MainForm
             End Select
         Else
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.NextCall,
-                     TeamQAgentStatus.LoggedOff,
-                     TeamQAgentStatus.Away,
-                     TeamQAgentStatus.BreakOut
+                Case TeamQAgentStatus.Pending,
+                     TeamQAgentStatus.SignedOut,
+                     TeamQAgentStatus.Idle,
+                     TeamQAgentStatus.Busy
                     NotificationIcon.Icon = My.Resources.Classic_Notify_Info_Unavailable
                     Me.Icon = My.Resources.Classic_Notify_Info_Unavailable
                 Case Else

@@ -16,10 +16,10 @@ Partial Public Class MainForm
         ' called.
         If My.Settings.ToolStripStyle = 0 Then
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.PostProcessWork,
-                    TeamQAgentStatus.Unavailable,
-                    TeamQAgentStatus.PBXConnected,
-                    TeamQAgentStatus.RelayConnectionUnavailable
+                Case TeamQAgentStatus.WrapUp,
+                    TeamQAgentStatus.Reconnecting,
+                    TeamQAgentStatus.Forced,
+                    TeamQAgentStatus.Reconnecting
                     ' The tray icon and the form icon are always changed together.
                     Me.NotificationIcon.Icon = My.Resources.CM_Notify_Warning_Unavailable
                     Me.Icon = My.Resources.CM_Notify_Warning_Unavailable
@@ -29,10 +29,10 @@ Partial Public Class MainForm
             End Select
         Else
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.PostProcessWork,
-                    TeamQAgentStatus.Unavailable,
-                    TeamQAgentStatus.PBXConnected,
-                    TeamQAgentStatus.RelayConnectionUnavailable
+                Case TeamQAgentStatus.WrapUp,
+                    TeamQAgentStatus.Reconnecting,
+                    TeamQAgentStatus.Forced,
+                    TeamQAgentStatus.Reconnecting
                     Me.NotificationIcon.Icon = My.Resources.Classic_Notify_Warning_Unavailable
                     Me.Icon = My.Resources.Classic_Notify_Warning_Unavailable
                 Case Else
@@ -46,10 +46,10 @@ Partial Public Class MainForm
         TeamQTrace.TraceVerbose(MethodInfo.GetCurrentMethod.Name)
         If My.Settings.ToolStripStyle = 0 Then
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.PostProcessWork,
-                    TeamQAgentStatus.Unavailable,
-                    TeamQAgentStatus.PBXConnected,
-                    TeamQAgentStatus.RelayConnectionUnavailable
+                Case TeamQAgentStatus.WrapUp,
+                    TeamQAgentStatus.Reconnecting,
+                    TeamQAgentStatus.Forced,
+                    TeamQAgentStatus.Reconnecting
                     Me.NotificationIcon.Icon = My.Resources.CM_Notify_Error_Unavailable
                     Me.Icon = My.Resources.CM_Notify_Error_Unavailable
                 Case Else
@@ -58,10 +58,10 @@ Partial Public Class MainForm
             End Select
         Else
             Select Case m_Agent.Status
-                Case TeamQAgentStatus.PostProcessWork,
-                    TeamQAgentStatus.Unavailable,
-                    TeamQAgentStatus.PBXConnected,
-                    TeamQAgentStatus.RelayConnectionUnavailable
+                Case TeamQAgentStatus.WrapUp,
+                    TeamQAgentStatus.Reconnecting,
+                    TeamQAgentStatus.Forced,
+                    TeamQAgentStatus.Reconnecting
                     Me.NotificationIcon.Icon = My.Resources.Classic_Notify_Error_Unavailable
                     Me.Icon = My.Resources.Classic_Notify_Error_Unavailable
                 Case Else
@@ -309,11 +309,11 @@ Partial Public Class MainForm
         TeamQTrace.TraceVerbose(MethodInfo.GetCurrentMethod.Name & " State=" & m_objDB.Connection.State.ToString)
         ' This guard makes the call idempotent. Repeated failures during one outage do not close
         ' the connection again, restart the timer or show another balloon.
-        If m_Agent.Status <> TeamQAgentStatus.ServerUnavailable Then
+        If m_Agent.Status <> TeamQAgentStatus.Reconnecting Then
             ' The status is set before the helpers below so they all see ServerUnavailable.
             ' ServerUnavailable is not one of the four Unavailable icon statuses, so
             ' prvSetIconError picks the plain error icon.
-            m_Agent.Status = TeamQAgentStatus.ServerUnavailable
+            m_Agent.Status = TeamQAgentStatus.Reconnecting
             m_objDB.Connection.Close()
             prvDisableAndClearGrids()
             prvUpdateNotifications()
@@ -373,11 +373,11 @@ Partial Public Class MainForm
         TeamQTrace.TraceVerbose(MethodInfo.GetCurrentMethod.Name)
         Dim _WaitSeconds As Integer = 0
         Select Case AgentStatus
-            Case TeamQAgentStatus.PBXConnected
+            Case TeamQAgentStatus.Forced
                 ' This returns 0 when the last connected call is no longer in the queue table or
                 ' its value is blank. In that case no timer is started.
                 _WaitSeconds = prvSelectCallRecordIntegerValue(Me.m_LastConnectedCallID, "ForcedThreshold")
-            Case TeamQAgentStatus.PostProcessWork
+            Case TeamQAgentStatus.WrapUp
                 _WaitSeconds = Me.m_LastConnectedCallWrapupThreshold
         End Select
         ' Zero or a negative value leaves the timer untouched, so an enabled timer is not switched
@@ -464,7 +464,7 @@ Partial Public Class MainForm
 
     Private Function prvSelectCallStatus(CallID As Integer) As TeamQCallStatus
         ' A missing row or a status that cannot be parsed reports ServerUnavailable.
-        prvSelectCallStatus = TeamQCallStatus.ServerUnavailable
+        prvSelectCallStatus = TeamQCallStatus.None
         Try
             Dim _rows As DataRow()
             _rows = Me.m_CallQueueDataTable.Select("CallID=" & CallID)

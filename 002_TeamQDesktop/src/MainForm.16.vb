@@ -133,7 +133,7 @@ Partial Public Class MainForm
         Else
             ' Hold is disabled in the main menu but the call is waiting with an agent attached. In
             ' that case a supervisor of the row's team or an administrator gets Release Hold.
-            If rowStatus = TeamQCallStatus.WaitAgentAttached Then
+            If rowStatus = TeamQCallStatus.OnHold Then
                 If (prvIsAgentSupervisorForTeam(rowTeamID) OrElse Me.m_AgentIsAdministrator) Then
                     Me.CallsContextMenuHoldToolStripMenuItem.Checked = Me.CallHoldToolStripMenuItem.Checked
                     Me.CallsContextMenuHoldToolStripMenuItem.Visible = True
@@ -311,7 +311,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function prvCallStatusConnected(targetCallStatus As TeamQCallStatus) As Boolean
         Select Case targetCallStatus
-            Case TeamQCallStatus.WaitCallerAttached, TeamQCallStatus.Connected
+            Case TeamQCallStatus.AgentReady, TeamQCallStatus.Connected
                 Return True
         End Select
         Return False

@@ -94,7 +94,7 @@ Partial Public Class MainForm
                 If m_objDB Is Nothing Then prvStartDatabaseConnection()
 
                 'If agent is already logged on
-                If m_objDB.GetAgentStatus(My.Settings.CXUserMailbox) <> TeamQAgentStatus.OffDuty Then
+                If m_objDB.GetAgentStatus(My.Settings.CXUserMailbox) <> TeamQAgentStatus.SignedOut Then
 
                     'Determine if the agent is a Team Q administrator
                     m_AgentIsAdministrator = m_objDB.IsAdministrator("")
@@ -113,13 +113,13 @@ Partial Public Class MainForm
 
                         ' A fresh OffDuty agent object is built and its GUID is looked up by
                         ' mailbox before AgentReconnected and the OffDuty update use it.
-                        m_Agent = New TeamQDesktopData.TeamQDesktopAgent(My.Settings.CXUserMailbox, "", TeamQAgentStatus.OffDuty)
+                        m_Agent = New TeamQDesktopData.TeamQDesktopAgent(My.Settings.CXUserMailbox, "", TeamQAgentStatus.SignedOut)
 
                         m_Agent.AgentGUID = m_objDB.GetAgentGuid(My.Settings.CXUserMailbox)
 
                         m_objDB.AgentReconnected(m_Agent)
 
-                        prvUpdateAgentStatus(TeamQAgentStatus.OffDuty)
+                        prvUpdateAgentStatus(TeamQAgentStatus.SignedOut)
                         ' Clearing m_Agent leaves the client signed out, so the agent has to log
                         ' on again to take calls.
                         m_Agent = Nothing
@@ -158,7 +158,7 @@ Partial Public Class MainForm
                             ' A failure after sign-in marks the agent OffDuty, empties the grids
                             ' and sends the status before rethrowing. The outer handler then
                             ' resets the cursor and client state and reports the error once.
-                            m_Agent.Status = TeamQAgentStatus.OffDuty
+                            m_Agent.Status = TeamQAgentStatus.SignedOut
                             'Clear all records from the calls, supervisor assisting, callbacks, and my calls grid
                             prvDisableAndClearGrids()
                             prvUpdateAgentStatus(m_Agent.Status)
@@ -233,7 +233,7 @@ Partial Public Class MainForm
                 prvDisableAgentStatusTimer()
 
                 prvDisableAndClearGrids()
-                prvUpdateAgentStatus(TeamQAgentStatus.OffDuty)
+                prvUpdateAgentStatus(TeamQAgentStatus.SignedOut)
 
                 ' The connection is stopped only when no management form is open. Otherwise it is
                 ' left open for those forms.
@@ -414,10 +414,10 @@ Partial Public Class MainForm
 
             ' An agent whose sign-in status is still Login has Login sent again instead of
             ' ReadyToAnswer.
-            If m_Agent.SigninStatus = TeamQAgentStatus.Login Then
-                prvUpdateAgentStatus(TeamQAgentStatus.Login)
+            If m_Agent.SigninStatus = TeamQAgentStatus.Monitoring Then
+                prvUpdateAgentStatus(TeamQAgentStatus.Monitoring)
             Else
-                prvUpdateAgentStatus(TeamQAgentStatus.ReadyToAnswer)
+                prvUpdateAgentStatus(TeamQAgentStatus.Waiting)
             End If
 
             prvChangeCursor(Cursors.Default)
@@ -440,8 +440,8 @@ Partial Public Class MainForm
             prvChangeCursor(Cursors.WaitCursor)
 
             ' The same Login rule as in prvNextCall applies here.
-            If m_Agent.SigninStatus = TeamQAgentStatus.Login Then
-                prvUpdateAgentStatus(TeamQAgentStatus.Login)
+            If m_Agent.SigninStatus = TeamQAgentStatus.Monitoring Then
+                prvUpdateAgentStatus(TeamQAgentStatus.Monitoring)
             Else
                 prvUpdateAgentStatus(m_Agent.SigninStatus)
             End If

@@ -19,7 +19,7 @@ Partial Public Class MainForm
         TeamQTrace.TraceEvent(MethodBase.GetCurrentMethod.Name) 'This is the beginning of the trace session
         ' The prompt appears only when the user closes the window while logged on with an open
         ' connection. Any other close reason keeps the default Yes and goes straight to cleanup.
-        If (e.CloseReason = CloseReason.UserClosing) AndAlso m_Agent IsNot Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.LoggedOff AndAlso m_objDB IsNot Nothing AndAlso m_objDB.Connection.State <> ConnectionState.Closed Then
+        If (e.CloseReason = CloseReason.UserClosing) AndAlso m_Agent IsNot Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.SignedOut AndAlso m_objDB IsNot Nothing AndAlso m_objDB.Connection.State <> ConnectionState.Closed Then
             msg = "Are you sure you would like to logoff and exit the application?"
             msgIcon = MessageBoxForm.MessageIconConstants.Question
             allowLogoff = True
@@ -57,10 +57,10 @@ Partial Public Class MainForm
                 If m_objDB IsNot Nothing Then
                     prvDisableAndClearGrids()
 
-                    If m_Agent IsNot Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.LoggedOff Then
+                    If m_Agent IsNot Nothing AndAlso m_Agent.Status <> TeamQAgentStatus.SignedOut Then
                         ' The logoff status is written before the connection is stopped, because
                         ' the update needs the connection.
-                        prvUpdateAgentStatus(TeamQAgentStatus.LoggedOff)
+                        prvUpdateAgentStatus(TeamQAgentStatus.SignedOut)
                     End If
 
                     prvStopDatabaseConnection()
@@ -399,14 +399,14 @@ Partial Public Class MainForm
 
                 ' New agent status was detected.
 
-                If m_Agent.Status = TeamQAgentStatus.LoggedOff Then
+                If m_Agent.Status = TeamQAgentStatus.SignedOut Then
                     prvDisableAgentStatusTimer()
                     _envisionStopRecordingAsync()
                     ' The forced signout is queued rather than called, so it runs after this
                     ' RowChanged handler has returned.
                     Dim invoker As New ForcedSignoutDelegate(AddressOf prvProcessForcedSignout)
                     Me.BeginInvoke(invoker)
-                ElseIf m_Agent.Status = TeamQAgentStatus.InCall OrElse m_Agent.Status = TeamQAgentStatus.DoNotDisturb Then   'Agent is connected to a call (New status is InCall)
+                ElseIf m_Agent.Status = TeamQAgentStatus.Connected OrElse m_Agent.Status = TeamQAgentStatus.Making Then   'Agent is connected to a call (New status is InCall)
                     prvDisableAgentStatusTimer()
                     If m_Agent.ConnectedCallID > 0 Then   'New call connected
                         m_LastConnectedCallID = m_Agent.ConnectedCallID
@@ -431,7 +431,7 @@ Partial Public Class MainForm
 
                         Dim setCallSelectionTask As Task
                         Dim setCallSelectionDelegate As InitiateCallbackDelegate
-                        If m_Agent.Status = TeamQAgentStatus.DoNotDisturb Then
+                        If m_Agent.Status = TeamQAgentStatus.Making Then
                             ' In DoNotDisturb, a call not yet in the queue is handled by a
                             ' background task instead of being selected now.
                             If newCallStatus = -1 Then ' not found in the call queue yet, so put the dispose call in a task that will wait until it shows up.
@@ -467,8 +467,8 @@ Partial Public Class MainForm
                     prvEnableAgentStatusTimer(TeamQAgentStatus.Wrapup)
                     _envisionStopRecordingAsync()
                     prvSetClientState()
-                ElseIf m_Agent.Status = TeamQAgentStatus.CallReserved Then
-                    prvEnableAgentStatusTimer(TeamQAgentStatus.CallReserved)
+                ElseIf m_Agent.Status = TeamQAgentStatus.Forced Then
+                    prvEnableAgentStatusTimer(TeamQAgentStatus.Forced)
                     ' In CallReserved, recording is stopped only when wrapup is not recorded. With
                     ' no recording client, nothing is stopped.
                     If Me.m_EnvisionClient IsNot Nothing AndAlso Me.m_EnvisionClient.RecordWrapup = False Then

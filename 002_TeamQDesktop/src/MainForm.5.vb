@@ -442,7 +442,7 @@ Partial Public Class MainForm
                     ' integer type. Any other boxed type throws InvalidCastException, which is
                     ' caught below.
                     Select Case DirectCast(e.Value, TeamQAgentStatus)
-                        Case TeamQAgentStatus.ConnectedAgent
+                        Case TeamQAgentStatus.Connected
                             e.Value = "Connected"
                             e.FormattingApplied = True
 
@@ -462,7 +462,7 @@ Partial Public Class MainForm
                             e.Value = AGENT_STATUS_TAKING
                             e.FormattingApplied = True
 
-                        Case TeamQAgentStatus.AbortTransfer
+                        Case TeamQAgentStatus.TransferAborted
                             e.Value = AGENT_STATUS_XFRABORT
                             e.FormattingApplied = True
 
@@ -527,7 +527,7 @@ Partial Public Class MainForm
             Dim intAgentStatus As TeamQAgentStatus = CType(Convert.ToInt32(Me.DataGridViewAgents.Rows(e.RowIndex).Cells("AgentStatus").Value), TeamQAgentStatus)
 
             ' If the agent is on a call, select the tab page and also select the call in the call grid
-            If ((intAgentStatus = TeamQAgentStatus.ConnectedAgent) OrElse (intAgentStatus = TeamQAgentStatus.Taking)) Then
+            If ((intAgentStatus = TeamQAgentStatus.Connected) OrElse (intAgentStatus = TeamQAgentStatus.Taking)) Then
                 Dim intCallID As Integer = CInt(Me.DataGridViewAgents.Rows(e.RowIndex).Cells("AgentConnectedCallID").Value)
                 prvSelectCallInCallGrids(intCallID)
                 Dim objGridRow As DataGridViewRow = prvGetSelectedCallGridRow()
@@ -620,7 +620,7 @@ Partial Public Class MainForm
                 Case TeamQAgentStatus.Busy
                     Me.prvSetGridRowCellStyleAgentUnavailable(intRowIndex)
 
-                Case TeamQAgentStatus.ConnectedAgent
+                Case TeamQAgentStatus.Connected
                     Me.prvSetGridRowCellStyleAgentConnected(intRowIndex)
 
                 Case TeamQAgentStatus.Forced
@@ -644,7 +644,7 @@ Partial Public Class MainForm
                 Case TeamQAgentStatus.Taking
                     Me.prvSetGridRowCellStyleAgentUnavailable(intRowIndex)
 
-                Case TeamQAgentStatus.AbortTransfer
+                Case TeamQAgentStatus.TransferAborted
                     Me.prvSetGridRowCellStyleAgentDefault(intRowIndex)
 
                 Case TeamQAgentStatus.Waiting

@@ -143,12 +143,12 @@ Partial Public Class MainForm
                 Select Case CType(e.Value, TeamQCallStatus)
                     Case TeamQCallStatus.AgentReady
                         e.Value = CALL_STATUS_AGENTREADY
-                    Case TeamQCallStatus.MessageTaking
+                    Case TeamQCallStatus.Message
                         e.Value = "Message"
-                    Case TeamQCallStatus.Routing
+                    Case TeamQCallStatus.Route
                         e.Value = CALL_STATUS_ROUTE
-                    Case TeamQCallStatus.RoutingMessage,
-                        TeamQCallStatus.PromptingForMessage
+                    Case TeamQCallStatus.Message,
+                        TeamQCallStatus.Message
                         e.Value = CALL_STATUS_PROMPTING
                     Case TeamQCallStatus.Waiting
                         e.Value = "Waiting"
@@ -156,9 +156,9 @@ Partial Public Class MainForm
                         e.Value = "Connected"
                     Case TeamQCallStatus.OnHold
                         e.Value = CALL_STATUS_ONHOLD
-                    Case TeamQCallStatus.Pending
+                    Case TeamQCallStatus.None
                         e.Value = "Pending"
-                    Case TeamQCallStatus.WrapUp
+                    Case TeamQCallStatus.AgentWrapUp
                         e.Value = "WrapUp"
                 End Select
             ElseIf columnName = "Duration" Then
@@ -367,19 +367,19 @@ Partial Public Class MainForm
             Select Case status
                 Case TeamQCallStatus.AgentReady
                     prvSetGridRowCellStyleUnavailable(dgv, rowIndex)
-                Case TeamQCallStatus.MessageTaking
+                Case TeamQCallStatus.Message
                     prvSetGridRowCellStyleUnavailable(dgv, rowIndex)
-                Case TeamQCallStatus.Routing
+                Case TeamQCallStatus.Route
                     prvSetGridRowCellStyleUnavailable(dgv, rowIndex)
-                Case TeamQCallStatus.PromptingForMessage, TeamQCallStatus.RoutingMessage
+                Case TeamQCallStatus.Message, TeamQCallStatus.Message
                     prvSetGridRowCellStyleUnavailable(dgv, rowIndex)
                 Case TeamQCallStatus.Waiting
                     prvSetGridRowCellStyleWaiting(dgv, rowIndex)
-                Case TeamQCallStatus.Connected, TeamQCallStatus.WrapUp
+                Case TeamQCallStatus.Connected, TeamQCallStatus.AgentWrapUp
                     prvSetGridRowCellStyleConnected(dgv, rowIndex)
                 Case TeamQCallStatus.OnHold
                     prvSetGridRowCellStyleUnavailable(dgv, rowIndex)
-                Case TeamQCallStatus.Pending, TeamQCallStatus.OutcallPrompting
+                Case TeamQCallStatus.None, TeamQCallStatus.None
                     prvSetGridRowCellStylePending(dgv, rowIndex)
                 Case Else
                     prvSetGridRowCellStyleUnavailable(dgv, rowIndex)
@@ -391,8 +391,8 @@ Partial Public Class MainForm
             ' highlighted and one at 120 is not.
             If prvCallStatusConnected(status) = False AndAlso
                status <> TeamQCallStatus.AgentReady AndAlso
-               status <> TeamQCallStatus.Pending AndAlso
-               status <> TeamQCallStatus.OutcallPrompting AndAlso
+               status <> TeamQCallStatus.None AndAlso
+               status <> TeamQCallStatus.None AndAlso
                notifyThreshold > 0 AndAlso
                seconds > notifyThreshold Then
 

@@ -596,9 +596,9 @@ Partial Public Class MainForm
                 AgentsContextMenuRingAgentToolStripMenuItem.Visible = False
                 Select Case rowAgentstatus
                     Case BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut _
-                            , BELNETIA.TeamQClient.TeamQAgentStatus.AwaitingSignout _
-                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOutDueToInactivity _
-                            , BELNETIA.TeamQClient.TeamQAgentStatus.Scheduled
+                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut _
+                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut _
+                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut
                         If bIsSvsr Then
                             AgentsContextMenuForceSignoutToolStripMenuItem.Visible = True
                             HasToolstripMenuItemsVisible = True
@@ -620,9 +620,9 @@ Partial Public Class MainForm
                 ' agents' rows; only Copy remains.
                 Select Case rowAgentstatus
                     Case BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut _
-                            , BELNETIA.TeamQClient.TeamQAgentStatus.AwaitingSignout _
-                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOutDueToInactivity _
-                            , BELNETIA.TeamQClient.TeamQAgentStatus.Scheduled
+                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut _
+                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut _
+                            , BELNETIA.TeamQClient.TeamQAgentStatus.SignedOut
                         AgentsContextMenuForceSignoutToolStripMenuItem.Visible = False
                         AgentsContextMenuLogoffToolStripMenuItem.Visible = False
                         AgentsContextMenuNextCallToolStripMenuItem.Visible = False

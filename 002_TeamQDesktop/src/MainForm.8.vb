@@ -644,7 +644,7 @@ Partial Public Class MainForm
 		prvAgentHasAvailableCalls = False
 
 		' An out-of-service agent never has available calls, and the grid is not searched.
-		If m_Agent.SigninStatus <> TeamQAgentStatus.OutOfService Then
+		If m_Agent.SigninStatus <> TeamQAgentStatus.Unknown Then
 			' The call the agent is already connected to doesn't count. AgentID is compared
 			' case-insensitively.
 			Dim drList As IEnumerable(Of DataGridViewRow) =
@@ -664,7 +664,7 @@ Partial Public Class MainForm
 		TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & AgentID)
 		prvAgentHasAvailableCallbacks = False
 
-		If m_Agent.SigninStatus <> TeamQAgentStatus.OutOfService Then
+		If m_Agent.SigninStatus <> TeamQAgentStatus.Unknown Then
 			Dim drList As IEnumerable(Of DataGridViewRow) =
 				From row As DataGridViewRow In DataGridViewCallbacks.Rows
 				Where row IsNot Nothing AndAlso
