@@ -15,6 +15,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub LoggedOnAgentSeesAQueuedCallArriveByItself()
+        WindowErrors.FailTheTest()
         StandIns.EnsureDatabase()
         StandIns.EnsureCXServer()
         Dim connection As New System.Data.SqlClient.SqlConnectionStringBuilder(StandIns.DatabaseConnectionString)
@@ -25,7 +26,7 @@ Public Class MainFormTests
             .UserExtension = "201"
             .ShowLogonOnStartup = False
         End With
-        ' Answers the logon dialog with the security code and every message box with Yes.
+        ' Answers the logon dialog with the security code, every message box with Yes and closes any other box.
         Dim answerer As New Timer With {.Interval = 100}
         AddHandler answerer.Tick, Sub()
                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
@@ -34,6 +35,9 @@ Public Class MainFormTests
                                               DirectCast(f, LogonForm).btnOK.PerformClick()
                                           ElseIf TypeOf f Is MessageBoxForm Then
                                               f.DialogResult = DialogResult.Yes
+                                          Else
+                                              Console.WriteLine("Closed the box " & f.Text)
+                                              f.DialogResult = DialogResult.Cancel
                                           End If
                                       Next
                                   End Sub
@@ -43,7 +47,8 @@ Public Class MainFormTests
             .AddPhraseToSentenceMethod = Sub(phrase) Console.WriteLine("IVR: add " & phrase), .PlayMethod = Sub(sync, dialOver, startPos) Console.WriteLine("IVR: play"),
             .StopPlayMethod = Sub(waitForFinish) Console.WriteLine("IVR: stop"), .ClearInputMethod = Sub() Console.WriteLine("IVR: clear input"),
             .HasCallerDisconnectedMethod = Function() callerHungUp, .HangupExceptionMethod = Sub() Throw New OperationCanceledException()}
-        Using form As New MainForm()
+        Dim form As New MainForm()
+        Try
             form.Show()
             Application.DoEvents()
             Dim logon As MethodInfo = GetType(MainForm).GetMethod("prvAgentLogon", BindingFlags.Instance Or BindingFlags.NonPublic)
@@ -62,10 +67,15 @@ Public Class MainFormTests
 
             callerHungUp = True
             Assert.ThrowsAny(Of Exception)(Sub() holding.Wait(10000))
+        Finally
+            ' Also when an assert fails: the caller hangs up, and closing the window (its logoff box answered
+            ' Yes) logs the agent off and stops the query notifications, so none reaches a disposed window.
+            callerHungUp = True
             form.Close()
-        End Using
-        answerer.Dispose()
-        script.Shutdown()
+            form.Dispose()
+            answerer.Dispose()
+            script.Shutdown()
+        End Try
     End Sub
 
 End Class

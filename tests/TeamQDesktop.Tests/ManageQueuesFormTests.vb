@@ -13,6 +13,7 @@ Public Class ManageQueuesFormTests
     Private ReadOnly m_answerer As New Timer With {.Interval = 50}
 
     Public Sub New()
+        WindowErrors.FailTheTest()
         StandIns.EnsureDatabase()
         TeamQDesktop.My.MySettings.Default.CXTTSLanguages = TTSLanguages
         ' Keeps the text of each message the editor shows and closes it, as a user reading it would.
@@ -26,6 +27,11 @@ Public Class ManageQueuesFormTests
                                             Dim grid = p.DataGridViewSelectPhrase
                                             grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) "PleaseHold".Equals(r.Cells("PhraseName").Value)).Cells("PhraseName")
                                             p.ButtonOK.PerformClick()
+                                        Next
+                                        ' Any other box (the editor's plain MessageBox.Show ones) is kept by its caption and closed.
+                                        For Each b In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not TypeOf x Is MessageBoxForm AndAlso Not TypeOf x Is SelectPhraseForm).ToList()
+                                            m_messages.Add(b.Text)
+                                            b.DialogResult = DialogResult.OK
                                         Next
                                     End Sub
         m_answerer.Start()

@@ -14,6 +14,7 @@ Public Class ManageWindowsTests
     Private ReadOnly m_answerer As New Timer With {.Interval = 50}
 
     Public Sub New()
+        WindowErrors.FailTheTest()
         StandIns.EnsureDatabase()
         RemoveTestRows()
         m_client.Startup(Cs)
@@ -33,6 +34,7 @@ Public Class ManageWindowsTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_answerer.Dispose()
+        m_client.Shutdown()
         RemoveTestRows()
     End Sub
 
