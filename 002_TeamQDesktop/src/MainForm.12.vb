@@ -502,7 +502,7 @@ Partial Public Class MainForm
                     ' The first displayed column is used because a DataGridView throws when
                     ' CurrentCell is set to a hidden cell.
                     Me.DataGridViewAgents.CurrentCell =
-                        Me.DataGridViewAgents.Rows(Row.Index).Cells(Me.DataGridViewAgents.FirstDisplayedCell.ColumnIndex)
+                        Me.DataGridViewAgents.Rows(Row.Index).Cells(If(Me.DataGridViewAgents.FirstDisplayedCell Is Nothing, 0, Me.DataGridViewAgents.FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                     If SelectEntireRow Then
                         Me.DataGridViewAgents.Rows(Row.Index).Selected = True
                     End If

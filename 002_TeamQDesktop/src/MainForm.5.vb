@@ -560,7 +560,7 @@ Partial Public Class MainForm
                 ElseIf e.ColumnIndex = -1 Then
                     ' A row-header click has no column, so the first displayed column is used and
                     ' the whole row is selected.
-                    .CurrentCell = .Rows(e.RowIndex).Cells(.FirstDisplayedCell.ColumnIndex)
+                    .CurrentCell = .Rows(e.RowIndex).Cells(If(.FirstDisplayedCell Is Nothing, 0, .FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                     .CurrentRow.Selected = True
                 Else
                     .CurrentCell = .Rows(e.RowIndex).Cells(e.ColumnIndex)

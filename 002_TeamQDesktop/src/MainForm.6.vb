@@ -231,7 +231,7 @@ Partial Public Class MainForm
                 .CurrentCell = Nothing
             ElseIf e.ColumnIndex = -1 Then
                 ' Row header cell mouse down
-                .CurrentCell = .Rows(e.RowIndex).Cells(.FirstDisplayedCell.ColumnIndex)
+                .CurrentCell = .Rows(e.RowIndex).Cells(If(.FirstDisplayedCell Is Nothing, 0, .FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                 .CurrentRow.Selected = True
                 prvCallsContextMenuBuildRowLinks(.Rows(e.RowIndex))
 

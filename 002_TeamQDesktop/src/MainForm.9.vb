@@ -257,7 +257,7 @@ Partial Public Class MainForm
                     ' Each DisplayIndex assignment shifts the other columns, so positions are
                     ' applied in ascending order to place columns left to right.
                     cols = From c In cols
-                           Order By c.Element(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value Ascending
+                           Order By Convert.ToInt32(c.Element(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Ascending
                            Select c
 
                     For Each col In cols
@@ -267,6 +267,10 @@ Partial Public Class MainForm
                         dgCol = DataGridViewAgents.Columns(col.Elements(ns.GetName(CL_ElementName_Column_Name)).Value)
 
                         dgCol.DisplayIndex = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value)
+                        If dgCol.DisplayIndex > Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Then
+                            ' Mono's grid does not shift the others and may leave this column after the one that held its place: that one goes past the last.
+                            DataGridViewAgents.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = dgCol.DisplayIndex - 1).DisplayIndex = DataGridViewAgents.Columns.Count
+                        End If
                         dgCol.DefaultCellStyle.Format = col.Elements(ns.GetName(CL_ElementName_Column_Format)).Value
                         dgCol.HeaderText = col.Elements(ns.GetName(CL_ElementName_Column_HeaderText)).Value
                         dgCol.Width = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_Width)).Value)
@@ -306,7 +310,7 @@ Partial Public Class MainForm
                            Select c
 
                     cols = From c In cols
-                           Order By c.Element(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value Ascending
+                           Order By Convert.ToInt32(c.Element(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Ascending
                            Select c
 
                     For Each col In cols
@@ -316,6 +320,10 @@ Partial Public Class MainForm
                         dgCol = DataGridViewCalls.Columns(col.Elements(ns.GetName(CL_ElementName_Column_Name)).Value)
 
                         dgCol.DisplayIndex = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value)
+                        If dgCol.DisplayIndex > Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Then
+                            ' Mono's grid does not shift the others and may leave this column after the one that held its place: that one goes past the last.
+                            DataGridViewCalls.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = dgCol.DisplayIndex - 1).DisplayIndex = DataGridViewCalls.Columns.Count
+                        End If
                         dgCol.DefaultCellStyle.Format = col.Elements(ns.GetName(CL_ElementName_Column_Format)).Value
                         dgCol.HeaderText = col.Elements(ns.GetName(CL_ElementName_Column_HeaderText)).Value
                         dgCol.Width = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_Width)).Value)
@@ -353,7 +361,7 @@ Partial Public Class MainForm
                            Select c
 
                     cols = From c In cols
-                           Order By c.Element(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value Ascending
+                           Order By Convert.ToInt32(c.Element(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Ascending
                            Select c
 
                     For Each col In cols
@@ -361,6 +369,10 @@ Partial Public Class MainForm
                         dgCol = DataGridViewCallbacks.Columns(col.Elements(ns.GetName(CL_ElementName_Column_Name)).Value)
 
                         dgCol.DisplayIndex = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value)
+                        If dgCol.DisplayIndex > Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Then
+                            ' Mono's grid does not shift the others and may leave this column after the one that held its place: that one goes past the last.
+                            DataGridViewCallbacks.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = dgCol.DisplayIndex - 1).DisplayIndex = DataGridViewCallbacks.Columns.Count
+                        End If
                         dgCol.DefaultCellStyle.Format = col.Elements(ns.GetName(CL_ElementName_Column_Format)).Value
                         dgCol.HeaderText = col.Elements(ns.GetName(CL_ElementName_Column_HeaderText)).Value
                         dgCol.Width = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_Width)).Value)

@@ -277,7 +277,7 @@ Public Class ManageAgentsForm
         End Select
     End Sub
     Private Sub DataGridViewAgents_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewAgents.CellValueChanged
-        TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & DataGridViewAgents.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString)
+        TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & Convert.ToString(DataGridViewAgents.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
         ' Committing the row edit right away moves the value into the DataTable. HasChanges and
         ' the button states then see it without the user leaving the row, and a new row is
         ' committed as soon as one value changes.

@@ -653,7 +653,7 @@ Public Class ManageBusyCodesForm
     ''' </summary>
     Private Sub DataGridViewBusyCodes_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBusyCodes.CellValueChanged
         Dim RowPending As Boolean
-        TeamQTrace.TraceDebug(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & DataGridViewBusyCodes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString)
+        TeamQTrace.TraceDebug(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & Convert.ToString(DataGridViewBusyCodes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
         'Make sure the row validates OK
         RowPending = DataGridViewBusyCodes.Rows(e.RowIndex).ErrorText.Length > 0
 

@@ -387,9 +387,9 @@ Partial Public Class ManageLogsForm
 
         If (e.ColumnIndex = DataGridViewQueueLog.Columns("InputType").Index) Then
 
-            ' Only the displayed text changes. The underlying value stays "Unknown" for filters
-            ' and sorting.
-            If (e.Value = "Unknown") Then
+            ' Only the displayed text changes; the stored number stays for filters and sorting.
+            ' Its text is compared: Windows hands in the item's name here, Mono the number.
+            If (e.Value.ToString = "Unknown") Then
 
                 e.Value = ""
                 e.FormattingApplied = True
@@ -399,7 +399,7 @@ Partial Public Class ManageLogsForm
         ElseIf (e.ColumnIndex = DataGridViewQueueLog.Columns("CallEndStatus").Index) Then
 
             ' A "None" end status is shown blank. Any other value keeps the default formatting.
-            If (e.Value = "None") Then
+            If (e.Value.ToString = "None") Then
 
                 e.Value = ""
                 e.FormattingApplied = True

@@ -744,7 +744,8 @@ Partial Public Class ManageRecordingsForm
         fileNameTemplate = fileNameTemplate.Replace("@CallStartTime", callStartTime.ToString("yyyy-MM-dd.HH-mm-ss"))
 
         ' Characters not allowed in file names are removed, so an agent name "A/B" becomes "AB".
-        Return _removeInvalidFilePathCharacters(fileNameTemplate, "")
+        ' The ".wav" is proposed too: Mono's dialog takes ".09-16-15" for the extension and adds none.
+        Return _removeInvalidFilePathCharacters(fileNameTemplate, "") & ".wav"
 
     End Function
 

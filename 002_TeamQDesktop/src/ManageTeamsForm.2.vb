@@ -86,7 +86,7 @@ Partial Public Class ManageTeamsForm
                 If Not DataGridViewTeams.Rows(e.RowIndex).IsNewRow Then
                     ' row is a current row and a valid row
 
-                    teamid = DataGridViewTeams.Rows(e.RowIndex).Cells("TeamID").Value.ToString
+                    teamid = Convert.ToString(DataGridViewTeams.Rows(e.RowIndex).Cells("TeamID").Value)
                     AllowIdle = CBool(DataGridViewTeams.Rows(e.RowIndex).Cells("AllowIdle").Value)
 
                     ' AllowPending is shown only for teams that do not allow idle.

@@ -485,16 +485,24 @@ Partial Public Class ManageTeamsForm
         RemoveHandler m_MembersBindingSource.CurrentItemChanged, AddressOf m_MembersBindingSource_CurrentItemChanged
         ' The handler is detached while the rows are replaced, so clearing and refilling do not
         ' raise it for rows that are being discarded.
+        ' The grids hear of the reload only once it is done: Mono's grid adds a blank row when the
+        ' first row comes back into an emptied list.
+        m_MembersBindingSource.RaiseListChangedEvents = False
         m_MembersDataTable.Clear()
         m_MembersDataAdapter.Fill(m_MembersDataTable)
+        m_MembersBindingSource.RaiseListChangedEvents = True
+        m_MembersBindingSource.ResetBindings(False)
         AddHandler m_MembersBindingSource.CurrentItemChanged, AddressOf m_MembersBindingSource_CurrentItemChanged
 
         ' Both team handlers are detached, so the members and assignments are not re-filtered
         ' mid-reload against a half-filled teams table.
         RemoveHandler m_TeamsBindingSource.CurrentChanged, AddressOf m_TeamsBindingSource_CurrentChanged
         RemoveHandler m_TeamsBindingSource.CurrentItemChanged, AddressOf m_TeamsBindingSource_CurrentItemChanged
+        m_TeamsBindingSource.RaiseListChangedEvents = False
         m_TeamsDataTable.Clear()
         m_TeamsDataAdapter.Fill(m_TeamsDataTable)
+        m_TeamsBindingSource.RaiseListChangedEvents = True
+        m_TeamsBindingSource.ResetBindings(False)
         AddHandler m_TeamsBindingSource.CurrentChanged, AddressOf m_TeamsBindingSource_CurrentChanged
         AddHandler m_TeamsBindingSource.CurrentItemChanged, AddressOf m_TeamsBindingSource_CurrentItemChanged
 
@@ -502,8 +510,11 @@ Partial Public Class ManageTeamsForm
         prvSetMembersFilter()
 
         RemoveHandler m_CodeAssignmentsBindingSource.CurrentItemChanged, AddressOf m_CodeAssignmentsBindingSource_CurrentItemChanged
+        m_CodeAssignmentsBindingSource.RaiseListChangedEvents = False
         m_CodeAssignmentsDataTable.Clear()
         m_CodeAssignmentsDataAdapter.Fill(m_CodeAssignmentsDataTable)
+        m_CodeAssignmentsBindingSource.RaiseListChangedEvents = True
+        m_CodeAssignmentsBindingSource.ResetBindings(False)
         AddHandler m_CodeAssignmentsBindingSource.CurrentItemChanged, AddressOf m_CodeAssignmentsBindingSource_CurrentItemChanged
 
         ' Reads the current team row, so it must follow the teams reload.
@@ -517,7 +528,7 @@ Partial Public Class ManageTeamsForm
                     If ((currentRow.Cells("GUID").Value IsNot Nothing) AndAlso (currentRow.Cells("GUID").Value.ToString = strCurrentTeamGUID)) Then
                         Dim Index As Integer = currentRow.Index
                         '--- NOTE: CurrentCell will throw an error if Rows(x) column is not displayed within the grid's viewport
-                        .CurrentCell = .Rows(Index).Cells(.FirstDisplayedCell.ColumnIndex)
+                        .CurrentCell = .Rows(Index).Cells(If(.FirstDisplayedCell Is Nothing, 0, .FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                         Exit For
                     End If
                 Next
@@ -530,7 +541,7 @@ Partial Public Class ManageTeamsForm
                     If ((currentRow.Cells("GUID").Value IsNot Nothing) AndAlso (currentRow.Cells("GUID").Value.ToString = strCurrentMemberGUID)) Then
                         Dim Index As Integer = currentRow.Index
                         '--- NOTE: CurrentCell will throw an error if Rows(x) column is not displayed within the grid's viewport
-                        .CurrentCell = .Rows(Index).Cells(.FirstDisplayedCell.ColumnIndex)
+                        .CurrentCell = .Rows(Index).Cells(If(.FirstDisplayedCell Is Nothing, 0, .FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                         Exit For
                     End If
                 Next
@@ -542,7 +553,7 @@ Partial Public Class ManageTeamsForm
                     If ((currentRow.Cells("GUID").Value IsNot Nothing) AndAlso (currentRow.Cells("GUID").Value.ToString = strCurrentCodeAssignmentGUID)) Then
                         Dim Index As Integer = currentRow.Index
                         '--- NOTE: CurrentCell will throw an error if Rows(x) column is not displayed within the grid's viewport
-                        .CurrentCell = .Rows(Index).Cells(.FirstDisplayedCell.ColumnIndex)
+                        .CurrentCell = .Rows(Index).Cells(If(.FirstDisplayedCell Is Nothing, 0, .FirstDisplayedCell.ColumnIndex)) ' Mono leaves FirstDisplayedCell unset
                         Exit For
                     End If
                 Next

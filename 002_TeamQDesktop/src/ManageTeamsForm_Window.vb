@@ -406,7 +406,7 @@ Partial Public Class ManageTeamsForm
 
     Private Sub DataGridViewBusyCodes_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBusyCodes.CellValueChanged
 
-        TeamQTrace.TraceDebug(Reflection.MethodInfo.GetCurrentMethod.Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & DataGridViewBusyCodes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString)
+        TeamQTrace.TraceDebug(Reflection.MethodInfo.GetCurrentMethod.Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & Convert.ToString(DataGridViewBusyCodes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
 
         ' Committing here writes each cell change to the underlying DataRow at once, instead of
         ' when the row is left. HasChanges and the button states then reflect the edit
@@ -631,7 +631,7 @@ Partial Public Class ManageTeamsForm
 
     Private Sub DataGridViewMembers_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewMembers.CellValueChanged
 
-        TeamQTrace.TraceDebug(Reflection.MethodInfo.GetCurrentMethod.Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & DataGridViewMembers.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString)
+        TeamQTrace.TraceDebug(Reflection.MethodInfo.GetCurrentMethod.Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & Convert.ToString(DataGridViewMembers.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
 
         ' Committing here writes each cell change to the underlying DataRow at once, so HasChanges
         ' is already true before the user leaves the row.

@@ -28,12 +28,14 @@ Public Class MainFormTests
         End With
         ' Answers the logon dialog with the security code, every message box with Yes and closes any other box.
         Dim answerer As New Timer With {.Interval = 100}
+        Dim boxes As New List(Of String)
         AddHandler answerer.Tick, Sub()
                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
                                           If TypeOf f Is LogonForm Then
                                               DirectCast(f, LogonForm).txtPassword.Text = "1234"
                                               DirectCast(f, LogonForm).btnOK.PerformClick()
                                           ElseIf TypeOf f Is MessageBoxForm Then
+                                              boxes.Add(DirectCast(f, MessageBoxForm).LabelMessageText.Text)
                                               f.DialogResult = DialogResult.Yes
                                           Else
                                               Console.WriteLine("Closed the box " & f.Text)
@@ -56,6 +58,10 @@ Public Class MainFormTests
             ' An agent left signed in by an earlier run is signed out by the first logon (answered Yes).
             If Not form.FileLogoffToolStripMenuItem.Enabled Then logon.Invoke(form, Nothing)
             Assert.True(form.FileLogoffToolStripMenuItem.Enabled, "the agent is logged on")
+            ' The Agent Status tab lists the agent and reselects him without an error box.
+            form.TabControl.SelectedTab = form.TabPageAgents
+            Assert.Contains(form.DataGridViewAgents.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("AgentID").Value) = "1001")
+            Assert.DoesNotContain(boxes, Function(b) b.Contains("Object reference"))
 
             script.Startup(StandIns.DatabaseConnectionString)
             Dim queued As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550161"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
@@ -76,6 +82,54 @@ Public Class MainFormTests
             answerer.Dispose()
             script.Shutdown()
         End Try
+    End Sub
+
+    ' Shows a main window, answering its boxes, and runs a job in it before it is disposed.
+    Private Shared Sub WithMainForm(job As Action(Of MainForm), Optional answer As Action(Of Form) = Nothing)
+        WindowErrors.FailTheTest()
+        TeamQDesktop.My.MySettings.Default.ShowLogonOnStartup = False
+        Using form As New MainForm(), answerer As New Timer With {.Interval = 100}
+            AddHandler answerer.Tick, Sub()
+                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                              answer?.Invoke(f)
+                                              f.DialogResult = If(TypeOf f Is MessageBoxForm, DialogResult.Yes, DialogResult.OK)
+                                          Next
+                                      End Sub
+            answerer.Start()
+            form.Show()
+            Application.DoEvents()
+            job(form)
+        End Using
+    End Sub
+
+    ' A saved calls-grid column order comes back at the next start: DisplayIndex 10 follows 2, and each
+    ' column takes its own place.
+    <Fact>
+    Public Sub SavedColumnOrderIsRestored()
+        With TeamQDesktop.My.MySettings.Default
+            .CallsGridColumnSettings = ""
+            ' An empty setting is filled with the grid's own layout at the start.
+            WithMainForm(Sub(form) Return)
+            Dim saved = XElement.Parse(.CallsGridColumnSettings)
+            Dim placed = saved.Elements("Column").Where(Function(c) c.Element("DisplayIndex").Value <> "-1").ToList()
+            ' The user has turned the order round.
+            For i = 0 To placed.Count - 1
+                placed(i).Element("DisplayIndex").Value = (placed.Count - 1 - i).ToString()
+            Next
+            .CallsGridColumnSettings = saved.ToString()
+            WithMainForm(Sub(form) Assert.Equal(placed.Select(Function(c) c.Element("Name").Value).Reverse(),
+                                                form.DataGridViewCalls.Columns.Cast(Of DataGridViewColumn)().OrderBy(Function(c) c.DisplayIndex).Select(Function(c) c.Name)))
+        End With
+    End Sub
+
+    ' Help > About names the program in its title.
+    <Fact>
+    Public Sub AboutNamesTheProgram()
+        Dim title As String = Nothing
+        WithMainForm(Sub(form)
+                         form.HelpAboutToolStripMenuItem.PerformClick()
+                     End Sub, Sub(f) If TypeOf f Is AboutForm Then title = f.Text)
+        Assert.Equal("About TeamQ Desktop Client", title)
     End Sub
 
 End Class

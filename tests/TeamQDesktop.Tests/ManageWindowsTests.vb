@@ -40,7 +40,7 @@ Public Class ManageWindowsTests
 
     ' The rows these tests add, so that a reused database starts and ends without them.
     Private Shared Sub RemoveTestRows()
-        For Each statement In {"DELETE FROM CallQueue WHERE CallID = 7001", "DELETE FROM CallLog WHERE CallID IN (9001, 9002)",
+        For Each statement In {"DELETE FROM CallQueue WHERE CallID = 7001", "DELETE FROM CallLog WHERE CallID IN (9001, 9002)", "DELETE FROM QueueEventLog WHERE CallID = 9003",
                          "DELETE FROM CallRecordings WHERE CallID = 9101", "DELETE FROM Teams WHERE TeamID IN ('71', '72')",
                          "DELETE FROM Memberships WHERE AgentGUID IN (SELECT GUID FROM Agents WHERE AgentID = '4711')",
                          "DELETE FROM Agents WHERE AgentID = '4711'",
@@ -112,6 +112,15 @@ Public Class ManageWindowsTests
             teams.RemoveAt(teams.Find("TeamID", "71"))
             Click(form.ButtonAccept)
             Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Teams WHERE TeamID = '71'")))
+        End Using
+    End Sub
+
+    ' Teams: Refresh with the grids shown reloads them and keeps the current team.
+    <Fact>
+    Public Sub TeamsGridsReloadWhileShown()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Click(form.ButtonRefresh)
+            Assert.Equal("10", CStr(form.DataGridViewTeams.CurrentRow.Cells("TeamID").Value))
         End Using
     End Sub
 
@@ -200,6 +209,63 @@ Public Class ManageWindowsTests
         End Using
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM CallLog WHERE CallID = 9002")))
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CallLog WHERE CallID = 9001")))
+    End Sub
+
+    ' Logs: the Queue Log tab lists and formats an event of today (InputType Unknown, CallEndStatus None).
+    <Fact>
+    Public Sub QueueLogListsAnEvent()
+        Scalar("INSERT INTO QueueEventLog (GUID, EventDateTime, CallID, ActionType, InputType, CallEndStatus, AgentID) VALUES (@p0, @p1, 9003, 0, 0, -1, '1001')", Guid.NewGuid(), DateTime.Now)
+        Using form = Shown(New ManageLogsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True})
+            form.TabControlLogs.SelectedTab = form.TabPageQueueLog
+            Dim row = form.DataGridViewQueueLog.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("CallID").FormattedValue) = "9003")
+            Assert.NotNull(row.Cells("InputType").FormattedValue)
+            Assert.NotNull(row.Cells("CallEndStatus").FormattedValue)
+        End Using
+    End Sub
+
+    ' Busy codes: a value typed into the grid's new row, whose other cells still hold nothing, is taken.
+    <Fact>
+    Public Sub BusyCodeNewRowCellChanges()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            GetType(DataGridView).GetMethod("OnCellValueChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(0, grid.NewRowIndex)})
+        End Using
+    End Sub
+
+    ' Recordings: Save As proposes a .wav name, and each segment is saved as a .wav file.
+    <Fact>
+    Public Sub RecordingIsSavedAsWav()
+        StandIns.EnsureCXServer()
+        Settings.CXUserMailbox = "1001"
+        Const segment As String = "<Segment><SpeechFolder>MIT_1\Content\Contacts\Voice</SpeechFolder><MixedObjectID>100000001</MixedObjectID></Segment>"
+        Scalar("INSERT INTO CallRecordings (CallGuid, CallID, CallStartTime, CallType, AgentID, AgentName, TeamID, TeamName, QueueID, QueueName, SessionStatus, Recording, SaveRecording) " &
+               "VALUES (@p0, 9101, @p1, 0, '1001', 'Admin Agent', '10', 'Support', '500', 'Support Queue', 3, @p2, 1)", Guid.NewGuid(), DateTime.Now, "<Recording>" & segment & segment & "</Recording>")
+        Using form = Shown(New ManageRecordingsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True, .UserSecurityCode = "1234"})
+            Dim recordings = DirectCast(form.DataGridViewCallRecordings.DataSource, BindingSource)
+            recordings.Position = recordings.Find("CallID", 9101)
+            ' The user takes the proposed name with the dialog's own Save button.
+            m_answerer.Stop()
+            Dim saver As New Timer With {.Interval = 50}
+            AddHandler saver.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                           Dim all As New List(Of Control) From {f}
+                                           Dim i = 0
+                                           Do While i < all.Count
+                                               all.AddRange(all(i).Controls.Cast(Of Control)())
+                                               i += 1
+                                           Loop
+                                           If TypeOf f Is MessageBoxForm Then f.DialogResult = DialogResult.OK Else all.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
+                                       Next
+                                   End Sub
+            saver.Start()
+            form.FileSaveAsToolStripMenuItem.PerformClick()
+            saver.Dispose()
+        End Using
+        Dim saved = IO.Directory.GetFiles(My.Computer.FileSystem.SpecialDirectories.MyDocuments, "CallID-9101_*")
+        Array.ForEach(saved, AddressOf IO.File.Delete)
+        Assert.Equal(2, saved.Length)
+        Assert.All(saved, Sub(f) Assert.EndsWith(".wav", f))
+        Assert.Contains(saved, Function(f) f.EndsWith("+1.wav"))
     End Sub
 
     ' Recordings: a recording on the CX stand-in is downloaded and opened by the player, and marked to keep.
