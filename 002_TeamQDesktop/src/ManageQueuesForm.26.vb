@@ -656,6 +656,7 @@ Partial Public Class ManageQueuesForm
 
         newActionBoolColumn = New DataGridViewCheckBoxColumn
         With newActionBoolColumn
+            .CellTemplate = New ActionTypeCheckBoxCell
             .Name = "ActionType"
             .HeaderText = ""
             .DataPropertyName = .Name
@@ -819,6 +820,18 @@ Partial Public Class ManageQueuesForm
 
 
     End Sub
+
+    ''' <summary>
+    ''' The choices grid's check box: a tick is parsed into the column's TrueValue or FalseValue, as
+    ''' Windows' cell does. Mono's cell hands its Boolean on as it is, which the Int32 ActionType
+    ''' refuses, and the choice stays locked.
+    ''' </summary>
+    Private Class ActionTypeCheckBoxCell
+        Inherits DataGridViewCheckBoxCell
+        Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As DataGridViewCellStyle, formattedValueTypeConverter As TypeConverter, valueTypeConverter As TypeConverter) As Object
+            Return If(CBool(formattedValue), TrueValue, FalseValue)
+        End Function
+    End Class
 
     Private Sub prvMenuSelectionsGridEditingControlShowing(ByVal sender As DataGridView, ByVal e As DataGridViewEditingControlShowingEventArgs)
 

@@ -391,6 +391,12 @@ Partial Public Class ManageQueuesForm
         If m_QueuesBindingSource.Current IsNot Nothing Then
             currentGUIDString = CType(m_QueuesBindingSource.Current, DataRowView).Row.Item("GUID").ToString
         End If
+        ' The grids' sources tell nothing while the tables are cleared and refilled, then rebind once: Mono's
+        ' grid adds a pending new row during the clear and is left without rows.
+        Dim gridSources = {m_QueuesBindingSource, m_PhraseCatalogBindingSource}
+        For Each source In gridSources
+            source.RaiseListChangedEvents = False
+        Next
         m_QueuesFormDataSet.Clear()
 
         m_TeamsDataAdapter.Fill(m_TeamsDataTable)
@@ -407,6 +413,10 @@ Partial Public Class ManageQueuesForm
         m_MenuItemsDataAdapter.Fill(m_MenuItemsDataTable)
         m_SelectionItemsDataAdapter.Fill(m_SelectionItemsDataTable)
         m_MenuSelectionItemsDataAdapter.Fill(m_MenuSelectionItemsDataTable)
+        For Each source In gridSources
+            source.RaiseListChangedEvents = True
+            source.ResetBindings(False)
+        Next
 
         ' This is called after the phrase catalog is filled, so autocomplete matches the reloaded
         ' names.

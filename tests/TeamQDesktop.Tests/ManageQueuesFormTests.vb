@@ -65,8 +65,7 @@ Public Class ManageQueuesFormTests
         GetType(ManageQueuesForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
     End Sub
 
-    ' Accept without the reload (as closing the window saves): the tests reopen the window to read back, and
-    ' Mono's grid loses its rows when the form refills its tables in place.
+    ' Accept without the reload (as closing the window saves): the tests reopen the window to read back.
     Private Sub Save(f As ManageQueuesForm)
         Run(f, "prvAcceptDataChanges", True)
         Assert.Empty(m_messages)
@@ -149,6 +148,10 @@ Public Class ManageQueuesFormTests
         Assert.Equal("QueueID 500 already exists", row.RowError)
         row("QueueID") = ""
         Assert.Equal("QueueID cannot be blank", row.RowError)
+        ' A queue's own ID written back, as Mono's grid does when the user leaves the cell, is no duplicate.
+        Dim seeded = SelectQueue(f, "500").Row
+        seeded("QueueID") = "500"
+        Assert.Equal("", seeded.RowError)
     End Sub
 
     <Fact>
@@ -270,5 +273,46 @@ Public Class ManageQueuesFormTests
         q.Row.Delete()
         Save(f3)
         Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '" & newID & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub CloseClosesAQueueWithoutAnOverflowPriority()
+        Dim f = Open()
+        SelectQueue(f, "500")
+        f.Close()
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AcceptKeepsTheRowsOfTheQueueGridAndThePhraseCatalog()
+        Dim f = Open()
+        AddQueue(f, NewQueueID())
+        Run(f, "ButtonAccept_Click", f, EventArgs.Empty)
+        For Each pair In {({"DataGridViewQueues", "m_QueuesDataTable"}), ({"DataGridViewPhraseCatalog", "m_PhraseCatalogDataTable"})}
+            Dim shown = DirectCast(Member(f, pair(0)), DataGridView).Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow)
+            Assert.Equal(DirectCast(Member(f, pair(1)), DataTable).Rows.Count, shown)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ATickedChoiceIsSaved()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        OpenTab(f, "TabPageStandardInput")
+        Dim enabled = DirectCast(Member(f, "CheckBoxSelectionEnabled"), CheckBox)
+        enabled.Checked = True
+        Run(f, "CheckBoxSelectionEnabled_MouseUp", enabled, Nothing)
+        ' The user's click on the first choice's check box: the cell takes the tick, the grid's handler commits it.
+        Dim grid = DirectCast(Member(f, "DataGridViewInputSelectionChoices"), DataGridView)
+        grid.CurrentCell = grid.Rows(0).Cells("ActionType")
+        grid.BeginEdit(False)
+        DirectCast(grid.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = True
+        Run(f, "DataGridViewInputSelectionChoices_CellContentClick", grid, New DataGridViewCellEventArgs(0, 0))
+        Dim choice = Member(f, "_selectionMenuItems").Items(0).GUID.ToString()
+        Save(f)
+
+        SelectQueue(Open(), id)
+        Assert.Equal(11, CInt(Rows(m_forms(1), "m_MenuItemsDataTable", "GUID = '" & choice & "'")(0)("ActionType")))
     End Sub
 End Class
