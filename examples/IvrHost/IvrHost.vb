@@ -4,6 +4,8 @@
 ''' takes it, completes the transfer (or reports the timeout, overflow or callback) and hangs up.
 ''' IvrHost.exe [--db "connection string"] [--team 10] [--ani 5551234] [--dnis 8005550100] [--input 42]
 '''             [--timeout 120] [--overflow 10]      (Ctrl+C while on hold: the caller hangs up)
+''' IvrHost.exe --queue 600 [--db ...] [--ani ...] [--dnis ...] [--input ...]   (the queue's settings instead of
+'''             --team, --timeout and --overflow; the queue's menus and inputs are the IVR's own script)
 ''' </summary>
 Module IvrHost
     Private m_callerHungUp As Boolean
@@ -11,7 +13,7 @@ Module IvrHost
     Function Main(args As String()) As Integer
         Dim opt As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
             {"db", "Data Source=127.0.0.1,1433;Initial Catalog=TeamQ;User ID=teamqadmin;Password=TeamQ-Admin1"},
-            {"team", "10"}, {"ani", "5551234"}, {"dnis", "8005550100"}, {"input", ""}, {"timeout", "120"}, {"overflow", ""}}
+            {"team", "10"}, {"ani", "5551234"}, {"dnis", "8005550100"}, {"input", ""}, {"timeout", "120"}, {"overflow", ""}, {"queue", ""}}
         For i = 0 To args.Length - 2 Step 2
             opt(args(i).TrimStart("-"c)) = args(i + 1)
         Next
@@ -34,19 +36,41 @@ Module IvrHost
         Dim qcall As TeamQCall = Nothing
         Try
             tq.Startup(opt("db"))
+            ' A queue gives the team, the call's priority and hold audio list, the overflow team, wait and
+            ' priority, and the maximum wait (a prompt interval for each prompt and one more), which the call
+            ' waits in its team, or, with an overflow team, in the overflow team after the overflow wait.
+            Dim queue As TeamQQueue = Nothing
+            If opt("queue") <> "" Then
+                If Not tq.ScriptData.IsQueue(opt("queue")) Then Throw New ArgumentException("Unknown queue " & opt("queue"))
+                queue = tq.ScriptData.GetQueueInfo(opt("queue"))
+                opt("team") = queue.PrimaryTeam.Team.TeamID
+                opt("timeout") = ((queue.PromptCount + 1) * queue.PromptInterval).ToString()
+                opt("overflow") = If(queue.OverflowTeam?.Team?.TeamID, "")
+            End If
             Dim team As TeamQTeam = tq.GetTeam(opt("team"))
             If team Is Nothing Then Throw New ArgumentException("Unknown team " & opt("team"))
             Dim caller As New TeamQGridValue(opt("ani"))
             Dim input As TeamQGridValue = If(opt("input") = "", Nothing, New TeamQGridValue(opt("input")))
-            qcall = tq.CreateCall(team.TeamID, caller, New TeamQGridValue(opt("dnis")), caller, input, Nothing)
+            qcall = tq.CreateCall(queue?.QueueID, team.TeamID, If(queue?.CallPriority, 0), caller, New TeamQGridValue(opt("dnis")), caller, input, Nothing, Nothing)
+            Dim holdPhrase = "HoldMusic", firstWait = CInt(opt("timeout"))
+            If queue IsNot Nothing Then
+                With queue.HoldMusicList.MusicList
+                    holdPhrase = ""
+                    qcall.QueueParameters.HoldPhraseList = .Items.OrderBy(Function(i) i.ListItem).Select(Function(i) i.SpeechItem.Phrase.PhraseName).ToList()
+                    qcall.QueueParameters.HoldPhraseListPlayMode = .PlayMode
+                    qcall.QueueParameters.HoldPhraseListFillMode = .FillMode
+                End With
+                If opt("overflow") <> "" Then firstWait = queue.OverflowWaitSeconds
+            End If
             qcall.LineNumber = 1
             qcall.Initialize()
             Say("call " & qcall.CallID & " for team " & team.TeamID & " (" & team.TeamName & "): " & tq.TeamAgentsAvailable(team.TeamID) & " agent(s) available, " & tq.TeamCallsWaiting(team.TeamID) & " call(s) waiting")
 
-            Dim status As TeamQCallStatus = qcall.QueueForAgent("HoldMusic", CInt(opt("timeout")))
+            Dim status As TeamQCallStatus = qcall.QueueForAgent(holdPhrase, firstWait)
             If status <> TeamQCallStatus.AgentReady AndAlso status <> TeamQCallStatus.Message AndAlso status <> TeamQCallStatus.Route AndAlso opt("overflow") <> "" Then
-                Say("no agent took the call: overflow to team " & opt("overflow"))
-                If qcall.Overflow(opt("overflow"), -1) Then status = qcall.QueueForAgent("HoldMusic", CInt(opt("timeout")))
+                Dim priority = If(queue Is Nothing, -1, queue.OverflowPriority)
+                Say("no agent took the call: overflow to team " & opt("overflow") & If(priority = -1, "", " at priority " & priority))
+                If qcall.Overflow(opt("overflow"), priority) Then status = qcall.QueueForAgent(holdPhrase, CInt(opt("timeout")))
             End If
 
             With qcall.QueueReturnValues

@@ -5,6 +5,44 @@ Imports System.Threading.Tasks
 <Collection("TeamQ script client")>
 Public Class ScriptClientQueueTests
 
+    ' What the IVR example does with --queue: the queue as the library reads it gives the call its hold audio list
+    ' and play mode (here queue 500's list, saved with two phrases and Rotate, as the queue editor saves them).
+    <Fact>
+    Public Sub AQueuesHoldAudioListPlaysInItsPlayModeWhileTheCallWaits()
+        Using db As New SqlClient.SqlConnection(StandIns.DatabaseConnectionString), line As New IvrLine(), desk As New DesktopAgent()
+            db.Open()
+            Dim sql = Sub(text As String, values As Object())
+                          Using cmd As New SqlClient.SqlCommand(text, db)
+                              For i = 0 To values.Length - 1
+                                  cmd.Parameters.AddWithValue("@p" & i, values(i))
+                              Next
+                              cmd.ExecuteNonQuery()
+                          End Using
+                      End Sub
+            Dim list As New Guid("C1000000-0000-0000-0000-000000000500")
+            sql("DELETE FROM QueueMusicListItems WHERE MusicListGuid = @p0", {list})
+            sql("UPDATE QueueMusicLists SET PlayMode = @p1 WHERE GUID = @p0", {list, CInt(TeamQMusicListPlayModes.Rotate)})
+            Dim phrases = {"F0000000-0000-0000-0000-000000000002", "F0000000-0000-0000-0000-000000000001"}
+            For listItem = 0 To 1
+                Dim item = Guid.NewGuid()
+                sql("INSERT INTO QueueSpeechItems (GUID, PhraseGuid) VALUES (@p0, @p1)", {item, New Guid(phrases(listItem))})
+                sql("INSERT INTO QueueMusicListItems (GUID, MusicListGuid, ListItem, SpeechItem) VALUES (@p0, @p1, @p2, @p3)", {Guid.NewGuid(), list, listItem, item})
+            Next
+
+            Dim queue = line.Client.ScriptData.GetQueueInfo("500")
+            Dim c = line.Client.CreateCall(queue.QueueID, queue.PrimaryTeam.Team.TeamID, queue.CallPriority, New TeamQGridValue("5550100"), Nothing, Nothing, Nothing, Nothing, Nothing)
+            c.Initialize()
+            With queue.HoldMusicList.MusicList
+                c.QueueParameters.HoldPhraseList = .Items.OrderBy(Function(i) i.ListItem).Select(Function(i) i.SpeechItem.Phrase.PhraseName).ToList()
+                c.QueueParameters.HoldPhraseListPlayMode = .PlayMode
+            End With
+            Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent(1))
+            Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent(1))
+
+            Assert.Equal({"add PleaseHold", "add Welcome"}, line.Done.Where(Function(d) d.StartsWith("add")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TheAgentTakesTheCallWhileTheCallerHearsHoldAudio()
         Using line As New IvrLine(), desk As New DesktopAgent()
