@@ -148,10 +148,14 @@ Public Class ManageQueuesFormTests
         Assert.Equal("QueueID 500 already exists", row.RowError)
         row("QueueID") = ""
         Assert.Equal("QueueID cannot be blank", row.RowError)
-        ' A queue's own ID written back, as Mono's grid does when the user leaves the cell, is no duplicate.
+        ' A queue's own ID or a phrase's own name written back, as Mono's grids do when the user leaves the cell,
+        ' is no duplicate.
         Dim seeded = SelectQueue(f, "500").Row
         seeded("QueueID") = "500"
         Assert.Equal("", seeded.RowError)
+        Dim phrase = Rows(f, "m_PhraseCatalogDataTable", "PhraseName = 'PleaseHold'")(0)
+        phrase("PhraseName") = "PleaseHold"
+        Assert.Equal("", phrase.RowError)
     End Sub
 
     <Fact>
