@@ -1,6 +1,6 @@
-Imports TeamQDesktop.CXWebServices
-Imports TeamQDesktop.CXWebServices.CCXAPI
-Imports TeamQDesktop.CXWebServices.LineManagerTypes
+Imports CXWebServices
+Imports CXWebServices.CCXAPI
+Imports CXWebServices.LineManagerTypes
 Imports SOAP = System.Web.Services.Protocols
 
 ''' <summary>

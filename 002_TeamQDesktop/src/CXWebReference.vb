@@ -8,12 +8,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.ComponentModel
-Imports System.Web.Services
-Imports System.Web.Services.Protocols
-Imports System.Xml
-Imports System.Xml.Serialization
-
 Namespace CXWebReference
 
     <System.Diagnostics.DebuggerStepThroughAttribute(),

@@ -1,4 +1,3 @@
-Imports BELNETIA.TeamQClient
 Partial Public Class ManageLogsForm
     Inherits System.Windows.Forms.Form
 

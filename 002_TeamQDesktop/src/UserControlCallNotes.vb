@@ -1,7 +1,3 @@
-Imports System.ComponentModel
-Imports BELNETIA.TeamQClient
-Imports BELNETIA.TeamQClient.TeamQDesktopData
-
 ''' <summary>
 ''' The call notes editor that CallNotesForm hosts: the notes of one call (created, owner, text), a
 ''' box to add a note, and Save and Close buttons. Saving raises SubmitChanges with the whole list.

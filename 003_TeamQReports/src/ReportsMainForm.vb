@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The reports program's main window: starts tracing, loads the user field labels, signs the
 ''' user on, opens the database and lists the report kinds; each one opens in a ReportViewForm.

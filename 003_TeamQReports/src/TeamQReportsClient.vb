@@ -1,8 +1,6 @@
 Option Strict On
 Option Explicit On
 
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' Owns the reports program's data object: opens it on a connection string, closes it, and hands
 ''' its trace text on to the method set in TraceMessageMethod.

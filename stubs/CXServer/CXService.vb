@@ -4,9 +4,6 @@
 ' A telephony line is a device, so a line here is a simple state: a call to a number that no other
 ' line is using connects at once, one that is in use answers Busy, and a recording is silence of the
 ' recorded length. Recordings are served from the recordings/ folder.
-Imports System.IO
-Imports System.Threading
-Imports <xmlns:cx="http://www.avstgroup.com/CXIf">
 
 ''' <summary>A CX error, sent as a SOAP fault. The client reads CXNumber = (HRESULT And &amp;HFFFF) - &amp;H1FF.</summary>
 Public Class CXFault

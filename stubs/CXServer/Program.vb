@@ -3,10 +3,6 @@
 ' the XML command inside to CXService and sends back its reply, or a SOAP fault carrying the CX
 ' error (HRESULT and description) as nsm:Error and nsm:Description.
 '   CXServer [--port 18276] [--data <folder with mailboxes.xml and recordings/>]
-Imports System.IO
-Imports System.Net
-Imports System.Text
-Imports System.Threading.Tasks
 
 Module Program
 

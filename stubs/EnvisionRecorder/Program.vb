@@ -5,11 +5,6 @@
 ' adds the call's tags, and api/capture/end with the token closes it. No audio is captured; each
 ' closed session is appended as one JSON line (times, pauses, tags) to captures.jsonl.
 '   EnvisionRecorder [--port 36847] [--data <folder for captures.jsonl>]
-Imports System.IO
-Imports System.Net
-Imports System.Text
-Imports System.Text.Json
-Imports System.Text.Json.Nodes
 
 Module Program
 

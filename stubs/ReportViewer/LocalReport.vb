@@ -1,9 +1,6 @@
 ' Stand-in for the Microsoft.Reporting.WinForms report control library, which can't be had here: the
 ' types the reports program uses, with only the members it calls. See ReportViewer.vb for what the
 ' control shows.
-Imports System.Collections.ObjectModel
-Imports System.Collections.Specialized
-Imports System.ComponentModel
 
 Namespace Microsoft.Reporting.WinForms
 

@@ -13,9 +13,6 @@
 ' Expressions are text or =Fields!Name.Value, =Parameters!Name.Value, =Not Parameters!Name.Value.
 ' Subreports get their data through LocalReport.SubreportProcessing; a row's link raises
 ' Drillthrough and shows the target report, and Back returns to the report before it.
-Imports System.ComponentModel
-Imports System.IO
-Imports System.Text.RegularExpressions
 
 Namespace Microsoft.Reporting.WinForms
 

@@ -2,7 +2,6 @@
 ' A command that carries a notification request subscribes to the tables its statements read; the first
 ' change of one of those tables puts a QueryNotification message in the subscriber's queue, where a
 ' waiting WAITFOR(RECEIVE ...) picks it up.
-Imports System.Threading
 
 Public Module Notifications
     Private ReadOnly Gate As New Object()

@@ -1,6 +1,5 @@
 ' Stand-in of the TeamQ SQL Server for this machine: what a stored procedure or table-valued function
 ' of the stand-in (Partial Class Procedures) gets from the server, and how it talks to the SQLite store.
-Imports System.Globalization
 
 Public Class SqlErrorException
     Inherits Exception

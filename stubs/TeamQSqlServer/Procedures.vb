@@ -1,7 +1,6 @@
 ' Stand-in of the TeamQ SQL Server for this machine: what the stored procedures share - parameter
 ' access, the status numbers of the library's enums (definitions.vb), and the steps that change a call
 ' or an agent and write the CallLog and AgentLog rows.
-Imports System.Xml.Linq
 
 Partial Public Class Procedures
     ' TeamQCallStatus

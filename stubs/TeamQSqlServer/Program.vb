@@ -1,11 +1,6 @@
 ' Stand-in of the TeamQ SQL Server for this machine: a small TDS server (what System.Data.SqlClient
 ' speaks) that keeps the TeamQ database in SQLite. Start: TeamQSqlServer [--port 1433] [--db teamq.db]
 ' The database file is made from Schema.sql (beside the program) when it does not exist.
-Imports System.Globalization
-Imports System.Net
-Imports System.Net.Sockets
-Imports System.Threading
-Imports System.Xml.XPath
 
 Public Module Program
     Public DbPath As String = "teamq.db"

@@ -1,7 +1,6 @@
 ' Stand-in of the TeamQ SQL Server for this machine: the small T-SQL -> SQLite translation that the
 ' statements of the TeamQ programs need ([brackets], dbo., N'..', TOP n, DATEDIFF/DATEADD/DATEPART units,
 ' CONVERT/CAST, xml .value(), table-valued functions), batch splitting and the tables a query reads.
-Imports System.Text.RegularExpressions
 
 Public Module SqlTranslator
     Public Enum TokKind

@@ -1,6 +1,5 @@
 ' Stand-in of the TeamQ SQL Server for this machine: reads a TDS request message (LOGIN7, the
 ' ALL_HEADERS of a batch or RPC, RPC parameters with their TYPE_INFO and values).
-Imports System.Numerics
 
 Public Class TdsReader
     Private ReadOnly d As Byte()

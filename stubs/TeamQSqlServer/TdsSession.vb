@@ -1,11 +1,6 @@
 ' Stand-in of the TeamQ SQL Server for this machine: one client connection. PRELOGIN, LOGIN7 against
 ' the Logins table (with the password change of SqlConnection.ChangePassword), SQL batches, RPC calls
 ' (stored procedures of class Procedures, sp_executesql), transactions, attention, query notifications.
-Imports System.IO
-Imports System.Net.Sockets
-Imports System.Reflection
-Imports System.Text.RegularExpressions
-Imports SQLitePCL
 
 Public Class TdsSession
     Private ReadOnly client As TcpClient

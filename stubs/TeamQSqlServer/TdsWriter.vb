@@ -1,7 +1,5 @@
 ' Stand-in of the TeamQ SQL Server for this machine: the TDS tokens the stand-in sends (result sets,
 ' DONE, ERROR, ENVCHANGE, LOGINACK, RETURNSTATUS, RETURNVALUE) and the column types they carry.
-Imports System.IO
-Imports System.Numerics
 
 ' One column of a result set (or the type of a returned parameter).
 Public Class ColInfo

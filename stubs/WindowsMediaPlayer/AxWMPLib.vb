@@ -4,10 +4,6 @@
 ' a device), and raises the open-, play-state, playlist, item, position and error events that
 ' ManageRecordingsForm handles. Its "full" UI is a play/pause button, a stop button and a
 ' position bar.
-Imports System.ComponentModel
-Imports System.Diagnostics
-Imports System.Drawing
-Imports WMPLib
 
 Namespace Global.AxWMPLib
 

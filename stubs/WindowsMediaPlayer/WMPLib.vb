@@ -1,7 +1,6 @@
 ' Stand-in for the WMPLib types of the Windows Media Player ActiveX control, which can't be had
 ' here: only the enum values, the media, playlist, settings, controls and error objects that
 ' ManageRecordingsForm uses. The player itself is AxWMPLib.AxWindowsMediaPlayer (AxWMPLib.vb).
-Imports System.IO
 
 Namespace Global.WMPLib
 

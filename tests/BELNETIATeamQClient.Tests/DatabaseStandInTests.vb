@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ' The desktop's jobs on the database stand-in, through the library's TeamQDesktopClient and TeamQDesktopData,
 ' with the IVR side (TeamQScriptClient) queueing the calls.
 <Collection("TeamQ script client")>

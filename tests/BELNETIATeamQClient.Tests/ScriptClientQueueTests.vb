@@ -1,5 +1,3 @@
-Imports System.Threading.Tasks
-
 ' The IVR script API's queue jobs, through TeamQScriptClient against the database stand-in, with agent 1001
 ' acting at the desktop through the library's TeamQDesktopData.
 <Collection("TeamQ script client")>

@@ -1,5 +1,3 @@
-Imports System.Net.Sockets
-
 ''' <summary>
 ''' Starts the two stand-ins (stubs/TeamQSqlServer on 127.0.0.1:1433, stubs/CXServer on 127.0.0.1:18276)
 ''' from their build output when nothing listens on their port yet, the database on a fresh file. They keep

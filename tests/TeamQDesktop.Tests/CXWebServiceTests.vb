@@ -1,6 +1,3 @@
-Imports TeamQDesktop.CXWebServices
-Imports TeamQDesktop.CXWebServices.LineManagerTypes
-
 ' The desktop's CX jobs through its own CCXAPI and CXLineJoinSupport, against the CX stand-in
 ' (mailbox 1001, security code 1234) at the CXServerAddress setting.
 Public Class CXWebServiceTests

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The main window's jobs as the program joins them: MainForm logs the seeded agent on through its own
 ' LogonForm (CX stand-in) and database connection, and a call the IVR script API queues (database
 ' stand-in) reaches the calls grid through the query notification, with no refresh by the user.

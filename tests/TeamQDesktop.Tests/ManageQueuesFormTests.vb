@@ -1,6 +1,3 @@
-Imports System.ComponentModel
-Imports System.Reflection
-
 ' The queue editor's jobs through ManageQueuesForm's own handlers, against the database stand-in: each test opens
 ' the window as MainForm does, edits as the grid and the controls do, saves with the Accept code and reads back.
 Public Class ManageQueuesFormTests

@@ -1,6 +1,3 @@
-Imports System.Data.SqlClient
-Imports System.Reflection
-
 ' The manage windows' jobs through their own code: each window is opened as MainForm opens it, edited
 ' through its bound grids and buttons, and the database stand-in is read back.
 Public Class ManageWindowsTests

@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The reports program's jobs against the two stand-ins: logon, opening the database, each kind of
 ''' report window with its subreports, drillthrough and Back, and the user field labels.
