@@ -1,3 +1,5 @@
+Imports System.Threading
+
     ''' <summary>
     ''' CSemaphore wraps the underlying Semaphore from Threading.Semaphore. It imposes
     ''' a default count of 1 and no more than 1, guaranteeing that only one instance of a 'singleton' 
@@ -6,7 +8,7 @@
     ''' </summary>
     Friend Class CSemaphore
         Private Const CLASS_NAME As String = "CSemaphore"
-        Private _sem As Threading.Semaphore
+        Private _sem As Semaphore
 
         ''' <summary>
         ''' OpenExisting comes first so that every process using the same name shares one kernel
@@ -14,10 +16,10 @@
         ''' </summary>
         Friend Sub Open(ByVal SemaphoreName As String)
             Try
-                _sem = Threading.Semaphore.OpenExisting(SemaphoreName)
+                _sem = Semaphore.OpenExisting(SemaphoreName)
             Catch e As System.Threading.WaitHandleCannotBeOpenedException
                 ' Create Semaphore with initial and maximum count of 1 - only one should pass at a time
-                _sem = New Threading.Semaphore(1, 1, SemaphoreName)
+                _sem = New Semaphore(1, 1, SemaphoreName)
             End Try
         End Sub
 
