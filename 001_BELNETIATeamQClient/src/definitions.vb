@@ -21,17 +21,39 @@ Public Enum TeamQActionTypes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("14")> SetQWait0WaitDigits = 14    ' queue list item 15 of the queue editor
     <System.Xml.Serialization.XmlEnumAttribute("15")> SetQueueHoldActionList = 15  ' queue list item 16 of the queue editor
     ' Names the queue editor (002 ManageQueuesForm) uses for the values above
-    Null = None : Disabled = None : ActionNotSet = None : Unknown = None : PlayInstructions = None
-    Menu = ActionList : QueueMenu = ActionList : Submit = ActionList : CollectInput = ActionList : StaffList = ActionList : MusicList = ActionList
-    Input = GetInput : InputCallbackNumberIfNone = GetInput
-    Input2 = OfferANI : InputCallbackNumber = OfferANI : InputConfirmation = OfferANI
-    QueueCall = QueueForTeam : QueueInput = QueueForTeam
-    PlaySpeechItem = SpeakPhrase : SpeechDisplayVariable = SpeakPhrase : Phrase = SpeakPhrase : SpeechList = SpeakPhrase
-    PlayPosition = SpeakQueuePosition : Position = SpeakQueuePosition
-    PlayWaitTime = SpeakEstimatedWait : Speak = SpeakEstimatedWait
-    Message = LeaveMessage : SpeakMessage = LeaveMessage
-    Callback = RequestCallback : SendCallbackMessage = RequestCallback : NewCall = RequestCallback
-    [Exit] = ExitQueue : HangUp = ExitQueue
+    Null = None
+    Disabled = None
+    ActionNotSet = None
+    Unknown = None
+    PlayInstructions = None
+    Menu = ActionList
+    QueueMenu = ActionList
+    Submit = ActionList
+    CollectInput = ActionList
+    StaffList = ActionList
+    MusicList = ActionList
+    Input = GetInput
+    InputCallbackNumberIfNone = GetInput
+    Input2 = OfferANI
+    InputCallbackNumber = OfferANI
+    InputConfirmation = OfferANI
+    QueueCall = QueueForTeam
+    QueueInput = QueueForTeam
+    PlaySpeechItem = SpeakPhrase
+    SpeechDisplayVariable = SpeakPhrase
+    Phrase = SpeakPhrase
+    SpeechList = SpeakPhrase
+    PlayPosition = SpeakQueuePosition
+    Position = SpeakQueuePosition
+    PlayWaitTime = SpeakEstimatedWait
+    Speak = SpeakEstimatedWait
+    Message = LeaveMessage
+    SpeakMessage = LeaveMessage
+    Callback = RequestCallback
+    SendCallbackMessage = RequestCallback
+    NewCall = RequestCallback
+    [Exit] = ExitQueue
+    HangUp = ExitQueue
 End Enum
 
 Public Enum TeamQAgentStatus As Integer
@@ -63,7 +85,9 @@ Friend Enum TeamQAllowMessageValues As Integer
     No = 0
     Yes = 1
     Team = 2
-    AllowWithPrompt = Yes : TeamMailboxOnly = Team    ' names of the desktop
+    ' Names of the desktop
+    AllowWithPrompt = Yes
+    TeamMailboxOnly = Team
 End Enum
 
 Friend Enum TeamQAllowRedirectValues As Integer
@@ -95,7 +119,11 @@ Public Enum TeamQCallRecordingModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("5")> [External] = 5
     Team = None    ' a membership that follows its team's DefaultCallRecMode
     Phone = OnDemand
-    Envision = [External] : DialOnlyRecordLine = Active : DialOnlyRecordCall = OnDemand : DialAndChoose = Provisional    ' names of the desktop
+    ' Names of the desktop
+    Envision = [External]
+    DialOnlyRecordLine = Active
+    DialOnlyRecordCall = OnDemand
+    DialAndChoose = Provisional
 End Enum
 
 Public Enum TeamQCallRecordingSessionStatus As Integer
@@ -118,8 +146,14 @@ Public Enum TeamQCallRecordingStatus As Integer
     <System.Xml.Serialization.XmlEnumAttribute("7")> ResumePending = 7
     <System.Xml.Serialization.XmlEnumAttribute("8")> ErasePending = 8
     ' Names the desktop (002) uses for the values above
-    Recording = Started : CaptureStarted = Started : CaptureStopped = Stopped : PausedE = Paused
-    Recording_Requested = StartPending : Recording_Pause_Requested = PausePending : Recording_Resume_Requested = ResumePending : Recording_Remove_Requested = ErasePending
+    Recording = Started
+    CaptureStarted = Started
+    CaptureStopped = Stopped
+    PausedE = Paused
+    Recording_Requested = StartPending
+    Recording_Pause_Requested = PausePending
+    Recording_Resume_Requested = ResumePending
+    Recording_Remove_Requested = ErasePending
 End Enum
 
 Public Enum TeamQCallStatus As Integer
@@ -146,15 +180,24 @@ Public Enum TeamQCallType As Integer
     Incoming = 0
     Outgoing = 1
     Callback = 2
-    IncomingCall = Incoming : Voice = Incoming : OutgoingCall = Outgoing : Outbound = Outgoing    ' names of the desktop
-    CallbackTicket = Callback : Developer = Callback : email = Callback : CallType_Dma = Unassigned
+    ' Names of the desktop
+    IncomingCall = Incoming
+    Voice = Incoming
+    OutgoingCall = Outgoing
+    Outbound = Outgoing
+    CallbackTicket = Callback
+    Developer = Callback
+    email = Callback
+    CallType_Dma = Unassigned
 End Enum
 
 Public Enum TeamQCallbackNumberEnabledModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("0")> No = 0
     <System.Xml.Serialization.XmlEnumAttribute("1")> Yes = 1
     <System.Xml.Serialization.XmlEnumAttribute("2")> IfNoANI = 2
-    AlwaysEnabled = Yes : UserEnabled = IfNoANI    ' names of the queue editor
+    ' Names of the queue editor
+    AlwaysEnabled = Yes
+    UserEnabled = IfNoANI
 End Enum
 
 Friend Enum TeamQDatabaseUserType As Integer
@@ -169,7 +212,10 @@ Public Enum TeamQInputModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("1")> FixedLength = 1
     <System.Xml.Serialization.XmlEnumAttribute("2")> MaximumLength = 2
     <System.Xml.Serialization.XmlEnumAttribute("3")> Selection = 3
-    Dtmf = VariableLength : Variable = VariableLength : SelectFromMenu = Selection    ' names of the queue editor
+    ' Names of the queue editor
+    Dtmf = VariableLength
+    Variable = VariableLength
+    SelectFromMenu = Selection
 End Enum
 
 <System.Serializable()>
@@ -193,7 +239,11 @@ Public Enum TeamQInputTypes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("13")> User8 = 13
     <System.Xml.Serialization.XmlEnumAttribute("14")> User9 = 14
     <System.Xml.Serialization.XmlEnumAttribute("15")> OfferANI = 15
-    Prompt = Unknown : Menu = QueueMenu : Normal = QueueMenu : MenuSelection = Selection    ' names of the queue editor
+    ' Names of the queue editor
+    Prompt = Unknown
+    Menu = QueueMenu
+    Normal = QueueMenu
+    MenuSelection = Selection
 End Enum
 
 <System.Serializable()>
@@ -215,7 +265,10 @@ Public Enum TeamQMusicListPlayModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("4")> RestartResumePlay = 4
     <System.Xml.Serialization.XmlEnumAttribute("5")> RotateResumePlay = 5
     <System.Xml.Serialization.XmlEnumAttribute("6")> RandomResumePlay = 6
-    ResumeRestart = RestartResumePlay : ResumeRotate = RotateResumePlay : ResumeRandom = RandomResumePlay    ' names of the queue editor
+    ' Names of the queue editor
+    ResumeRestart = RestartResumePlay
+    ResumeRotate = RotateResumePlay
+    ResumeRandom = RandomResumePlay
 End Enum
 
 <System.Serializable()>
@@ -232,9 +285,13 @@ Public Enum TeamQOverflowModes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("5")> NoAgentsWaitTime = 5
     <System.Xml.Serialization.XmlEnumAttribute("6")> CallsQueuedWaitTime = 6
     <System.Xml.Serialization.XmlEnumAttribute("7")> NoAgentsCallsQueuedWaitTime = 7
-    ' names of the queue editor
-    NoAgents = NoAgentsAvailable : CallsWaiting = CallsQueued : NoAgents_CallsWaiting = NoAgentsCallsQueued
-    WaitTime_NoAgents = NoAgentsWaitTime : WaitTime_CallsWaiting = CallsQueuedWaitTime : WaitTime_NoAgents_CallsWaiting = NoAgentsCallsQueuedWaitTime
+    ' Names of the queue editor
+    NoAgents = NoAgentsAvailable
+    CallsWaiting = CallsQueued
+    NoAgents_CallsWaiting = NoAgentsCallsQueued
+    WaitTime_NoAgents = NoAgentsWaitTime
+    WaitTime_CallsWaiting = CallsQueuedWaitTime
+    WaitTime_NoAgents_CallsWaiting = NoAgentsCallsQueuedWaitTime
 End Enum
 ''' <summary>
 ''' List item numbers (positions) inside the queue editor's action lists: 0 and 1 are the
@@ -295,7 +352,10 @@ Public Enum TeamQTransferTypes As Integer
     <System.Xml.Serialization.XmlEnumAttribute("1")> Monitored = 1
     <System.Xml.Serialization.XmlEnumAttribute("2")> Supervised = 2
     <System.Xml.Serialization.XmlEnumAttribute("3")> Join = 3
-    MonitoredCall = Join : MonitoredTransfer = Monitored : SupervisedTransfer = Supervised    ' names of the desktop
+    ' Names of the desktop
+    MonitoredCall = Join
+    MonitoredTransfer = Monitored
+    SupervisedTransfer = Supervised
 End Enum
 
 ''' <summary>

@@ -80,7 +80,10 @@ Module ClientFormGlobals
     Friend Const COL_CALL_CALLBACK_DELAY As String = "DefaultCallbackDelay"
     Friend Const COL_CALL_REC_MODE As String = "CallRecMode"
     Friend Const COL_CALL_REC_STATUS As String = "CallRecStatus"
-    Friend Const COL_NAME_CALL_STATUS As String = COL_CALL_STATUS, COL_NAME_CALL_DURATION As String = COL_CALL_DURATION, COL_NAME_CALL_NOTIFY_THRESHOLD As String = COL_CALL_NOTIFY_THRESHOLD, COL_NAME_AGENT_STATUS_CODE As String = COL_AGENT_STATUS
+    Friend Const COL_NAME_CALL_STATUS As String = COL_CALL_STATUS
+    Friend Const COL_NAME_CALL_DURATION As String = COL_CALL_DURATION
+    Friend Const COL_NAME_CALL_NOTIFY_THRESHOLD As String = COL_CALL_NOTIFY_THRESHOLD
+    Friend Const COL_NAME_AGENT_STATUS_CODE As String = COL_AGENT_STATUS
 
     Friend Const COL_AGENT_ID As String = "AgentID"
     Friend Const COL_AGENT_NAME As String = "AgentName"
@@ -232,21 +235,28 @@ Module ClientFormGlobals
         Flash = 2
         ActivateUnlessConnected = 3
         FlashUnlessConnected = 4
-        Always = Activate : FlashTaskbar = Flash : WhenAvailable = ActivateUnlessConnected : WhenPaused = ActivateUnlessConnected : FlashWhenAvailable = FlashUnlessConnected : FlashWhenPaused = FlashUnlessConnected
+        Always = Activate
+        FlashTaskbar = Flash
+        WhenAvailable = ActivateUnlessConnected
+        WhenPaused = ActivateUnlessConnected
+        FlashWhenAvailable = FlashUnlessConnected
+        FlashWhenPaused = FlashUnlessConnected
     End Enum
 
     Public Enum NotifyPlaySoundSettings As Integer
         PlayNo = 0
         PlayYes = 1
         PlayUnlessConnected = 2
-        EverytTime = PlayYes : WhenAvailable = PlayUnlessConnected
+        EverytTime = PlayYes
+        WhenAvailable = PlayUnlessConnected
     End Enum
 
     Public Enum NotifyShowMessageSettings As Integer
         ShowNever = 0
         ShowWhenMinimized = 1
         ShowAlways = 2
-        WhenMinimized = ShowWhenMinimized : Always = ShowAlways
+        WhenMinimized = ShowWhenMinimized
+        Always = ShowAlways
     End Enum
 
 #End Region 'Show Enums

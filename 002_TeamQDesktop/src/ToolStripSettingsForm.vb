@@ -91,7 +91,12 @@ Public Class ToolStripSettingsForm
         Dim initialSettings As ToolStripSettings = m_Settings
         '' populate ComboBoxStyle
         With ComboBoxStyle
-            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Standard", 0), New ComboBoxListItem("Classic", 1)}
+            Dim list As New System.Collections.ArrayList
+            With list
+                .Add(New ComboBoxListItem("Standard", 0))
+                .Add(New ComboBoxListItem("Classic", 1))
+            End With
+            .DataSource = list
             .DisplayMember = "Name"
             .ValueMember = "Id"
             .SelectedValue = initialSettings.Style
@@ -99,7 +104,12 @@ Public Class ToolStripSettingsForm
 
         '' populate ComboBoxSize
         With ComboBoxSize
-            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Small", 0), New ComboBoxListItem("Large", 1)}
+            Dim list As New System.Collections.ArrayList
+            With list
+                .Add(New ComboBoxListItem("Small", 0))
+                .Add(New ComboBoxListItem("Large", 1))
+            End With
+            .DataSource = list
             .DisplayMember = "Name"
             .ValueMember = "Id"
             ' Any size other than m_SizeSmall selects Large.
@@ -112,10 +122,16 @@ Public Class ToolStripSettingsForm
 
         '' populate ComboBoxDisplayStyle
         With ComboBoxDisplayStyle
-            ' These ids equal the ToolStripItemDisplayStyle values (Text=1, Image=2,
-            ' ImageAndText=3), so they convert straight to and from the enum. None (0) is not
-            ' offered.
-            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Icon and Text", 3), New ComboBoxListItem("Icon Only", 2), New ComboBoxListItem("Text Only", 1)}
+            Dim list As New System.Collections.ArrayList
+            With list
+                ' These ids equal the ToolStripItemDisplayStyle values (Text=1, Image=2,
+                ' ImageAndText=3), so they convert straight to and from the enum. None (0) is not
+                ' offered.
+                .Add(New ComboBoxListItem("Icon and Text", 3))
+                .Add(New ComboBoxListItem("Icon Only", 2))
+                .Add(New ComboBoxListItem("Text Only", 1))
+            End With
+            .DataSource = list
             .DisplayMember = "Name"
             .ValueMember = "Id"
             .SelectedValue = Convert.ToInt32(initialSettings.DisplayStyle)
@@ -123,10 +139,17 @@ Public Class ToolStripSettingsForm
 
         '' populate ComboBoxImageTextRelation
         With ComboBoxImageTextRelation
-            ' These ids equal the TextImageRelation values (ImageBeforeText=4,
-            ' TextBeforeImage=8, TextAboveImage=2, ImageAboveText=1). Overlay (0) is not
-            ' offered.
-            .DataSource = New System.Collections.ArrayList From {New ComboBoxListItem("Text After Icon", 4), New ComboBoxListItem("Text Before Icon", 8), New ComboBoxListItem("Text Above Icon", 2), New ComboBoxListItem("Text Below Icon", 1)}
+            Dim list As New System.Collections.ArrayList
+            With list
+                ' These ids equal the TextImageRelation values (ImageBeforeText=4,
+                ' TextBeforeImage=8, TextAboveImage=2, ImageAboveText=1). Overlay (0) is not
+                ' offered.
+                .Add(New ComboBoxListItem("Text After Icon", 4))
+                .Add(New ComboBoxListItem("Text Before Icon", 8))
+                .Add(New ComboBoxListItem("Text Above Icon", 2))
+                .Add(New ComboBoxListItem("Text Below Icon", 1))
+            End With
+            .DataSource = list
             .DisplayMember = "Name"
             .ValueMember = "Id"
             .SelectedValue = Convert.ToInt32(initialSettings.TextImageRelation)
