@@ -111,7 +111,9 @@ Public Class ScriptClientQueueTests
     Public Sub QueueStatisticsCountTheCallAndTheAgent()
         Using line As New IvrLine(), desk As New DesktopAgent()
             Dim tq = line.Client
-            Dim c = line.NewCall()
+            ' Priority 5 is this test's alone, so the averages below read only its own handled call.
+            Dim c = tq.CreateCall("10", 5)
+            c.Initialize()
             Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent("HoldMusic", 2))
 
             Assert.Equal(1, tq.TeamAgentsSignedIn("10"))
@@ -119,8 +121,21 @@ Public Class ScriptClientQueueTests
             Assert.Equal(1, tq.TeamCallsWaiting("10"))
             Assert.Equal(1, c.GetQueuePosition())
             Assert.InRange(tq.GetLongestWaitTime("10"), 2, 60)
-            Assert.InRange(tq.GetAverageHoldTime("10"), -1, 3600)
-            Assert.InRange(c.GetEstimatedTimeToAnswer(), -1, 3600)
+
+            Dim callID = c.CallID
+            Assert.True(desk.Data.TakeQueuedCall(callID, desk.Agent))
+            Assert.True(desk.Data.AgentHangup(callID))
+            Dim hold As Integer
+            Using cmd As New SqlCommand("SELECT HoldSeconds FROM CallLog WHERE CallID = @CallID", desk.Data.Connection)
+                cmd.Parameters.AddWithValue("@CallID", callID)
+                hold = CInt(cmd.ExecuteScalar())
+            End Using
+            Assert.Equal(hold, tq.GetAverageHoldTime("10", 60, 5))
+
+            ' The next call is first in the queue, with one agent signed in: the average hold is its estimate.
+            Dim nextCall = tq.CreateCall("10", 5)
+            nextCall.Initialize()
+            Assert.Equal(hold, nextCall.GetEstimatedTimeToAnswer())
         End Using
     End Sub
 End Class

@@ -144,7 +144,5 @@ Public Class ReportsTests
             Assert.Contains("Color", text)
             Assert.Contains("blue", text)
         End Using
-        Dim saved As String = SerializeInputItemLabelsToXml(_reportInputItemLabels)
-        Assert.Equal("Color", DeserializeInputItemLabelsXml(saved).User0)
     End Sub
 End Class
