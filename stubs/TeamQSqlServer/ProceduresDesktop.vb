@@ -328,12 +328,14 @@ Partial Public Class Procedures
         Return 0
     End Function
 
-    ' The version of the server-side assembly the library checks (1.1.0.11 and 1.1.0.15 forms).
+    ' The version of the server-side assembly the library checks (1.1.0.11 and 1.1.0.15 forms), as the
+    ' AssemblyVersion table holds it.
     Public Shared Function GetAssemblyVersion(c As ProcCall) As Integer
-        c.Params("@OutMajor") = 1
-        c.Params("@OutMinor") = 1
-        c.Params("@OutBuild") = 0
-        c.Params("@OutRevision") = 15
+        Dim v = Row(c, "SELECT Major, Minor, Build, Revision FROM AssemblyVersion WHERE ID = ?1", 1)
+        c.Params("@OutMajor") = v("Major")
+        c.Params("@OutMinor") = v("Minor")
+        c.Params("@OutBuild") = v("Build")
+        c.Params("@OutRevision") = v("Revision")
         Return 0
     End Function
 

@@ -12,6 +12,10 @@ CREATE TABLE SystemSettings (ID INT PRIMARY KEY, TraceEnabled INT, AgentLogEnabl
 
 CREATE TABLE Sequences (Name NVARCHAR(50) PRIMARY KEY, Value INT);
 
+-- The version of the server-side assembly (GetAssemblyVersion), which the library and the desktop compare
+-- with 1.1.0.11 and 1.1.0.15 to choose their newer procedures.
+CREATE TABLE AssemblyVersion (ID INT PRIMARY KEY, Major INT, Minor INT, Build INT, Revision INT);
+
 CREATE TABLE Agents (GUID UNIQUEIDENTIFIER PRIMARY KEY COLLATE NOCASE, AgentID NVARCHAR(50) UNIQUE COLLATE NOCASE,
   AgentName NVARCHAR(100), AgentPhone NVARCHAR(50), TransferType INT DEFAULT 0, DialTransferType INT,
   Status INT DEFAULT 0, StatusStartTime DATETIME, SigninStatus INT DEFAULT 0,
@@ -128,6 +132,7 @@ CREATE TABLE CallRecordings (CallGuid UNIQUEIDENTIFIER PRIMARY KEY COLLATE NOCAS
 INSERT INTO Logins VALUES ('teamqadmin', 'TeamQ-Admin1', 2, 0);
 INSERT INTO SystemSettings VALUES (1, 0, 1, 1, 60, 0, 0, 1, 3600);
 INSERT INTO Sequences VALUES ('CallID', 1000);
+INSERT INTO AssemblyVersion VALUES (1, 1, 1, 0, 15);
 INSERT INTO Agents (GUID, AgentID, AgentName, AgentPhone, TransferType, DialTransferType, Status, SigninStatus)
   VALUES ('A0000000-0000-0000-0000-000000001001', '1001', 'Admin Agent', '201', 0, 2, 0, 0);
 INSERT INTO Teams (GUID, TeamID, TeamName, TeamMailbox)
