@@ -1,7 +1,8 @@
 ''' <summary>
 ''' Starts the two stand-ins (stubs/TeamQSqlServer on 127.0.0.1:1433, stubs/CXServer on 127.0.0.1:18276)
 ''' from their build output when nothing listens on their port yet, the database on a fresh file. They keep
-''' running after the tests, for the next run (.ci/run stops them). Two test assemblies that start the same
+''' running after the tests, for the next run; each one started here adds its process id to
+''' stubs/&lt;name&gt;/bin/&lt;name&gt;.pid, by which .ci/run stops it. Two test assemblies that start the same
 ''' one at once are harmless: the second cannot take the port and ends, and both use the first.
 ''' </summary>
 Public Module StandIns
@@ -21,9 +22,11 @@ Public Module StandIns
             If IsListening(port) Then Return
             Dim dll As String = IO.Path.Combine(RepositoryRoot(), "stubs", name, "bin", "Debug", "net10.0", name & ".dll")
             If Not IO.File.Exists(dll) Then Throw New IO.FileNotFoundException("Build the stand-in first: " & dll)
-            ' Detached, its output in a log file, so that it holds no pipe of the test run open.
+            ' Detached, its output in a log file, so that it holds no pipe of the test run open. The shell that
+            ' setsid forks notes its own id, which the stand-in keeps when exec replaces the shell.
             Dim log As String = IO.Path.Combine(IO.Path.GetTempPath(), name & ".log")
-            Dim command As String = String.Format("exec dotnet '{0}' {1} >'{2}' 2>&1 </dev/null", dll, arguments, log)
+            Dim pidFile As String = IO.Path.Combine(RepositoryRoot(), "stubs", name, "bin", name & ".pid")
+            Dim command As String = String.Format("echo $$ >>'{3}'; exec dotnet '{0}' {1} >'{2}' 2>&1 </dev/null", dll, arguments, log, pidFile)
             Dim info As New ProcessStartInfo("setsid", "-f sh -c """ & command & """") With {.UseShellExecute = False, .WorkingDirectory = IO.Path.GetDirectoryName(dll)}
             Process.Start(info).WaitForExit()
             Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
