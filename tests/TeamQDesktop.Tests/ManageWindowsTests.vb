@@ -208,6 +208,8 @@ Public Class ManageWindowsTests
                "VALUES (@p0, 9101, @p1, 0, '1001', 'Admin Agent', '10', 'Support', '500', 'Support Queue', 3, @p2, 0)", callGuid, DateTime.Now,
                "<Recording><Segment><SpeechFolder>MIT_1\Content\Contacts\Voice</SpeechFolder><MixedObjectID>100000001</MixedObjectID></Segment></Recording>")
         Settings.CallRecsShowUnsaved = True
+        ' The window downloads as the mailbox the main window logged on with, and is handed its security code.
+        Settings.CXUserMailbox = "1001"
         Using form = Shown(New ManageRecordingsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True, .UserSecurityCode = "1234"})
             Dim recordings = DirectCast(form.DataGridViewCallRecordings.DataSource, BindingSource)
             recordings.Position = recordings.Find("CallID", 9101)
