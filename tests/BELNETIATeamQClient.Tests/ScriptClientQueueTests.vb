@@ -111,7 +111,9 @@ Public Class ScriptClientQueueTests
     Public Sub QueueStatisticsCountTheCallAndTheAgent()
         Using line As New IvrLine(), desk As New DesktopAgent()
             Dim tq = line.Client
-            ' Priority 5 is this test's alone, so the averages below read only its own handled call.
+            ' Priority 5 and the time from here on are this test's alone, so the averages below read only its own
+            ' handled call, on a fresh database or on one an earlier run left.
+            Dim since As DateTime = DateTime.Now.AddSeconds(-1)
             Dim c = tq.CreateCall("10", 5)
             c.Initialize()
             Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent("HoldMusic", 2))
@@ -130,12 +132,12 @@ Public Class ScriptClientQueueTests
                 cmd.Parameters.AddWithValue("@CallID", callID)
                 hold = CInt(cmd.ExecuteScalar())
             End Using
-            Assert.Equal(hold, tq.GetAverageHoldTime("10", 60, 5))
+            Assert.Equal(hold, tq.GetAverageHoldTime("10", since, DateTime.Now, 5))
 
             ' The next call is first in the queue, with one agent signed in: the average hold is its estimate.
             Dim nextCall = tq.CreateCall("10", 5)
             nextCall.Initialize()
-            Assert.Equal(hold, nextCall.GetEstimatedTimeToAnswer())
+            Assert.Equal(hold, nextCall.GetEstimatedTimeToAnswer(since, DateTime.Now))
         End Using
     End Sub
 End Class
