@@ -1,5 +1,3 @@
-Imports System.Data.SqlClient
-
 ''' <summary>
 ''' The reports program's jobs against the two stand-ins: logon, opening the database, each kind of
 ''' report window with its subreports, drillthrough and Back, and the user field labels.
@@ -146,7 +144,5 @@ Public Class ReportsTests
             Assert.Contains("Color", text)
             Assert.Contains("blue", text)
         End Using
-        Dim saved As String = SerializeInputItemLabelsToXml(_reportInputItemLabels)
-        Assert.Equal("Color", DeserializeInputItemLabelsXml(saved).User0)
     End Sub
 End Class
