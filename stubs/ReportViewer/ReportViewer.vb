@@ -1,18 +1,21 @@
 ' Stand-in for the Microsoft.Reporting.WinForms ReportViewer control, which can't be had here. It
-' renders no report layout: it reads the report definition (.rdlc) named by LocalReport.ReportPath
-' and shows, under the report's name and parameter values, each table of the definition as a grid
-' of its data source's rows. It knows this plain subset of the definition:
-'   Report/ReportParameters/ReportParameter[@Name]/DataType      declared parameters
-'   Report/DataSets/DataSet[@Name]/Fields/Field[@Name]             the columns shown
-'   Report/Body/ReportItems/Tablix                                 a table over a data set:
-'       DataSetName, Group (an expression: one heading per value), Visibility/Hidden (rows hidden),
-'       Header[@Field] (the columns shown, with heading expressions; else all Fields), Subreport
-'       (run per group or per row; Visibility/Hidden skips it),
-'       Action/Drillthrough/ReportName + Parameters/Parameter[@Name]/Value (a link column per row)
-'   Report/Body/ReportItems/Subreport/ReportName + Parameters     a subreport run once
-' Expressions are text or =Fields!Name.Value, =Parameters!Name.Value, =Not Parameters!Name.Value.
-' Subreports get their data through LocalReport.SubreportProcessing; a row's link raises
-' Drillthrough and shows the target report, and Back returns to the report before it.
+' renders no report layout: it reads the report definition (.rdlc, RDL 2016/01) named by
+' LocalReport.ReportPath and shows, under the report's name and parameter values, each Tablix of the
+' report's body as a grid of its data set's rows. It reads these parts of the definition:
+'   ReportParameters/ReportParameter[@Name]/DataType              the parameters shown and handed on
+'   DataSets/DataSet[@Name]/Fields/Field[@Name]/DataField         the column a field reads
+'   ReportSections/ReportSection/Body/ReportItems/Tablix          a table over its DataSetName:
+'       each TablixBody/TablixRows row belongs to a leaf TablixMember of TablixRowHierarchy. Rows
+'       outside any group head the columns; a Group with GroupExpressions splits the rows into
+'       groups, and its own rows are shown once per group (a Textbox as the group's heading); the
+'       Details group (a Group without GroupExpressions) holds the detail row, one Textbox a column,
+'       hidden while its Visibility/Hidden is true. A Textbox with ActionInfo/Actions/Action/
+'       Drillthrough (ReportName, Parameters) is a column of links. A Subreport (ReportName,
+'       Parameters, Visibility/Hidden) runs once per group, or once per row within Details.
+' A Textbox shows its TextRuns' values. Expressions are text, =Fields!Name.Value,
+' =Parameters!Name.Value, =Not Parameters!Name.Value and =IIf(IsNothing(x), "text", y).
+' Subreports get their data through LocalReport.SubreportProcessing; a link raises Drillthrough and
+' shows the target report, and Back returns to the report before it.
 Imports System.ComponentModel
 Imports System.IO
 Imports System.Text.RegularExpressions
@@ -43,6 +46,19 @@ Namespace Microsoft.Reporting.WinForms
             Public Sources As ReportDataSourceCollection
             Public Params As Func(Of String, String)
             Public Indent As Integer
+            Public Fields As IDictionary(Of String, String)
+        End Class
+
+        ''' <summary>The Textboxes and Subreports of a Tablix, by the scope of the row each stands in.</summary>
+        Private Class TablixLayout
+            Public DataSetName As String
+            Public Headers As New List(Of XElement)
+            Public GroupExpressions As New List(Of String)
+            Public GroupLabels As New List(Of XElement)
+            Public GroupSubreports As New List(Of XElement)
+            Public DetailCells As New List(Of XElement)
+            Public DetailHidden As String
+            Public RowSubreports As New List(Of XElement)
         End Class
 
         Public Sub New()
@@ -68,38 +84,6 @@ Namespace Microsoft.Reporting.WinForms
             Render()
         End Sub
 
-        ''' <summary>Text shown in the body, for a look at the report without the screen.</summary>
-        Public Function GetText() As String
-            Dim lines As New List(Of String) From {_title.Text}
-            For Each c As Control In _body.Controls
-                If TypeOf c Is DataGridView Then
-                    lines.Add(String.Join(" | ", CType(c, DataGridView).Columns.Cast(Of DataGridViewColumn).Select(Function(x) x.HeaderText)))
-                    For Each r As DataGridViewRow In CType(c, DataGridView).Rows
-                        lines.Add(String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(x) CStr(x.FormattedValue))))
-                    Next
-                Else
-                    lines.Add(c.Text)
-                End If
-            Next
-            Return String.Join(Environment.NewLine, lines)
-        End Function
-
-        ''' <summary>Opens the drillthrough target of a row's link, as a click on it does.</summary>
-        Public Sub PerformDrillthrough(reportName As String, rowIndex As Integer)
-            For Each grid As DataGridView In _body.Controls.OfType(Of DataGridView)()
-                If grid.Columns.Cast(Of DataGridViewColumn).Any(Function(c) c.DataPropertyName = "->" & reportName) Then
-                    Dim tag = CType(grid.Tag, Tuple(Of List(Of DataRow), List(Of XElement), RenderContext))
-                    DoDrillthrough(tag.Item2.First(Function(a) Target(a) = reportName), tag.Item1(rowIndex), tag.Item3)
-                    Return
-                End If
-            Next
-            Throw New ArgumentException("No drillthrough link to " & reportName)
-        End Sub
-
-        Public Sub PerformBack()
-            GoBack()
-        End Sub
-
         Private Sub Render()
             Dim begin As New CancelEventArgs
             RaiseEvent RenderingBegin(Me, begin)
@@ -118,7 +102,7 @@ Namespace Microsoft.Reporting.WinForms
                              Let v = report.ParameterValue(p.@Name)
                              Where Not String.IsNullOrEmpty(v) Select p.@Name & "=" & v
                 _title.Text = report.DisplayNameForUse & "    " & String.Join(", ", values)
-                RenderItems(Elem(Elem(definition, "Body"), "ReportItems"), New RenderContext With {
+                RenderItems(definition, New RenderContext With {
                     .Report = report, .Definition = definition, .Folder = IO.Path.GetDirectoryName(path),
                     .Sources = report.DataSources, .Params = AddressOf report.ParameterValue})
             Catch ex As Exception
@@ -130,46 +114,91 @@ Namespace Microsoft.Reporting.WinForms
             RaiseEvent RenderingComplete(Me, New RenderingCompleteEventArgs(failure, New List(Of Warning)))
         End Sub
 
-        Private Sub RenderItems(items As XElement, ctx As RenderContext)
-            For Each item As XElement In Elems(items, Nothing)
-                Select Case item.Name.LocalName
-                    Case "Tablix"
-                        RenderTablix(item, ctx)
-                    Case "Subreport"
-                        RenderSubreport(item, Nothing, ctx)
-                    Case "Textbox"
-                        AddLabel(CStr(Eval(Elem(item, "Value")?.Value, Nothing, ctx)), ctx.Indent, Color.Black)
-                End Select
+        Private Sub RenderItems(definition As XElement, ctx As RenderContext)
+            Dim items As XElement = Elem(Elem(Elem(Elem(definition, "ReportSections"), "ReportSection"), "Body"), "ReportItems")
+            For Each tablix As XElement In Elems(items, "Tablix")
+                RenderTablix(ReadTablix(tablix), ctx)
             Next
         End Sub
 
-        Private Sub RenderTablix(tablix As XElement, ctx As RenderContext)
-            Dim dataSetName As String = Elem(tablix, "DataSetName").Value
-            Dim source As ReportDataSource = ctx.Sources(dataSetName)
-            If source Is Nothing Then Throw New InvalidOperationException($"A data source instance has not been supplied for the data source '{dataSetName}'.")
-            Dim rows As List(Of DataRow) = RowsOf(source.Value)
-            Dim hidden As Boolean = CBool(If(Eval(Elem(Elem(tablix, "Visibility"), "Hidden")?.Value, Nothing, ctx), False))
-            Dim subreports = Elems(tablix, "Subreport").ToList()
-            Dim group As String = Elem(tablix, "Group")?.Value
-            AddLabel($"{dataSetName}: {rows.Count} row(s)" & If(hidden AndAlso rows.Count > 0, " (details not expanded)", ""), ctx.Indent, Color.DimGray)
+        ''' <summary>Sorts the body rows by the leaf member of the row hierarchy each belongs to.</summary>
+        Private Shared Function ReadTablix(tablix As XElement) As TablixLayout
+            Dim layout As New TablixLayout With {.DataSetName = Elem(tablix, "DataSetName").Value}
+            Dim leaves As New List(Of Tuple(Of Boolean, XElement))
+            For Each m As XElement In Elems(Elem(Elem(tablix, "TablixRowHierarchy"), "TablixMembers"), "TablixMember")
+                Walk(m, False, Nothing, leaves, layout)
+            Next
+            Dim rows As List(Of XElement) = Elems(Elem(Elem(tablix, "TablixBody"), "TablixRows"), "TablixRow").ToList()
+            For i As Integer = 0 To Math.Min(rows.Count, leaves.Count) - 1
+                Dim grouped As Boolean = leaves(i).Item1
+                Dim details As XElement = leaves(i).Item2
+                If details IsNot Nothing Then layout.DetailHidden = Elem(Elem(details, "Visibility"), "Hidden")?.Value
+                For Each cell As XElement In Elems(Elem(rows(i), "TablixCells"), "TablixCell")
+                    Dim item As XElement = Elems(Elem(cell, "CellContents"), Nothing).FirstOrDefault(Function(x) x.Name.LocalName = "Textbox" OrElse x.Name.LocalName = "Subreport")
+                    If item Is Nothing Then Continue For
+                    If item.Name.LocalName = "Subreport" Then
+                        If details IsNot Nothing Then layout.RowSubreports.Add(item) Else layout.GroupSubreports.Add(item)
+                    ElseIf details IsNot Nothing Then
+                        layout.DetailCells.Add(item)
+                    ElseIf grouped Then
+                        layout.GroupLabels.Add(item)
+                    Else
+                        layout.Headers.Add(item)
+                    End If
+                Next
+            Next
+            Return layout
+        End Function
+
+        Private Shared Sub Walk(member As XElement, grouped As Boolean, details As XElement, leaves As List(Of Tuple(Of Boolean, XElement)), layout As TablixLayout)
+            Dim group As XElement = Elem(member, "Group")
             If group IsNot Nothing Then
-                For Each g In rows.GroupBy(Function(r) CStr(Eval(group, r, ctx)))
-                    AddLabel(group.TrimStart("="c).Replace("Fields!", "").Replace(".Value", "") & ": " & g.Key, ctx.Indent, Color.Navy)
-                    For Each s As XElement In subreports
+                Dim expressions As XElement = Elem(group, "GroupExpressions")
+                If expressions Is Nothing Then
+                    details = member
+                Else
+                    grouped = True
+                    If layout.GroupExpressions.Count = 0 Then layout.GroupExpressions.AddRange(Elems(expressions, "GroupExpression").Select(Function(x) x.Value))
+                End If
+            End If
+            Dim children As XElement = Elem(member, "TablixMembers")
+            If children Is Nothing Then
+                leaves.Add(Tuple.Create(grouped, details))
+                Return
+            End If
+            For Each m As XElement In Elems(children, "TablixMember")
+                Walk(m, grouped, details, leaves, layout)
+            Next
+        End Sub
+
+        Private Sub RenderTablix(layout As TablixLayout, parent As RenderContext)
+            Dim source As ReportDataSource = parent.Sources(layout.DataSetName)
+            If source Is Nothing Then Throw New InvalidOperationException($"A data source instance has not been supplied for the data source '{layout.DataSetName}'.")
+            Dim dataSet As XElement = Elems(Elem(parent.Definition, "DataSets"), "DataSet").FirstOrDefault(Function(d) d.@Name = layout.DataSetName)
+            Dim ctx As New RenderContext With {.Report = parent.Report, .Definition = parent.Definition, .Folder = parent.Folder, .Sources = parent.Sources,
+                .Params = parent.Params, .Indent = parent.Indent,
+                .Fields = Elems(Elem(dataSet, "Fields"), "Field").ToDictionary(Function(f) f.@Name, Function(f) If(Elem(f, "DataField")?.Value, f.@Name), StringComparer.OrdinalIgnoreCase)}
+            Dim rows As List(Of DataRow) = RowsOf(source.Value)
+            Dim hidden As Boolean = CBool(If(Eval(layout.DetailHidden, Nothing, ctx), False))
+            AddLabel($"{layout.DataSetName}: {rows.Count} row(s)" & If(hidden AndAlso rows.Count > 0, " (details not expanded)", ""), ctx.Indent, Color.DimGray)
+            If layout.GroupExpressions.Count > 0 Then
+                For Each g In rows.GroupBy(Function(r) String.Join(vbTab, layout.GroupExpressions.Select(Function(x) ToText(Eval(x, r, ctx)))))
+                    For Each label As XElement In layout.GroupLabels
+                        AddLabel(TextOf(label, g.First(), ctx), ctx.Indent, Color.Navy)
+                    Next
+                    For Each s As XElement In layout.GroupSubreports
                         RenderSubreport(s, g.First(), ctx)
                     Next
-                    If Not hidden Then AddGrid(tablix, g.ToList(), ctx)
+                    If Not hidden Then AddGrid(layout, g.ToList(), ctx)
                 Next
             Else
-                If Not hidden AndAlso rows.Count > 0 Then AddGrid(tablix, rows, ctx)
-                If subreports.Count > 0 Then
-                    For Each r As DataRow In rows
-                        AddLabel(String.Join("  ", FieldNames(dataSetName, ctx).Take(4).Where(Function(f) r.Table.Columns.Contains(f)).Select(Function(f) f & ": " & CStr(If(IsDBNull(r(f)), "", r(f))))), ctx.Indent, Color.Navy)
-                        For Each s As XElement In subreports
-                            RenderSubreport(s, r, ctx)
-                        Next
+                If Not hidden AndAlso rows.Count > 0 Then AddGrid(layout, rows, ctx)
+                For Each r As DataRow In If(layout.RowSubreports.Count > 0, rows, New List(Of DataRow))
+                    AddLabel(String.Join("  ", layout.DetailCells.Take(4).Select(Function(c, i) Caption(layout, i, ctx) & ": " & TextOf(c, r, ctx))), ctx.Indent, Color.Navy)
+                    For Each s As XElement In layout.RowSubreports
+                        RenderSubreport(s, r, ctx)
                     Next
-                End If
+                Next
             End If
         End Sub
 
@@ -191,7 +220,7 @@ Namespace Microsoft.Reporting.WinForms
                 Next
                 Dim e As New SubreportProcessingEventArgs(name, New ReportParameterInfoCollection(infos))
                 ctx.Report.OnSubreportProcessing(e)
-                RenderItems(Elem(Elem(definition, "Body"), "ReportItems"), New RenderContext With {
+                RenderItems(definition, New RenderContext With {
                     .Report = ctx.Report, .Definition = definition, .Folder = ctx.Folder, .Sources = e.DataSources,
                     .Params = Function(n) If(given.ContainsKey(n), given(n), Nothing), .Indent = ctx.Indent + 1})
             Catch ex As Exception
@@ -199,46 +228,36 @@ Namespace Microsoft.Reporting.WinForms
             End Try
         End Sub
 
-        Private Sub AddGrid(tablix As XElement, rows As List(Of DataRow), ctx As RenderContext)
-            Dim dataSetName As String = Elem(tablix, "DataSetName").Value
+        ''' <summary>A grid of the detail row's Textboxes under the header row's; a Textbox with a
+        ''' drillthrough action is a column of links.</summary>
+        Private Sub AddGrid(layout As TablixLayout, rows As List(Of DataRow), ctx As RenderContext)
             Dim shown As New DataTable
-            Dim headers = Elems(tablix, "Header").ToList()
-            Dim fields = If(headers.Count > 0, headers.Select(Function(h) h.@Field), FieldNames(dataSetName, ctx)).Where(Function(f) rows(0).Table.Columns.Contains(f)).ToList()
-            For Each f As String In fields
-                Dim header As XElement = headers.FirstOrDefault(Function(h) h.@Field = f)
-                Dim caption As String = If(header Is Nothing, Nothing, CStr(Eval(header.Value, Nothing, ctx)))
-                shown.Columns.Add(f).Caption = If(String.IsNullOrEmpty(caption), f, caption)
-            Next
-            ' A drillthrough action is a column of links that show the target report's name.
-            Dim actions = Elems(tablix, "Action").ToList()
-            For Each a As XElement In actions
-                shown.Columns.Add("->" & Target(a)).Caption = ""
+            For i As Integer = 0 To layout.DetailCells.Count - 1
+                shown.Columns.Add("c" & i).Caption = Caption(layout, i, ctx)
             Next
             For Each r As DataRow In rows
-                shown.Rows.Add(fields.Select(Function(f) ToText(r(f))).Concat(actions.Select(Function(a) Target(a))).ToArray())
+                shown.Rows.Add(layout.DetailCells.Select(Function(c) CObj(TextOf(c, r, ctx))).ToArray())
             Next
+            Dim actions As List(Of XElement) = layout.DetailCells.Select(Function(c) Elem(Elem(Elem(c, "ActionInfo"), "Actions"), "Action")).ToList()
             Dim grid As New DataGridView With {.ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False,
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells, .BackgroundColor = Color.White,
                 .Margin = New Padding(4 + 20 * ctx.Indent, 2, 4, 6)}
-            grid.Tag = Tuple.Create(rows, actions, ctx)
             _body.Controls.Add(grid)
             grid.DataSource = shown
             For Each c As DataGridViewColumn In grid.Columns
                 c.HeaderText = shown.Columns(c.DataPropertyName).Caption
-                If c.DataPropertyName.StartsWith("->") Then c.DefaultCellStyle = New DataGridViewCellStyle With {.ForeColor = Color.Blue, .Font = New Font(grid.Font, FontStyle.Underline)}
+                If actions(c.Index) IsNot Nothing Then c.DefaultCellStyle = New DataGridViewCellStyle With {.ForeColor = Color.Blue, .Font = New Font(grid.Font, FontStyle.Underline)}
             Next
             grid.Width = Math.Max(200, Me.ClientSize.Width - 40 - 20 * ctx.Indent)
             grid.Height = Math.Min(360, grid.ColumnHeadersHeight + rows.Count * grid.RowTemplate.Height + SystemInformation.HorizontalScrollBarHeight + 4)
             AddHandler grid.CellClick,
                 Sub(sender, e)
-                    If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso grid.Columns(e.ColumnIndex).DataPropertyName.StartsWith("->") Then
-                        DoDrillthrough(actions.First(Function(a) "->" & Target(a) = grid.Columns(e.ColumnIndex).DataPropertyName), rows(e.RowIndex), ctx)
-                    End If
+                    If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso actions(e.ColumnIndex) IsNot Nothing Then DoDrillthrough(actions(e.ColumnIndex), rows(e.RowIndex), ctx)
                 End Sub
         End Sub
 
         Private Sub DoDrillthrough(action As XElement, row As DataRow, ctx As RenderContext)
-            Dim name As String = Target(action)
+            Dim name As String = Elem(Elem(action, "Drillthrough"), "ReportName").Value
             Dim parameters As New List(Of ReportParameter)
             For Each p As XElement In Elems(Elem(Elem(action, "Drillthrough"), "Parameters"), "Parameter")
                 parameters.Add(New ReportParameter(p.@Name, ToText(Eval(Elem(p, "Value")?.Value, row, ctx))))
@@ -267,21 +286,32 @@ Namespace Microsoft.Reporting.WinForms
             Render()
         End Sub
 
-        Private Function FieldNames(dataSetName As String, ctx As RenderContext) As IEnumerable(Of String)
-            Dim ds As XElement = Elems(Elem(ctx.Definition, "DataSets"), "DataSet").FirstOrDefault(Function(d) d.@Name = dataSetName)
-            Return Elems(Elem(ds, "Fields"), "Field").Select(Function(f) If(Elem(f, "DataField")?.Value, f.@Name)).ToList()
+        Private Shared Function Caption(layout As TablixLayout, index As Integer, ctx As RenderContext) As String
+            Return If(index < layout.Headers.Count, TextOf(layout.Headers(index), Nothing, ctx), "")
+        End Function
+
+        ''' <summary>The text of a Textbox: its TextRuns' values, one after another.</summary>
+        Private Shared Function TextOf(textbox As XElement, row As DataRow, ctx As RenderContext) As String
+            Return String.Concat(textbox.Descendants().Where(Function(e) e.Name.LocalName = "TextRun").Select(Function(run) ToText(Eval(Elem(run, "Value")?.Value, row, ctx))))
         End Function
 
         ''' <summary>The value of an expression: text, or a field of the row, or a parameter.</summary>
         Private Shared Function Eval(expression As String, row As DataRow, ctx As RenderContext) As Object
             If expression Is Nothing Then Return Nothing
             Dim text As String = expression.Trim()
-            If Not text.StartsWith("=") Then Return text
+            If Not text.StartsWith("=") Then Return expression
+            Dim choice As Match = Regex.Match(text, "^=\s*IIf\(\s*IsNothing\((.+?)\)\s*,\s*""([^""]*)""\s*,\s*(.+)\)$", RegexOptions.IgnoreCase)
+            If choice.Success Then
+                If Eval("=" & choice.Groups(1).Value, row, ctx) Is Nothing Then Return choice.Groups(2).Value
+                Return Eval("=" & choice.Groups(3).Value, row, ctx)
+            End If
             Dim m As Match = Regex.Match(text, "^=\s*(Not\s+)?(Fields|Parameters)!(\w+)\.Value$", RegexOptions.IgnoreCase)
             If Not m.Success Then Throw New NotSupportedException("Expression not supported by this viewer: " & text)
             Dim value As Object
             If m.Groups(2).Value.Equals("Fields", StringComparison.OrdinalIgnoreCase) Then
-                value = If(row Is Nothing OrElse Not row.Table.Columns.Contains(m.Groups(3).Value) OrElse IsDBNull(row(m.Groups(3).Value)), Nothing, row(m.Groups(3).Value))
+                Dim column As String = Nothing
+                If ctx.Fields Is Nothing OrElse Not ctx.Fields.TryGetValue(m.Groups(3).Value, column) Then Throw New InvalidOperationException($"The data set has no field '{m.Groups(3).Value}'.")
+                value = If(row Is Nothing OrElse Not row.Table.Columns.Contains(column) OrElse IsDBNull(row(column)), Nothing, row(column))
             Else
                 value = ctx.Params(m.Groups(3).Value)
             End If
@@ -299,10 +329,6 @@ Namespace Microsoft.Reporting.WinForms
             If TypeOf value Is BindingSource Then Return CType(value, BindingSource).List.Cast(Of DataRowView).Select(Function(v) v.Row).ToList()
             If TypeOf value Is DataView Then Return CType(value, DataView).Cast(Of DataRowView).Select(Function(v) v.Row).ToList()
             Throw New NotSupportedException("Data source type not supported by this viewer: " & value?.GetType().Name)
-        End Function
-
-        Private Shared Function Target(action As XElement) As String
-            Return Elem(Elem(action, "Drillthrough"), "ReportName").Value
         End Function
 
         Private Shared Function Elem(parent As XElement, name As String) As XElement

@@ -65,7 +65,7 @@ Public Class ReportsTests
     End Sub
 
     ''' <summary>Opens the report window as the main window does and views the report for today.</summary>
-    Private Shared Function ViewReport(reportName As String, id As String, showDetail As Boolean, Optional likeId As String = "") As ReportViewForm
+    Private Shared Function ViewReport(reportName As String, id As String, showDetail As Boolean, Optional likeId As String = "", Optional toId As String = Nothing) As ReportViewForm
         Dim client As New TeamQReportsClient
         client.Startup(StandIns.DatabaseConnectionString)
         Dim form As New ReportViewForm With {.ReportName = reportName, .DatabaseConnection = client.ReportsData.Connection,
@@ -75,11 +75,32 @@ Public Class ReportsTests
         form.DateTimePickerFromDate.Value = Date.Today.AddDays(-1)
         form.DateTimePickerToDate.Value = Date.Today
         form.TextBoxFromID.Text = id
-        form.TextBoxToID.Text = id
+        form.TextBoxToID.Text = If(toId, id)
         form.TextBoxLikeID.Text = likeId
         form.ButtonViewReport.PerformClick()
         Return form
     End Function
+
+    ''' <summary>The viewer's labels, grids and Back button, in the order they stand.</summary>
+    Private Shared Function Shown(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) If(TypeOf c Is Label OrElse TypeOf c Is DataGridView OrElse TypeOf c Is Button, {c}, Shown(c)))
+    End Function
+
+    ''' <summary>What a user reads in the viewer: each label, each grid's headings and rows.</summary>
+    Private Shared Function ShownText(viewer As Control) As String
+        Return String.Join(vbLf, Shown(viewer).Select(Function(c) If(TypeOf c Is DataGridView, GridText(CType(c, DataGridView)), c.Text)))
+    End Function
+
+    Private Shared Function GridText(grid As DataGridView) As String
+        Return String.Join(vbLf, {String.Join(" | ", grid.Columns.Cast(Of DataGridViewColumn).Select(Function(x) x.HeaderText))}.Concat(
+            grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) String.Join(" | ", r.Cells.Cast(Of DataGridViewCell).Select(Function(x) CStr(x.FormattedValue))))))
+    End Function
+
+    ''' <summary>Clicks the first grid cell that reads text, as a user's click on that link does.</summary>
+    Private Shared Sub ClickLink(viewer As Control, text As String)
+        Dim cell As DataGridViewCell = Shown(viewer).OfType(Of DataGridView).SelectMany(Function(g) g.Rows.Cast(Of DataGridViewRow)).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).First(Function(c) CStr(c.Value) = text)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cell.DataGridView, {New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex)})
+    End Sub
 
     <Fact>
     Public Sub Logon_RefusesAWrongCodeAndReadsTheRoleOfTheSeededUser()
@@ -96,23 +117,23 @@ Public Class ReportsTests
     <Fact>
     Public Sub AgentCallActivity_ShowsTheAgentsCallsWithTheirSummary_AndDrillsThroughAndBack()
         Using form = ViewReport("AgentCallActivity", AgentId, True)
-            Dim text As String = form.ReportViewerMain.GetText()
+            Dim text As String = ShownText(form.ReportViewerMain)
             Assert.Contains("CallLogDataSet: 2 row(s)", text)
             Assert.Contains("AgentCallStatsCountsDataSet: 1 row(s)", text)
-            form.ReportViewerMain.PerformDrillthrough("SingleCallDetail", 0)
-            Assert.Matches("(first|second) note", form.ReportViewerMain.GetText())
+            ClickLink(form.ReportViewerMain, "SingleCallDetail")
+            Assert.Matches("(first|second) note", ShownText(form.ReportViewerMain))
             Assert.False(form.TableLayoutPanelViewReport.Enabled)
-            form.ReportViewerMain.PerformBack()
-            Assert.StartsWith("AgentCallActivity", form.ReportViewerMain.GetText())
-            form.ReportViewerMain.PerformDrillthrough("CallHistory", 0)
-            Assert.Contains("CallLogDataSet: 2 row(s)", form.ReportViewerMain.GetText())
+            Shown(form.ReportViewerMain).OfType(Of Button).Single(Function(b) b.Text = "< Back").PerformClick()
+            Assert.Contains("AgentCallActivity ", ShownText(form.ReportViewerMain))
+            ClickLink(form.ReportViewerMain, "CallHistory")
+            Assert.Contains("CallLogDataSet: 2 row(s)", ShownText(form.ReportViewerMain))
         End Using
     End Sub
 
     <Fact>
     Public Sub ActivityReports_HideTheCallRowsUnlessDetailsAreExpanded()
         Using form = ViewReport("QueueCallActivity", QueueId, False)
-            Dim text As String = form.ReportViewerMain.GetText()
+            Dim text As String = ShownText(form.ReportViewerMain)
             Assert.Contains("(details not expanded)", text)
             Assert.Contains("QueueCallStatsDurationsDataSet: 1 row(s)", text)
             Assert.DoesNotContain("555" & Suffix, text)
@@ -120,9 +141,41 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub TeamCallActivityByAgent_SummarisesExactlyTheCallsListedUnderEachTeamAndAgent()
+        ' Beside the two calls of the test agent in the test team: one call with no agent in that
+        ' team, and one call with and one without an agent in a second team.
+        Dim secondTeam As String = TeamId & "1"
+        Dim secondAgent As String = AgentId & "1"
+        Using cn As New SqlConnection(StandIns.DatabaseConnectionString)
+            cn.Open()
+            For Each c In {New With {.Team = TeamId, .Agent = CObj(DBNull.Value)}, New With {.Team = secondTeam, .Agent = CObj(secondAgent)}, New With {.Team = secondTeam, .Agent = CObj(DBNull.Value)}}
+                Using cmd As New SqlCommand("INSERT INTO CallLog (GUID, CallGuid, CallID, CallType, StartTime, HoldSeconds, ConnectSeconds, WrapSeconds, AgentID, EndStatus, TeamID) VALUES (@GUID, @GUID, 3, 0, @StartTime, 5, 50, 5, @AgentID, 0, @TeamID)", cn)
+                    cmd.Parameters.AddWithValue("@GUID", Guid.NewGuid())
+                    cmd.Parameters.AddWithValue("@StartTime", Date.Now.AddMinutes(-20))
+                    cmd.Parameters.AddWithValue("@AgentID", c.Agent)
+                    cmd.Parameters.AddWithValue("@TeamID", c.Team)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+        Using form = ViewReport("TeamCallActivityByAgent", TeamId, True, toId:=secondTeam)
+            ' Each group shows its summary (counts, durations), then the calls listed under it.
+            Dim controls = Shown(form.ReportViewerMain).ToList()
+            Dim summaries = controls.Where(Function(c) c.Text.StartsWith("TeamCallStatsCountsDataSet:")).ToList()
+            For Each summary As Control In summaries
+                Dim grids = controls.SkipWhile(Function(c) c IsNot summary).OfType(Of DataGridView).Take(3).ToList()
+                Dim counted As Integer = grids(0).Rows.Cast(Of DataGridViewRow).Sum(Function(r) CInt(r.Cells(grids(0).Columns.Cast(Of DataGridViewColumn).Single(Function(x) x.HeaderText = "CallCount").Index).Value))
+                Assert.Equal(grids(2).Rows.Count, counted)
+            Next
+            Assert.Equal(4, summaries.Count)
+            Assert.Contains("TeamID: " & secondTeam & "  AgentID: " & secondAgent, controls.Select(Function(c) c.Text))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TeamCallStatistics_CountsTheTeamsCallsByHoldTime()
         Using form = ViewReport("TeamCallStatistics", TeamId, True)
-            Dim text As String = form.ReportViewerMain.GetText()
+            Dim text As String = ShownText(form.ReportViewerMain)
             Assert.Contains("TeamCallStatsCountsDataSet: 1 row(s)", text)
             ' Hold times of 10 and 40 seconds fall in the first two 30-second bands.
             Assert.Contains("0 | 1 | 1 | 0 | 0", text)
@@ -132,7 +185,7 @@ Public Class ReportsTests
     <Fact>
     Public Sub AgentStatusActivity_ShowsTheAgentsStatusesAndTheirStatistics()
         Using form = ViewReport("AgentStatusActivity", AgentId, True)
-            Dim text As String = form.ReportViewerMain.GetText()
+            Dim text As String = ShownText(form.ReportViewerMain)
             Assert.Contains("AgentStatusActivityDataSet: 2 row(s)", text)
             Assert.Contains("AgentStatusStatisticsDataSet: 2 row(s)", text)
         End Using
@@ -141,7 +194,7 @@ Public Class ReportsTests
     <Fact>
     Public Sub ContactListing_FindsTheCallsOfACallingParty_UnderTheUserFieldLabels()
         Using form = ViewReport("ContactCallListingByCallingParty", "", True, "555" & Suffix)
-            Dim text As String = form.ReportViewerMain.GetText()
+            Dim text As String = ShownText(form.ReportViewerMain)
             Assert.Contains("CallLogDataSet: 1 row(s)", text)
             Assert.Contains("Color", text)
             Assert.Contains("blue", text)
