@@ -14,8 +14,6 @@ Namespace Microsoft.Reporting.WinForms
 
     ''' <summary>A named data source of a report: a DataTable, a BindingSource or another list.</summary>
     Public Class ReportDataSource
-        Public Sub New()
-        End Sub
         Public Sub New(name As String, dataSourceValue As Object)
             Me.Name = name
             Me.Value = dataSourceValue
@@ -35,18 +33,9 @@ Namespace Microsoft.Reporting.WinForms
 
     ''' <summary>A parameter value handed to a report; every value is kept as text.</summary>
     Public Class ReportParameter
-        Public Sub New()
-        End Sub
-        Public Sub New(name As String)
-            Me.Name = name
-        End Sub
         Public Sub New(name As String, value As String)
             Me.Name = name
             Values.Add(value)
-        End Sub
-        Public Sub New(name As String, values As String())
-            Me.Name = name
-            Me.Values.AddRange(values)
         End Sub
         Public Property Name As String
         Public ReadOnly Property Values As New StringCollection
@@ -54,13 +43,11 @@ Namespace Microsoft.Reporting.WinForms
 
     ''' <summary>A parameter as the report declares it, with its current values.</summary>
     Public Class ReportParameterInfo
-        Friend Sub New(name As String, dataType As String, values As IList(Of String))
+        Friend Sub New(name As String, values As IList(Of String))
             Me.Name = name
-            Me.DataType = dataType
             Me.Values = values
         End Sub
         Public ReadOnly Property Name As String
-        Public ReadOnly Property DataType As String
         Public ReadOnly Property Values As IList(Of String)
     End Class
 
@@ -111,7 +98,6 @@ Namespace Microsoft.Reporting.WinForms
 
     Public Class HyperlinkEventArgs
         Inherits CancelEventArgs
-        Public Property Hyperlink As String
     End Class
 
     Public Class Warning
@@ -137,7 +123,6 @@ Namespace Microsoft.Reporting.WinForms
             Me.Exception = exception
         End Sub
         Public ReadOnly Property Exception As Exception
-        Public Property Handled As Boolean
     End Class
 
     ''' <summary>
@@ -184,10 +169,6 @@ Namespace Microsoft.Reporting.WinForms
             For Each p As ReportParameter In parameters
                 _parameters(p.Name) = p
             Next
-        End Sub
-
-        Public Sub SetParameters(parameter As ReportParameter)
-            SetParameters(New ReportParameter() {parameter})
         End Sub
 
         ''' <summary>The first value of a parameter that was set, or Nothing.</summary>

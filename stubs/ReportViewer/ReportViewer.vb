@@ -2,7 +2,7 @@
 ' renders no report layout: it reads the report definition (.rdlc, RDL 2016/01) named by
 ' LocalReport.ReportPath and shows, under the report's name and parameter values, each Tablix of the
 ' report's body as a grid of its data set's rows. It reads these parts of the definition:
-'   ReportParameters/ReportParameter[@Name]/DataType              the parameters shown and handed on
+'   ReportParameters/ReportParameter[@Name]                       the parameters shown and handed on
 '   DataSets/DataSet[@Name]/Fields/Field[@Name]/DataField         the column a field reads
 '   ReportSections/ReportSection/Body/ReportItems/Tablix          a table over its DataSetName:
 '       each TablixBody/TablixRows row belongs to a leaf TablixMember of TablixRowHierarchy. Rows
@@ -216,7 +216,7 @@ Namespace Microsoft.Reporting.WinForms
                 For Each p As XElement In Elems(Elem(definition, "ReportParameters"), "ReportParameter")
                     Dim v As String = Nothing
                     given.TryGetValue(p.@Name, v)
-                    infos.Add(New ReportParameterInfo(p.@Name, Elem(p, "DataType")?.Value, New List(Of String) From {v}))
+                    infos.Add(New ReportParameterInfo(p.@Name, New List(Of String) From {v}))
                 Next
                 Dim e As New SubreportProcessingEventArgs(name, New ReportParameterInfoCollection(infos))
                 ctx.Report.OnSubreportProcessing(e)
