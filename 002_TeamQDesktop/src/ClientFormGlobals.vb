@@ -488,6 +488,19 @@ Module ClientFormGlobals
     End Sub
 
     ''' <summary>
+    ''' Mono's DataGridView also commits a new row that the user only moved through, so the
+    ''' table's ColumnChanging check never saw its blank key. The manage windows' RowUpdating
+    ''' handlers call this first: such a row gets the window's own "cannot be blank" error, as an
+    ''' edit would have given it, and is not sent; the save reports it like any failed row.
+    ''' </summary>
+    Friend Function SkipBlankNewRow(e As Data.Common.RowUpdatingEventArgs, keyColumn As String) As Boolean
+        If e.Row.RowState <> DataRowState.Added OrElse e.Row(keyColumn).ToString <> "" Then Return False
+        e.Row.RowError = keyColumn & " cannot be blank"
+        e.Status = UpdateStatus.SkipCurrentRow
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Wrapper around the MessageBoxForm class used to present messages.
     ''' </summary>
     ''' <param name="MessageText">The message.</param>

@@ -296,8 +296,15 @@ Public Class ManageAgentsForm
     End Sub
     Private Sub DataGridViewAgents_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridViewAgents.DataError
         TeamQTrace.TraceEvent(System.Reflection.MethodBase.GetCurrentMethod().Name & " Error=" & e.Exception.Message)
-        MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        ' Cancelling the edit puts back the cell's previous value.
+        ' Mono's combo box cell commits the item's shown name instead of its Id, which the
+        ' integer column refuses; the chosen item's Id is stored instead, as Windows' cell does.
+        Dim v_ComboBox As ComboBox = TryCast(DataGridViewAgents.EditingControl, ComboBox)
+        If v_ComboBox IsNot Nothing AndAlso v_ComboBox.SelectedValue IsNot Nothing Then
+            DataGridViewAgents.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = v_ComboBox.SelectedValue
+        Else
+            MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+        ' Cancelling the edit puts back the cell's previous value, or keeps the Id just stored.
         If DataGridViewAgents.IsCurrentCellInEditMode Then
             'Cancel edit to avoid triggering cell leave event with possible infinite loop
             DataGridViewAgents.CancelEdit()
@@ -326,6 +333,22 @@ Public Class ManageAgentsForm
         If e.KeyCode = Keys.Escape Then
             prvSetButtonStates()
         End If
+    End Sub
+    ''' <summary>
+    ''' Mono's grid deletes the selected rows on Delete without raising UserDeletingRow, so the key
+    ''' runs its checks first and unselects a refused row; Windows' grid then raises it again, which
+    ''' finds the memberships already deleted. The current cell is cleared so that Mono's grid does
+    ''' not move it onto the new-row placeholder as its row goes, which starts a blank agent.
+    ''' </summary>
+    Private Sub DataGridViewAgents_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewAgents.KeyDown
+        Dim v_Rows = DataGridViewAgents.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        If e.KeyCode <> Keys.Delete OrElse Not DataGridViewAgents.AllowUserToDeleteRows OrElse v_Rows.Count = 0 Then Exit Sub
+        DataGridViewAgents.CurrentCell = Nothing
+        For Each v_Row In v_Rows
+            Dim v_Deleting As New DataGridViewRowCancelEventArgs(v_Row)
+            DataGridViewAgents_UserDeletingRow(sender, v_Deleting)
+            v_Row.Selected = Not v_Deleting.Cancel
+        Next
     End Sub
     ''' <summary>
     ''' Runs before the grid removes the row. AllowUserToDeleteRows is False in supervisor mode, so
@@ -455,6 +478,9 @@ Public Class ManageAgentsForm
     ''' </summary>
     Private Sub m_AgentsBindingSource_CurrentChanged(sender As Object, e As System.EventArgs)
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name)
+        ' Mono's grid puts the filtered list's position on its new-row placeholder and starts a
+        ' blank membership there; the placeholder is off until prvSetMembershipsFilter is done.
+        DataGridViewMemberships.AllowUserToAddRows = False
         prvSetMembershipsFilter()
         prvSetButtonStates()
     End Sub
@@ -486,6 +512,7 @@ Public Class ManageAgentsForm
         Else
             TeamQTrace.TraceEvent(System.Reflection.MethodBase.GetCurrentMethod().Name & " AgentID=" & e.Row.Item("AgentID", DataRowVersion.Original).ToString & " AgentName=" & e.Row.Item("AgentName", DataRowVersion.Original).ToString & " AgentPhone=" & e.Row.Item("AgentPhone", DataRowVersion.Original).ToString & " TransferType=" & e.Row.Item("TransferType", DataRowVersion.Original).ToString & " DialTransferType=" & e.Row.Item("DialTransferType", DataRowVersion.Original).ToString & " State=" & e.Row.RowState.ToString & " HasErrors=" & e.Row.HasErrors.ToString)
         End If
+        If ClientFormGlobals.SkipBlankNewRow(e, "AgentID") Then Exit Sub
         Select Case e.Row.RowState
             Case DataRowState.Deleted
                 With m_AgentsDataAdapter.DeleteCommand
@@ -623,6 +650,7 @@ Public Class ManageAgentsForm
         Else
             TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name & " TeamGUID=" & e.Row.Item("TeamGUID", DataRowVersion.Original).ToString & " AgentGUID=" & e.Row.Item("AgentGUID", DataRowVersion.Original).ToString & " Supervisor=" & e.Row.Item("Supervisor", DataRowVersion.Original).ToString & " ReceiveCalls=" & e.Row.Item("ReceiveCalls", DataRowVersion.Original).ToString & " AllowBusy=" & e.Row.Item("AllowBusy", DataRowVersion.Original).ToString & " AllowPending=" & e.Row.Item("AllowPending", DataRowVersion.Original).ToString & " MakeCalls=" & e.Row.Item("MakeCalls", DataRowVersion.Original).ToString & " CallRecMode=" & e.Row.Item("CallRecMode", DataRowVersion.Original).ToString & " State=" & e.Row.RowState.ToString & " HasErrors=" & e.Row.HasErrors.ToString)
         End If
+        If ClientFormGlobals.SkipBlankNewRow(e, "TeamID") Then Exit Sub
         Select Case e.Row.RowState
             Case DataRowState.Deleted
                 With m_MembershipsDataAdapter.DeleteCommand
@@ -738,7 +766,7 @@ Public Class ManageAgentsForm
         ' whenever this runs.
         e.Row.Item("AgentGUID") = CType(m_AgentsBindingSource.Current, DataRowView).Row.Item("GUID")
         ' Flags are stored as 0/1 integers, matching the check box TrueValue/FalseValue and the
-        ' Int parameters of CreateMembership.
+        ' Int parameters of CreateMembership; the Boolean columns take them as False and True.
         e.Row.Item("Supervisor") = 0
         e.Row.Item("ReceiveCalls") = 0
         e.Row.Item("AllowBusy") = 1
@@ -1180,6 +1208,11 @@ Public Class ManageAgentsForm
         '-----------------------------------------------------
         'Fill the data adapter with a new data table
         m_MembershipsDataTable = New DataTable
+        ' The 0/1 flags are read into Boolean columns, the value Mono's check box cell shows and
+        ' keeps (it reads 1 as unchecked and writes 0 back); the Int parameters send them as 0/1.
+        For Each v_Flag As String In {"Supervisor", "ReceiveCalls", "AllowBusy", "AllowPending", "MakeCalls"}
+            m_MembershipsDataTable.Columns.Add(v_Flag, GetType(Boolean))
+        Next
         m_MembershipsDataAdapter.Fill(m_MembershipsDataTable)
 
         'Initialize memberships binding source
@@ -1228,7 +1261,7 @@ Public Class ManageAgentsForm
             .Name = "Supervisor"
             .HeaderText = .Name
             .DataPropertyName = .Name
-            ' The check boxes map to 0 and 1 because the columns hold integers and the save
+            ' The check boxes map to 0 and 1 because the database holds integers and the save
             ' parameters are Int.
             .FalseValue = 0
             .TrueValue = 1

@@ -303,6 +303,7 @@ Public Class ManageBusyCodesForm
                                   " State=" & e.Row.RowState.ToString &
                                   " HasErrors=" & e.Row.HasErrors.ToString)
         End If
+        If ClientFormGlobals.SkipBlankNewRow(e, "TeamID") Then Exit Sub
 
         Select Case e.Row.RowState
             Case DataRowState.Deleted
@@ -491,6 +492,9 @@ Public Class ManageBusyCodesForm
             TeamQTrace.TraceVerbose(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Code=" & DirectCast(m_CodesBindingSource.Current, DataRowView)("Code").ToString)
         End If
 
+        ' Mono's grid puts the filtered list's position on its new-row placeholder and starts a
+        ' blank assignment there; the placeholder is off until prvSetAssignmentsFilter is done.
+        DataGridViewAssignments.AllowUserToAddRows = False
         'Set the filter on the TeamAssignments binding source
         prvSetAssignmentsFilter()
 
@@ -498,6 +502,13 @@ Public Class ManageBusyCodesForm
     End Sub
 
 #Region "Codes Adapter Events"
+
+    ''' <summary>
+    ''' The command builder makes the commands; a new row with a blank Code is held back.
+    ''' </summary>
+    Private Sub m_CodesDataAdapter_RowUpdating(sender As Object, e As SqlRowUpdatingEventArgs) Handles m_CodesDataAdapter.RowUpdating
+        ClientFormGlobals.SkipBlankNewRow(e, "Code")
+    End Sub
 
     ''' <summary>
     ''' As in the assignments handler, deleted rows are read through their Original version.
@@ -917,6 +928,9 @@ Public Class ManageBusyCodesForm
         ' loading rows triggers neither.
         m_CodesBindingSource = New BindingSource
 
+        ' Enabled is read into a Boolean column, the value Mono's check box cell shows and keeps
+        ' (it reads 1 as unchecked and writes 0 back); the builder's Int parameter sends it as 0/1.
+        m_CodesDataTable.Columns.Add("Enabled", GetType(Boolean))
         'Initialize the Busy Codes table data adapter for the grid
         m_CodesDataAdapter.Fill(m_CodesDataTable)
 
@@ -963,7 +977,7 @@ Public Class ManageBusyCodesForm
                 .DataPropertyName = .Name
 
                 ' Enabled is stored as the integers 0 and 1, so the check box maps to those rather
-                ' than to Boolean.
+                ' than to Boolean; the Boolean table column takes them as False and True.
                 .ValueType = GetType(Integer)
                 .FalseValue = 0
                 .TrueValue = 1
@@ -1097,6 +1111,8 @@ Public Class ManageBusyCodesForm
         m_TeamAssignmentsDataTable = New DataTable
         m_TeamAssignmentsBindingSource = New BindingSource
 
+        ' Boolean for the check box cell, as for the codes' Enabled.
+        m_TeamAssignmentsDataTable.Columns.Add("Enabled", GetType(Boolean))
         'Fill the Team Assignments data table
         m_TeamAssignmentsDataAdapter.Fill(m_TeamAssignmentsDataTable)
 
@@ -1313,7 +1329,8 @@ Public Class ManageBusyCodesForm
         m_CodesDataAdapter.Fill(m_CodesDataTable)
         AddHandler m_CodesBindingSource.CurrentChanged, AddressOf m_CodesBindingSource_CurrentChanged
 
-        'Set the filter on the team assignments
+        'Set the filter on the team assignments (the placeholder off, as in CurrentChanged)
+        DataGridViewAssignments.AllowUserToAddRows = False
         prvSetAssignmentsFilter()
 
         'Set the button states for the re-filled tables

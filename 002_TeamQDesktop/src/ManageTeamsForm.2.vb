@@ -247,6 +247,10 @@ Partial Public Class ManageTeamsForm
             TeamQTrace.TraceVerbose(MethodBase.GetCurrentMethod().Name & " TeamID=" & CType(m_TeamsBindingSource.Current, DataRowView).Item("TeamID").ToString)
         End If
 
+        ' Mono's grids put a filtered list's position on their new-row placeholder and start a
+        ' blank row there; the placeholders are off until the filters are set.
+        DataGridViewMembers.AllowUserToAddRows = False
+        DataGridViewBusyCodes.AllowUserToAddRows = False
         prvSetMembersFilter()
         prvSetAssignmentsFilter()
     End Sub
@@ -369,6 +373,8 @@ Partial Public Class ManageTeamsForm
                                   " HasErrors=" & e.Row.HasErrors.ToString)
         End If
 
+
+        If ClientFormGlobals.SkipBlankNewRow(e, "TeamID") Then Exit Sub
 
         ' The command parameters are filled by hand from the row, so a column added to the table
         ' must be added to both the Modified and Added branches, and to the trace lines, or it is

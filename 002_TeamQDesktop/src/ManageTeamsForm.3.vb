@@ -95,6 +95,7 @@ Partial Public Class ManageTeamsForm
                         " State=" & e.Row.RowState.ToString & _
                         " HasErrors=" & e.Row.HasErrors.ToString)
         End If
+        If ClientFormGlobals.SkipBlankNewRow(e, "AgentID") Then Exit Sub
 
         Select Case e.Row.RowState
 
@@ -391,6 +392,7 @@ Partial Public Class ManageTeamsForm
                         " State=" & e.Row.RowState.ToString & _
                         " HasErrors=" & e.Row.HasErrors.ToString)
         End If
+        If ClientFormGlobals.SkipBlankNewRow(e, "Code") Then Exit Sub
 
         Select Case e.Row.RowState
 

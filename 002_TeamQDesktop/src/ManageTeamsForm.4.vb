@@ -146,6 +146,8 @@ Partial Public Class ManageTeamsForm
             End With
         End With
         m_CodeAssignmentsDataTable = New DataTable
+        ' Boolean for the check box cell, as for the teams' flags.
+        m_CodeAssignmentsDataTable.Columns.Add("Enabled", GetType(Boolean))
         m_CodeAssignmentsDataAdapter.Fill(m_CodeAssignmentsDataTable)
         m_CodeAssignmentsBindingSource = New BindingSource
         m_CodeAssignmentsBindingSource.DataSource = m_CodeAssignmentsDataTable
@@ -183,8 +185,8 @@ Partial Public Class ManageTeamsForm
             .Name = "Enabled"
             .HeaderText = .Name
             .DataPropertyName = .Name
-            ' Integer false/true values keep the checkbox in step with the Int Enabled column
-            ' instead of writing Boolean values.
+            ' Integer false/true values match the database's Int Enabled column; the Boolean
+            ' table column takes them as False and True.
             .FalseValue = 0
             .TrueValue = 1
             .ToolTipText = "Whether the busy code is enabled for use by team members."

@@ -158,6 +158,10 @@ Partial Public Class ManageTeamsForm
         ' Fill opens the connection if it is closed and closes it again, so no explicit Open is
         ' needed here.
         m_MembersDataTable = New DataTable()
+        ' Boolean flag columns for the check box cells, as for the teams' flags.
+        For Each flag As String In {"Supervisor", "ReceiveCalls", "AllowBusy", "AllowPending", "MakeCalls"}
+            m_MembersDataTable.Columns.Add(flag, GetType(Boolean))
+        Next
         m_MembersDataAdapter.Fill(m_MembersDataTable)
 
         m_MembersBindingSource = New BindingSource
@@ -201,9 +205,8 @@ Partial Public Class ManageTeamsForm
             .Name = "Supervisor"
             .HeaderText = .Name
             .DataPropertyName = .Name
-            ' Membership flags are integers, and MakeCalls is coalesced to 0 by the query. Using
-            ' 0/1 instead of Boolean keeps the values written back the same type the procedures
-            ' receive.
+            ' Membership flags are integers in the database, and MakeCalls is coalesced to 0 by
+            ' the query. The 0/1 written back goes into the Boolean table column as False/True.
             .FalseValue = 0
             .TrueValue = 1
             ' Only a senior supervisor (empty GUID) may grant or remove the supervisor role.

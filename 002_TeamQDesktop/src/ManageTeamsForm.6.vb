@@ -181,6 +181,11 @@ Partial Public Class ManageTeamsForm
         ' The table is filled before it is bound, and the handlers are attached after DataSource
         ' is set. Neither the first load nor the first binding raises them.
         m_TeamsDataTable = New DataTable()
+        ' The 0/1 flags are read into Boolean columns, the value Mono's check box cell shows and
+        ' keeps (it reads 1 as unchecked and writes 0 back); the Int parameters send them as 0/1.
+        For Each flag As String In {"AllowIdle", "AllowWrapup", "AllowHold", "AllowRedirect"}
+            m_TeamsDataTable.Columns.Add(flag, GetType(Boolean))
+        Next
         m_TeamsDataAdapter.Fill(m_TeamsDataTable)
         m_TeamsBindingSource = New BindingSource()
         m_TeamsBindingSource.DataSource = m_TeamsDataTable
@@ -498,7 +503,9 @@ Partial Public Class ManageTeamsForm
         AddHandler m_TeamsBindingSource.CurrentChanged, AddressOf m_TeamsBindingSource_CurrentChanged
         AddHandler m_TeamsBindingSource.CurrentItemChanged, AddressOf m_TeamsBindingSource_CurrentItemChanged
 
-        ' Runs only after the teams table is refilled, so it sees the reloaded current team.
+        ' Runs only after the teams table is refilled, so it sees the reloaded current team. The
+        ' placeholder is off meanwhile, as in m_TeamsBindingSource_CurrentChanged.
+        DataGridViewMembers.AllowUserToAddRows = False
         prvSetMembersFilter()
 
         RemoveHandler m_CodeAssignmentsBindingSource.CurrentItemChanged, AddressOf m_CodeAssignmentsBindingSource_CurrentItemChanged
@@ -507,6 +514,7 @@ Partial Public Class ManageTeamsForm
         AddHandler m_CodeAssignmentsBindingSource.CurrentItemChanged, AddressOf m_CodeAssignmentsBindingSource_CurrentItemChanged
 
         ' Reads the current team row, so it must follow the teams reload.
+        DataGridViewBusyCodes.AllowUserToAddRows = False
         prvSetAssignmentsFilter()
 
         With DataGridViewTeams

@@ -237,4 +237,104 @@ Public Class ManageWindowsTests
         Assert.Equal("False", XElement.Parse(Settings.CallsGridColumnSettings).Element("Column").Element("Visible").Value)
     End Sub
 
+    ' Pumps the window's events, as its message loop does between a user's keys.
+    Private Shared Sub Pump()
+        For i = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
+    ' Busy codes: a new row the grid committed untouched (as Mono's grid does) gets "Code cannot be
+    ' blank" and is not saved, while the code entered beside it is.
+    <Fact>
+    Public Sub UntouchedNewRowIsRefusedAndNotSaved()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim codes = Sources(form.DataGridViewBusyCodes, form.DataGridViewAssignments)(0)
+            AddRow(codes, "Code", 77, "Description", "Training")
+            Dim blank = AddRow(codes)
+            Click(form.ButtonAccept)
+            Assert.Equal("Code cannot be blank", blank.RowError)
+            Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code IS NULL")))
+            Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77")))
+        End Using
+    End Sub
+
+    ' Agents: an agent deleted with the Delete key in the window's grid is gone from the database,
+    ' with its membership, and nothing else is saved with it.
+    <Fact>
+    Public Sub AgentDeletedInTheGridIsGoneFromTheDatabase()
+        Dim agent As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, '4711', 'Test Agent', 0)", agent)
+        Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, '70000000-0000-0000-0000-000000000010', @p1)", Guid.NewGuid(), agent)
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewAgents
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("AgentID").Value) = "4711")
+            grid.CurrentCell = row.Cells("AgentID")
+            grid.ClearSelection()
+            row.Selected = True
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Agents WHERE AgentID = '4711' OR AgentID IS NULL")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE AgentGUID = @p0", agent)))
+    End Sub
+
+    ' Agents: a transfer type chosen in the grid's combo box cell is stored as its Id.
+    <Fact>
+    Public Sub TransferTypeChosenInTheComboCellIsSaved()
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewAgents
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("AgentID").Value) = "1001").Cells("TransferType")
+            grid.BeginEdit(True)
+            DirectCast(grid.EditingControl, ComboBox).SelectedValue = CInt(TeamQTransferTypes.Monitored)
+            grid.EndEdit()
+            Pump()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal(CInt(TeamQTransferTypes.Monitored), CInt(Scalar("SELECT TransferType FROM Agents WHERE AgentID = '1001'")))
+        Scalar("UPDATE Agents SET TransferType = 0 WHERE AgentID = '1001'")
+    End Sub
+
+    ' Busy codes: moving from a code without assignments to one with assignments adds no blank
+    ' assignment, so a team assigned to the first code is saved without an error.
+    <Fact>
+    Public Sub TeamIsAssignedAfterMovingBetweenCodes()
+        Dim code As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, 77, 'Training', 1)", code)
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim codes = DirectCast(form.DataGridViewBusyCodes.DataSource, BindingSource)
+            codes.Position = codes.Find("Code", 77)
+            Pump()
+            codes.Position = codes.Find("Code", 1)
+            Pump()
+            codes.Position = codes.Find("Code", 77)
+            Pump()
+            AddRow(Sources(form.DataGridViewAssignments)(0), "TeamID", "10")
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes WHERE BusyCodeGUID = @p0", code)))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes WHERE TeamGUID IS NULL")))
+    End Sub
+
+    ' Busy codes: the Enabled check box of code 1 (stored 1) shows checked, and passing through it
+    ' and saving keeps 1.
+    <Fact>
+    Public Sub CheckBoxFlagKeepsItsStoredValue()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            Dim enabled = grid.Rows(DirectCast(grid.DataSource, BindingSource).Find("Code", 1)).Cells("Enabled")
+            grid.CurrentCell = enabled
+            grid.BeginEdit(False)
+            Assert.Equal(True, enabled.EditedFormattedValue)
+            grid.EndEdit()
+            DirectCast(grid.DataSource, BindingSource).EndEdit()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal(1, CInt(Scalar("SELECT Enabled FROM BusyCodes WHERE Code = 1")))
+    End Sub
+
 End Class
