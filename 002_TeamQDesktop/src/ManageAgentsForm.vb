@@ -349,6 +349,8 @@ Public Class ManageAgentsForm
             DataGridViewAgents_UserDeletingRow(sender, v_Deleting)
             v_Row.Selected = Not v_Deleting.Cancel
         Next
+        ' The buttons are worked out again once the grid has removed the rows.
+        BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     ''' <summary>
     ''' Runs before the grid removes the row. AllowUserToDeleteRows is False in supervisor mode, so
