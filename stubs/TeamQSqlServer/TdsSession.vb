@@ -447,13 +447,14 @@ Public Class TdsSession
         Dim res As New List(Of ColInfo)
         Using cmd = db.CreateCommand()
             cmd.Transaction = tx
-            cmd.CommandText = "SELECT name, type, pk, ""notnull"" FROM pragma_table_info(@t)"
+            cmd.CommandText = "SELECT name, type, pk FROM pragma_table_info(@t)"
             cmd.Parameters.AddWithValue("@t", table)
             Using r = cmd.ExecuteReader()
                 While r.Read()
                     Dim c = If(ColInfo.FromDeclared(r.GetString(0), r.GetString(1)), New ColInfo With {.Name = r.GetString(0)})
                     c.BaseTable = table : c.BaseColumn = r.GetString(0) : c.IsKey = r.GetInt32(2) > 0
-                    c.Nullable = Not c.IsKey AndAlso r.GetInt32(3) = 0
+                    ' A NOT NULL column can still read NULL through an outer join, so only keys are reported not nullable.
+                    c.Nullable = Not c.IsKey
                     res.Add(c)
                 End While
             End Using
