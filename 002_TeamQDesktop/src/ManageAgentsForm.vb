@@ -335,22 +335,11 @@ Public Class ManageAgentsForm
         End If
     End Sub
     ''' <summary>
-    ''' Mono's grid deletes the selected rows on Delete without raising UserDeletingRow, so the key
-    ''' runs its checks first and unselects a refused row; Windows' grid then raises it again, which
-    ''' finds the memberships already deleted. The current cell is cleared so that Mono's grid does
-    ''' not move it onto the new-row placeholder as its row goes, which starts a blank agent.
+    ''' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
     ''' </summary>
     Private Sub DataGridViewAgents_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewAgents.KeyDown
-        Dim v_Rows = DataGridViewAgents.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
-        If e.KeyCode <> Keys.Delete OrElse Not DataGridViewAgents.AllowUserToDeleteRows OrElse v_Rows.Count = 0 Then Exit Sub
-        DataGridViewAgents.CurrentCell = Nothing
-        For Each v_Row In v_Rows
-            Dim v_Deleting As New DataGridViewRowCancelEventArgs(v_Row)
-            DataGridViewAgents_UserDeletingRow(sender, v_Deleting)
-            v_Row.Selected = Not v_Deleting.Cancel
-        Next
         ' The buttons are worked out again once the grid has removed the rows.
-        BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewAgents, e, AddressOf DataGridViewAgents_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     ''' <summary>
     ''' Runs before the grid removes the row. AllowUserToDeleteRows is False in supervisor mode, so

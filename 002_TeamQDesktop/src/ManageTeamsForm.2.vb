@@ -101,6 +101,13 @@ Partial Public Class ManageTeamsForm
         End If
 
     End Sub
+    ''' <summary>
+    ''' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
+    ''' </summary>
+    Private Sub DataGridViewTeams_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewTeams.KeyDown
+        ' The buttons are worked out again once the grid has removed the rows.
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewTeams, e, AddressOf DataGridViewTeams_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
     '------------------------------------------------------------------------------------------------------------
     '   Name: DataGridViewTeams_UserDeletingRow
     ' Inputs: (sender as Object) - object that raised the event

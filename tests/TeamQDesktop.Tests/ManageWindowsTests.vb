@@ -144,6 +144,28 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
+    ' Teams: a team deleted with the Delete key in the window's grid is gone from the database, with
+    ' its membership.
+    <Fact>
+    Public Sub TeamDeletedInTheGridIsGoneFromTheDatabase()
+        Dim team As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, '71', 'Test Team')", team)
+        Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, @p1, (SELECT GUID FROM Agents WHERE AgentID = '1001'))", Guid.NewGuid(), team)
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewTeams
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = "71")
+            grid.CurrentCell = row.Cells("TeamID")
+            grid.ClearSelection()
+            row.Selected = True
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Teams WHERE TeamID = '71' OR TeamID IS NULL")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE TeamGUID = @p0", team)))
+    End Sub
+
     ' Agents: a new agent is created and made a member of team 10.
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
