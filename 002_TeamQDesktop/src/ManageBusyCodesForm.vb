@@ -665,6 +665,9 @@ Public Class ManageBusyCodesForm
     Private Sub DataGridViewBusyCodes_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBusyCodes.CellValueChanged
         Dim RowPending As Boolean
         TeamQTrace.TraceDebug(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & Convert.ToString(DataGridViewBusyCodes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
+        ' Committing here writes each cell change to the code's DataRow at once, as the Teams window
+        ' does, so HasChanges sees it: Mono's IsCurrentRowDirty is only the current cell's flag.
+        m_CodesBindingSource.EndEdit()
         'Make sure the row validates OK
         RowPending = DataGridViewBusyCodes.Rows(e.RowIndex).ErrorText.Length > 0
 

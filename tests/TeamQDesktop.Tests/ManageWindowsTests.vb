@@ -166,6 +166,24 @@ Public Class ManageWindowsTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE TeamGUID = @p0", team)))
     End Sub
 
+    ' Busy codes: a description edited in the current row's cell (Tab to the next cell) enables
+    ' Accept and is saved.
+    <Fact>
+    Public Sub BusyCodeRenamedInTheGridIsSaved()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            grid.CurrentCell = grid.CurrentRow.Cells("Description")
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+            grid.EditingControl.Text = "Coaching"
+            GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {Keys.Tab})
+            Pump()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal("Coaching", Scalar("SELECT Description FROM BusyCodes WHERE Code = 1"))
+        Scalar("UPDATE BusyCodes SET Description = 'Break' WHERE Code = 1")
+    End Sub
+
     ' Agents: a new agent is created and made a member of team 10.
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
