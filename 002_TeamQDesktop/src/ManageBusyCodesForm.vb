@@ -732,6 +732,14 @@ Public Class ManageBusyCodesForm
     End Sub
 
     ''' <summary>
+    ''' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
+    ''' </summary>
+    Private Sub DataGridViewBusyCodes_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewBusyCodes.KeyDown
+        ' The buttons are worked out again once the grid has removed the rows.
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewBusyCodes, e, AddressOf DataGridViewBusyCodes_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
+
+    ''' <summary>
     ''' The deletion is not cancelled; it becomes a pending change saved with the next Accept.
     ''' </summary>
     Private Sub DataGridViewBusyCodes_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles DataGridViewBusyCodes.UserDeletingRow

@@ -184,6 +184,26 @@ Public Class ManageWindowsTests
         Scalar("UPDATE BusyCodes SET Description = 'Break' WHERE Code = 1")
     End Sub
 
+    ' Busy codes: a code deleted with the Delete key in the window's grid enables Accept and is gone
+    ' from the database.
+    <Fact>
+    Public Sub BusyCodeDeletedInTheGridIsGoneFromTheDatabase()
+        Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, 77, 'Training', 1)", Guid.NewGuid())
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Code").Value) = "77")
+            grid.CurrentCell = row.Cells("Code")
+            grid.ClearSelection()
+            row.Selected = True
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77 OR Code IS NULL")))
+    End Sub
+
     ' Agents: a new agent is created and made a member of team 10.
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
