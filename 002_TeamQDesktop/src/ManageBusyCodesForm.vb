@@ -1330,14 +1330,22 @@ Public Class ManageBusyCodesForm
         ' CurrentChanged is detached while the table is cleared and refilled, since Clear and Fill
         ' each move Current. The codes handler is also off, so the assignments filter is applied
         ' once at the end instead.
+        ' As in the Teams window, the grids hear of the reload once, through ResetBindings: Mono's
+        ' grid loses the rows that Clear and Fill report one by one.
+        m_TeamAssignmentsBindingSource.RaiseListChangedEvents = False
         m_TeamAssignmentsDataTable.Clear()
         m_TeamAssignmentsDataAdapter.Fill(m_TeamAssignmentsDataTable)
+        m_TeamAssignmentsBindingSource.RaiseListChangedEvents = True
+        m_TeamAssignmentsBindingSource.ResetBindings(False)
         AddHandler m_TeamAssignmentsBindingSource.CurrentChanged, AddressOf m_TeamAssignmentsBindingSource_CurrentChanged
 
         'Re-initialize the busy codes data table
         RemoveHandler m_CodesBindingSource.CurrentChanged, AddressOf m_CodesBindingSource_CurrentChanged
+        m_CodesBindingSource.RaiseListChangedEvents = False
         m_CodesDataTable.Clear()
         m_CodesDataAdapter.Fill(m_CodesDataTable)
+        m_CodesBindingSource.RaiseListChangedEvents = True
+        m_CodesBindingSource.ResetBindings(False)
         AddHandler m_CodesBindingSource.CurrentChanged, AddressOf m_CodesBindingSource_CurrentChanged
 
         'Set the filter on the team assignments (the placeholder off, as in CurrentChanged)

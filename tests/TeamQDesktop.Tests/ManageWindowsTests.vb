@@ -204,6 +204,16 @@ Public Class ManageWindowsTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77 OR Code IS NULL")))
     End Sub
 
+    ' Busy codes: Refresh reloads the codes grid with the stored codes.
+    <Fact>
+    Public Sub BusyCodesGridReloadsOnRefresh()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Click(form.ButtonRefresh)
+            Pump()
+            Assert.Contains("1", form.DataGridViewBusyCodes.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells("Code").Value)))
+        End Using
+    End Sub
+
     ' Agents: a new agent is created and made a member of team 10.
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
