@@ -665,6 +665,9 @@ Public Class ManageBusyCodesForm
     Private Sub DataGridViewBusyCodes_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewBusyCodes.CellValueChanged
         Dim RowPending As Boolean
         TeamQTrace.TraceDebug(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & Convert.ToString(DataGridViewBusyCodes.Rows(e.RowIndex).Cells(e.ColumnIndex).Value))
+        ' Committing here writes each cell change to the code's DataRow at once, as the Teams window
+        ' does, so HasChanges sees it: Mono's IsCurrentRowDirty is only the current cell's flag.
+        m_CodesBindingSource.EndEdit()
         'Make sure the row validates OK
         RowPending = DataGridViewBusyCodes.Rows(e.RowIndex).ErrorText.Length > 0
 
@@ -726,6 +729,14 @@ Public Class ManageBusyCodesForm
         If e.KeyCode = Keys.Escape Then
             prvSetButtonStates()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
+    ''' </summary>
+    Private Sub DataGridViewBusyCodes_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewBusyCodes.KeyDown
+        ' The buttons are worked out again once the grid has removed the rows.
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewBusyCodes, e, AddressOf DataGridViewBusyCodes_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
 
     ''' <summary>
@@ -1319,14 +1330,22 @@ Public Class ManageBusyCodesForm
         ' CurrentChanged is detached while the table is cleared and refilled, since Clear and Fill
         ' each move Current. The codes handler is also off, so the assignments filter is applied
         ' once at the end instead.
+        ' As in the Teams window, the grids hear of the reload once, through ResetBindings: Mono's
+        ' grid loses the rows that Clear and Fill report one by one.
+        m_TeamAssignmentsBindingSource.RaiseListChangedEvents = False
         m_TeamAssignmentsDataTable.Clear()
         m_TeamAssignmentsDataAdapter.Fill(m_TeamAssignmentsDataTable)
+        m_TeamAssignmentsBindingSource.RaiseListChangedEvents = True
+        m_TeamAssignmentsBindingSource.ResetBindings(False)
         AddHandler m_TeamAssignmentsBindingSource.CurrentChanged, AddressOf m_TeamAssignmentsBindingSource_CurrentChanged
 
         'Re-initialize the busy codes data table
         RemoveHandler m_CodesBindingSource.CurrentChanged, AddressOf m_CodesBindingSource_CurrentChanged
+        m_CodesBindingSource.RaiseListChangedEvents = False
         m_CodesDataTable.Clear()
         m_CodesDataAdapter.Fill(m_CodesDataTable)
+        m_CodesBindingSource.RaiseListChangedEvents = True
+        m_CodesBindingSource.ResetBindings(False)
         AddHandler m_CodesBindingSource.CurrentChanged, AddressOf m_CodesBindingSource_CurrentChanged
 
         'Set the filter on the team assignments (the placeholder off, as in CurrentChanged)

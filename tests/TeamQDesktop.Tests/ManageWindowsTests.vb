@@ -144,6 +144,76 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
+    ' Teams: a team deleted with the Delete key in the window's grid is gone from the database, with
+    ' its membership.
+    <Fact>
+    Public Sub TeamDeletedInTheGridIsGoneFromTheDatabase()
+        Dim team As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, '71', 'Test Team')", team)
+        Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, @p1, (SELECT GUID FROM Agents WHERE AgentID = '1001'))", Guid.NewGuid(), team)
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewTeams
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = "71")
+            grid.CurrentCell = row.Cells("TeamID")
+            grid.ClearSelection()
+            row.Selected = True
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Teams WHERE TeamID = '71' OR TeamID IS NULL")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE TeamGUID = @p0", team)))
+    End Sub
+
+    ' Busy codes: a description edited in the current row's cell (Tab to the next cell) enables
+    ' Accept and is saved.
+    <Fact>
+    Public Sub BusyCodeRenamedInTheGridIsSaved()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            grid.CurrentCell = grid.CurrentRow.Cells("Description")
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+            grid.EditingControl.Text = "Coaching"
+            GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {Keys.Tab})
+            Pump()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal("Coaching", Scalar("SELECT Description FROM BusyCodes WHERE Code = 1"))
+        Scalar("UPDATE BusyCodes SET Description = 'Break' WHERE Code = 1")
+    End Sub
+
+    ' Busy codes: a code deleted with the Delete key in the window's grid enables Accept and is gone
+    ' from the database.
+    <Fact>
+    Public Sub BusyCodeDeletedInTheGridIsGoneFromTheDatabase()
+        Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, 77, 'Training', 1)", Guid.NewGuid())
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Code").Value) = "77")
+            grid.CurrentCell = row.Cells("Code")
+            grid.ClearSelection()
+            row.Selected = True
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77 OR Code IS NULL")))
+    End Sub
+
+    ' Busy codes: Refresh reloads the codes grid with the stored codes.
+    <Fact>
+    Public Sub BusyCodesGridReloadsOnRefresh()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Click(form.ButtonRefresh)
+            Pump()
+            Assert.Contains("1", form.DataGridViewBusyCodes.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells("Code").Value)))
+        End Using
+    End Sub
+
     ' Agents: a new agent is created and made a member of team 10.
     <Fact>
     Public Sub AgentIsCreatedWithAMembership()
