@@ -513,11 +513,13 @@ Module ClientFormGlobals
     ''' <summary>
     ''' Mono's grid deletes the selected rows on Delete without raising UserDeletingRow, so a
     ''' window's KeyDown handler calls this first: it runs the window's own UserDeletingRow checks
-    ''' on each selected row and unselects a refused row; Windows' grid then raises the event
-    ''' again. The current cell is cleared so that Mono's grid does not move it onto the new-row
-    ''' placeholder as its row goes, which starts a blank row. Returns True when rows were checked.
+    ''' on each selected row and unselects a refused row. Windows' grid raises the event itself, so
+    ''' there nothing is done here. The current cell is cleared so that Mono's grid does not move it
+    ''' onto the new-row placeholder as its row goes, which starts a blank row. Returns True when
+    ''' rows were checked.
     ''' </summary>
     Friend Function CheckRowsDeletedByKey(grid As DataGridView, e As KeyEventArgs, userDeletingRow As DataGridViewRowCancelEventHandler) As Boolean
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return False
         Dim v_Rows = grid.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
         If e.KeyCode <> Keys.Delete OrElse Not grid.AllowUserToDeleteRows OrElse v_Rows.Count = 0 Then Return False
         grid.CurrentCell = Nothing

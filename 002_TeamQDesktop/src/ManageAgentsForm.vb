@@ -299,7 +299,7 @@ Public Class ManageAgentsForm
         ' Mono's combo box cell commits the item's shown name instead of its Id, which the
         ' integer column refuses; the chosen item's Id is stored instead, as Windows' cell does.
         Dim v_ComboBox As ComboBox = TryCast(DataGridViewAgents.EditingControl, ComboBox)
-        If v_ComboBox IsNot Nothing AndAlso v_ComboBox.SelectedValue IsNot Nothing Then
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso v_ComboBox IsNot Nothing AndAlso v_ComboBox.SelectedValue IsNot Nothing Then
             DataGridViewAgents.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = v_ComboBox.SelectedValue
         Else
             MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
