@@ -92,6 +92,15 @@ Public Class ManageWindowsTests
         Return row.Row
     End Function
 
+    ' Selects the row whose column holds the value and presses Delete in the grid, as the user does.
+    Private Shared Sub PressDelete(grid As DataGridView, column As String, value As String)
+        Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(column).Value) = value)
+        grid.CurrentCell = row.Cells(column)
+        grid.ClearSelection()
+        row.Selected = True
+        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+    End Sub
+
     ' Teams: a team is created, renamed and deleted; a duplicate TeamID is marked on its row.
     <Fact>
     Public Sub TeamIsCreatedRenamedAndDeleted()
@@ -152,12 +161,7 @@ Public Class ManageWindowsTests
         Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, '71', 'Test Team')", team)
         Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, @p1, (SELECT GUID FROM Agents WHERE AgentID = '1001'))", Guid.NewGuid(), team)
         Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
-            Dim grid = form.DataGridViewTeams
-            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = "71")
-            grid.CurrentCell = row.Cells("TeamID")
-            grid.ClearSelection()
-            row.Selected = True
-            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            PressDelete(form.DataGridViewTeams, "TeamID", "71")
             Pump()
             Click(form.ButtonAccept)
         End Using
@@ -190,12 +194,7 @@ Public Class ManageWindowsTests
     Public Sub BusyCodeDeletedInTheGridIsGoneFromTheDatabase()
         Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, 77, 'Training', 1)", Guid.NewGuid())
         Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
-            Dim grid = form.DataGridViewBusyCodes
-            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Code").Value) = "77")
-            grid.CurrentCell = row.Cells("Code")
-            grid.ClearSelection()
-            row.Selected = True
-            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            PressDelete(form.DataGridViewBusyCodes, "Code", "77")
             Pump()
             Assert.True(form.ButtonAccept.Enabled)
             Click(form.ButtonAccept)
@@ -403,12 +402,7 @@ Public Class ManageWindowsTests
         Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, '4711', 'Test Agent', 0)", agent)
         Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, '70000000-0000-0000-0000-000000000010', @p1)", Guid.NewGuid(), agent)
         Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
-            Dim grid = form.DataGridViewAgents
-            Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("AgentID").Value) = "4711")
-            grid.CurrentCell = row.Cells("AgentID")
-            grid.ClearSelection()
-            row.Selected = True
-            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            PressDelete(form.DataGridViewAgents, "AgentID", "4711")
             Pump()
             Click(form.ButtonAccept)
         End Using
