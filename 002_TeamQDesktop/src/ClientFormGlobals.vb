@@ -532,6 +532,78 @@ Module ClientFormGlobals
     End Function
 
     ''' <summary>
+    ''' Mono's grid, as the user enters its new row, removes that row while its cell is current,
+    ''' which ends its own new-row state, so it adds a second list row at once: the first is
+    ''' committed blank, and the grid keeps its new-row state and a row without data, so the next
+    ''' add is lost. A manage window calls this once for each grid it binds to a binding source
+    ''' through which users add rows. Under Mono, once the grid has added, the rows it added
+    ''' besides the last, and a row it added that the user left untouched, are dropped, the last
+    ''' is committed, the grid's new-row state is ended and its rows are built again from the
+    ''' list, with the current cell on that row, which the user then fills in. Windows' grid adds
+    ''' one row and cancels it when left untouched, so there nothing is done. setButtonStates is the
+    ''' window's routine that works out its buttons from the rows' changes and errors.
+    ''' </summary>
+    Friend Sub KeepOneNewRow(grid As DataGridView, setButtonStates As MethodInvoker)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        Dim v_Source = DirectCast(grid.DataSource, BindingSource)
+        Dim v_Added As New List(Of DataRowView)
+        Dim v_Fresh As DataRowView = Nothing
+        Dim v_Values As Object() = Nothing
+        Dim v_Queued, v_Busy As Boolean
+        Dim v_Untouched = Function() v_Fresh IsNot Nothing AndAlso v_Fresh.Row.RowState = DataRowState.Added AndAlso v_Fresh.Row.ItemArray.SequenceEqual(v_Values)
+        Dim v_Rebuild As MethodInvoker =
+            Sub()
+                v_Queued = False
+                v_Busy = True
+                Dim v_Column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
+                Dim v_New = v_Added.Count > 0
+                Dim v_Keep = If(v_New, v_Added.Last(), TryCast(v_Source.Current, DataRowView))
+                Dim v_Drop = v_Added.Take(v_Added.Count - 1).ToList()
+                If v_Fresh IsNot v_Keep AndAlso v_Untouched() Then v_Drop.Add(v_Fresh)
+                v_Added.Clear()
+                If grid.IsCurrentCellInEditMode Then grid.CancelEdit()
+                v_Source.EndEdit()
+                GetType(DataGridView).GetField("new_row_editing", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(grid, False)
+                grid.CurrentCell = Nothing
+                v_Drop.ForEach(Sub(r) r.Row.Delete())
+                ' Without the new row, the grid's Clear removes every row before they are built.
+                grid.AllowUserToAddRows = False
+                v_Source.ResetBindings(False)
+                grid.AllowUserToAddRows = True
+                Dim v_Index = If(v_Keep Is Nothing, -1, v_Source.IndexOf(v_Keep))
+                If v_Index >= 0 Then grid.CurrentCell = grid(v_Column, v_Index)
+                If v_New AndAlso v_Index >= 0 Then
+                    ' As the added row becomes current, Mono's binding manager writes the window's
+                    ' bound controls into it, which runs the window's column checks on a row that
+                    ' is not filled in yet.
+                    If v_Keep.Row.HasErrors Then
+                        v_Keep.Row.ClearErrors()
+                        setButtonStates()
+                    End If
+                    v_Fresh = v_Keep
+                    v_Values = v_Keep.Row.ItemArray
+                End If
+                v_Busy = False
+            End Sub
+        Dim v_Queue = Sub()
+                          If v_Queued Then Return
+                          v_Queued = True
+                          grid.BeginInvoke(v_Rebuild)
+                      End Sub
+        AddHandler v_Source.AddingNew, Sub() v_Queue()
+        AddHandler v_Source.ListChanged,
+            Sub(sender As Object, e As ListChangedEventArgs)
+                If v_Busy OrElse e.ListChangedType <> ListChangedType.ItemAdded OrElse e.NewIndex < 0 OrElse e.NewIndex >= v_Source.Count Then Return
+                Dim v_Row = TryCast(v_Source(e.NewIndex), DataRowView)
+                If v_Row IsNot Nothing AndAlso v_Row.IsNew AndAlso Not v_Added.Contains(v_Row) Then v_Added.Add(v_Row)
+            End Sub
+        AddHandler v_Source.CurrentChanged,
+            Sub()
+                If Not v_Busy AndAlso v_Source.Current IsNot v_Fresh AndAlso v_Untouched() Then v_Queue()
+            End Sub
+    End Sub
+
+    ''' <summary>
     ''' Wrapper around the MessageBoxForm class used to present messages.
     ''' </summary>
     ''' <param name="MessageText">The message.</param>

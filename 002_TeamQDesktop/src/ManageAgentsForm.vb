@@ -574,8 +574,9 @@ Public Class ManageAgentsForm
                     'If changing an AgentID, agent must be signed out
                     e.Row.RowError = String.Format("Cannot change {0} for agent {1} while agent is signed in", "AgentID", v_Original)
                 ' Find searches the agents loaded into this form through the unfiltered agents
-                ' binding source.
-                Case m_AgentsBindingSource.Find("AgentID", v_Proposed) > -1
+                ' binding source. The row's own ID is no duplicate: Mono's grid writes it back
+                ' unchanged.
+                Case m_AgentsBindingSource.Find("AgentID", v_Proposed) > -1 AndAlso CType(m_AgentsBindingSource(m_AgentsBindingSource.Find("AgentID", v_Proposed)), DataRowView).Row IsNot e.Row
                     'This AgentID already exists
                     e.Row.RowError = "AgentID " & v_Proposed & " already exists"
                 Case Else
@@ -1084,6 +1085,7 @@ Public Class ManageAgentsForm
 
         'Set grid data source to binding source
         DataGridViewAgents.DataSource = m_AgentsBindingSource
+        ClientFormGlobals.KeepOneNewRow(DataGridViewAgents, AddressOf prvSetButtonStates)
 
     End Sub
     ''' <summary>
@@ -1414,8 +1416,13 @@ Public Class ManageAgentsForm
             ' the selection is restored.
             RemoveHandler m_AgentsBindingSource.CurrentChanged, AddressOf m_AgentsBindingSource_CurrentChanged
             RemoveHandler m_AgentsBindingSource.CurrentItemChanged, AddressOf m_AgentsBindingSource_CurrentItemChanged
+            ' The grid hears of the reload only once it is done: Mono's grid adds a blank row when
+            ' the first row comes back into an emptied list.
+            m_AgentsBindingSource.RaiseListChangedEvents = False
             m_AgentsDataTable.Clear()
             m_AgentsDataAdapter.Fill(m_AgentsDataTable)
+            m_AgentsBindingSource.RaiseListChangedEvents = True
+            m_AgentsBindingSource.ResetBindings(False)
             'Set the agents grid selection to the current one
             With DataGridViewAgents()
                 ' Fill leaves the first row current. If the saved agent no longer exists, it stays

@@ -556,7 +556,8 @@ Public Class ManageBusyCodesForm
         If e.Column.ColumnName = CodeColumn Then
             If String.IsNullOrEmpty(ProposedValue) Then
                 e.Row.RowError = "Code cannot be blank"
-            ElseIf m_CodesBindingSource.Find(CodeColumn, ProposedValue) > -1 Then
+            ' A code's own value, which Mono's grid writes back unchanged, is no duplicate.
+            ElseIf m_CodesBindingSource.Find(CodeColumn, ProposedValue) > -1 AndAlso CType(m_CodesBindingSource(m_CodesBindingSource.Find(CodeColumn, ProposedValue)), DataRowView).Row IsNot e.Row Then
                 e.Row.RowError = "Code " & ProposedValue & " already exists"
             Else
                 ' ClearErrors clears the whole row, including an error set earlier for another
@@ -1029,6 +1030,7 @@ Public Class ManageBusyCodesForm
 
             'Bind the grid to the binding source
             DataGridViewBusyCodes.DataSource = m_CodesBindingSource
+            ClientFormGlobals.KeepOneNewRow(DataGridViewBusyCodes, AddressOf prvSetButtonStates)
 
         End With
 

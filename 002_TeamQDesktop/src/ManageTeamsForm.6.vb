@@ -438,6 +438,7 @@ Partial Public Class ManageTeamsForm
         End With
         ' Bound last, so the grid uses the columns built above.
         DataGridViewTeams.DataSource = m_TeamsBindingSource
+        ClientFormGlobals.KeepOneNewRow(DataGridViewTeams, AddressOf prvSetButtonStates)
     End Sub
 
     ''' <summary>
