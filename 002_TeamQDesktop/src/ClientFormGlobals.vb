@@ -556,6 +556,7 @@ Module ClientFormGlobals
                 v_Queued = False
                 v_Busy = True
                 Dim v_Column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
+                Dim v_Focused = grid.ContainsFocus
                 Dim v_New = v_Added.Count > 0
                 Dim v_Keep = If(v_New, v_Added.Last(), TryCast(v_Source.Current, DataRowView))
                 Dim v_Drop = v_Added.Take(v_Added.Count - 1).ToList()
@@ -567,9 +568,10 @@ Module ClientFormGlobals
                 grid.CurrentCell = Nothing
                 v_Drop.ForEach(Sub(r) r.Row.Delete())
                 ' Without the new row, the grid's Clear removes every row before they are built.
+                Dim v_AllowAdd = grid.AllowUserToAddRows
                 grid.AllowUserToAddRows = False
                 v_Source.ResetBindings(False)
-                grid.AllowUserToAddRows = True
+                grid.AllowUserToAddRows = v_AllowAdd
                 Dim v_Index = If(v_Keep Is Nothing, -1, v_Source.IndexOf(v_Keep))
                 If v_Index >= 0 Then grid.CurrentCell = grid(v_Column, v_Index)
                 If v_New AndAlso v_Index >= 0 Then
@@ -583,6 +585,8 @@ Module ClientFormGlobals
                     v_Fresh = v_Keep
                     v_Values = v_Keep.Row.ItemArray
                 End If
+                ' The editor that had the focus is gone, so the grid takes it back for the typing.
+                If v_Focused Then grid.Focus()
                 v_Busy = False
             End Sub
         Dim v_Queue = Sub()
@@ -597,6 +601,9 @@ Module ClientFormGlobals
                 Dim v_Row = TryCast(v_Source(e.NewIndex), DataRowView)
                 If v_Row IsNot Nothing AndAlso v_Row.IsNew AndAlso Not v_Added.Contains(v_Row) Then v_Added.Add(v_Row)
             End Sub
+        ' No cell the grid moves to while its rows are built again opens an editor, whose value
+        ' it would commit as it moves on.
+        AddHandler grid.CellBeginEdit, Sub(sender As Object, e As DataGridViewCellCancelEventArgs) e.Cancel = e.Cancel OrElse v_Busy
         AddHandler v_Source.CurrentChanged,
             Sub()
                 If Not v_Busy AndAlso v_Source.Current IsNot v_Fresh AndAlso v_Untouched() Then v_Queue()

@@ -1363,6 +1363,7 @@ Public Class ManageAgentsForm
 
         'Set grid data sources to the binding source(s)
         Me.DataGridViewMemberships.DataSource = Me.m_MembershipsBindingSource
+        ClientFormGlobals.KeepOneNewRow(DataGridViewMemberships, AddressOf prvSetButtonStates)
 
     End Sub
     ''' <summary>

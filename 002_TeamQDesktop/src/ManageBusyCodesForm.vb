@@ -1221,6 +1221,7 @@ Public Class ManageBusyCodesForm
             'Register a data grid formatting routine
             AddHandler DataGridViewAssignments.RowsAdded, AddressOf DataGridViewAssignments_RowsAdded
             DataGridViewAssignments.DataSource = m_TeamAssignmentsBindingSource
+            ClientFormGlobals.KeepOneNewRow(DataGridViewAssignments, AddressOf prvSetButtonStates)
         End With
 
     End Sub

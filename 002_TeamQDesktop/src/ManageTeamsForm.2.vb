@@ -255,7 +255,11 @@ Partial Public Class ManageTeamsForm
         End If
 
         ' Mono's grids put a filtered list's position on their new-row placeholder and start a
-        ' blank row there; the placeholders are off until the filters are set.
+        ' blank row there; the placeholders are off until the filters are set. An edit still open
+        ' in either grid is ended first, while its row is still listed: Mono's grid would commit it
+        ' into the newly filtered list.
+        DataGridViewMembers.EndEdit()
+        DataGridViewBusyCodes.EndEdit()
         DataGridViewMembers.AllowUserToAddRows = False
         DataGridViewBusyCodes.AllowUserToAddRows = False
         prvSetMembersFilter()

@@ -235,6 +235,7 @@ Partial Public Class ManageTeamsForm
         ' RowsAdded.
         AddHandler DataGridViewBusyCodes.RowsAdded, AddressOf DataGridViewBusyCodes_RowsAdded
         DataGridViewBusyCodes.DataSource = m_CodeAssignmentsBindingSource
+        ClientFormGlobals.KeepOneNewRow(DataGridViewBusyCodes, AddressOf prvSetButtonStates)
     End Sub
 
     Private Sub prvInitializeCodesDataTable()

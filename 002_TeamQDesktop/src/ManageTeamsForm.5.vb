@@ -321,6 +321,7 @@ Partial Public Class ManageTeamsForm
 
         ' bind the grid views to the binding source
         DataGridViewMembers.DataSource = m_MembersBindingSource
+        ClientFormGlobals.KeepOneNewRow(DataGridViewMembers, AddressOf prvSetButtonStates)
     End Sub
 
 #End Region

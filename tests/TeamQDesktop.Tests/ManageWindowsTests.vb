@@ -39,8 +39,8 @@ Public Class ManageWindowsTests
     Private Shared Sub RemoveTestRows()
         For Each statement In {"DELETE FROM CallQueue WHERE CallID = 7001", "DELETE FROM CallLog WHERE CallID IN (9001, 9002)", "DELETE FROM QueueEventLog WHERE CallID = 9003",
                          "DELETE FROM CallRecordings WHERE CallID = 9101", "DELETE FROM Teams WHERE TeamID IN ('71', '72')",
-                         "DELETE FROM Memberships WHERE AgentGUID IN (SELECT GUID FROM Agents WHERE AgentID = '4711')",
-                         "DELETE FROM Agents WHERE AgentID = '4711'",
+                         "DELETE FROM Memberships WHERE AgentGUID IN (SELECT GUID FROM Agents WHERE AgentID IN ('4711', '4712'))",
+                         "DELETE FROM Agents WHERE AgentID IN ('4711', '4712')",
                          "DELETE FROM TeamBusyCodes WHERE BusyCodeGUID IN (SELECT GUID FROM BusyCodes WHERE Code = 77)",
                          "DELETE FROM BusyCodes WHERE Code = 77"}
             Scalar(statement)
@@ -225,6 +225,25 @@ Public Class ManageWindowsTests
             Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM Memberships INNER JOIN Agents ON Agents.GUID = Memberships.AgentGUID " &
                                         "INNER JOIN Teams ON Teams.GUID = Memberships.TeamGUID WHERE AgentID = '4711' AND TeamID = '10'")))
         End Using
+    End Sub
+
+    ' Agents: two agents typed one after the other into the grid's new row are both saved, and no
+    ' blank agent with them (Mono's grid adds a second, blank row as its new row is entered).
+    <Fact>
+    Public Sub TwoAgentsTypedIntoTheNewRowAreSaved()
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewAgents
+            For Each id In {"4711", "4712"}
+                grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("AgentID")
+                Pump()
+                grid.CurrentRow.Cells("AgentID").Value = id
+                grid.CurrentRow.Cells("AgentName").Value = "Test Agent"
+            Next
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Agents WHERE AgentID IN ('4711', '4712') AND AgentName = 'Test Agent'")))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Agents WHERE AgentID IS NULL OR AgentID = ''")))
     End Sub
 
     ' Busy codes: a new code is created and assigned to team 10.
