@@ -1406,8 +1406,12 @@ Public Class ManageAgentsForm
         m_TeamsDataAdapter.Fill(m_TeamsDataTable)
         Try
             RemoveHandler m_MembershipsBindingSource.CurrentItemChanged, AddressOf m_MembershipsBindingSource_CurrentItemChanged
+            ' As for the agents below, the grid hears of the reload only once it is done.
+            m_MembershipsBindingSource.RaiseListChangedEvents = False
             m_MembershipsDataTable.Clear()
             m_MembershipsDataAdapter.Fill(m_MembershipsDataTable)
+            m_MembershipsBindingSource.RaiseListChangedEvents = True
+            m_MembershipsBindingSource.ResetBindings(False)
         Finally
             AddHandler m_MembershipsBindingSource.CurrentItemChanged, AddressOf m_MembershipsBindingSource_CurrentItemChanged
         End Try

@@ -255,11 +255,13 @@ Partial Public Class ManageTeamsForm
         End If
 
         ' Mono's grids put a filtered list's position on their new-row placeholder and start a
-        ' blank row there; the placeholders are off until the filters are set. An edit still open
-        ' in either grid is ended first, while its row is still listed: Mono's grid would commit it
-        ' into the newly filtered list.
-        DataGridViewMembers.EndEdit()
-        DataGridViewBusyCodes.EndEdit()
+        ' blank row there; the placeholders are off until the filters are set. Under Mono an edit
+        ' still open in either grid is ended first, while its row is still listed: Mono's grid
+        ' would commit it into the newly filtered list.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            DataGridViewMembers.EndEdit()
+            DataGridViewBusyCodes.EndEdit()
+        End If
         DataGridViewMembers.AllowUserToAddRows = False
         DataGridViewBusyCodes.AllowUserToAddRows = False
         prvSetMembersFilter()
