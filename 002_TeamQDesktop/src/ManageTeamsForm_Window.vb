@@ -412,6 +412,9 @@ Partial Public Class ManageTeamsForm
         ' when the row is left. HasChanges and the button states then reflect the edit
         ' immediately.
         m_CodeAssignmentsBindingSource.EndEdit()
+        ' Mono's binding source raises no CurrentItemChanged for an edit made in the grid, so the
+        ' buttons are worked out here too.
+        prvSetButtonStates()
 
     End Sub
 
@@ -636,6 +639,9 @@ Partial Public Class ManageTeamsForm
         ' Committing here writes each cell change to the underlying DataRow at once, so HasChanges
         ' is already true before the user leaves the row.
         m_MembersBindingSource.EndEdit()
+        ' Mono's binding source raises no CurrentItemChanged for an edit made in the grid, so the
+        ' buttons are worked out here too.
+        prvSetButtonStates()
 
     End Sub
 
@@ -804,6 +810,9 @@ Partial Public Class ManageTeamsForm
         ' Committing here writes each cell change to the underlying DataRow at once, so HasChanges
         ' is already true before the user leaves the row.
         m_TeamsBindingSource.EndEdit()
+        ' Mono's binding source raises no CurrentItemChanged for an edit made in the grid, so the
+        ' buttons are worked out here too.
+        prvSetButtonStates()
 
     End Sub
 
