@@ -121,6 +121,17 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
+    ' Teams: a team renamed in the grid turns Accept on by itself (Mono's binding source raises no
+    ' CurrentItemChanged for an edit made in the grid).
+    <Fact>
+    Public Sub TeamRenamedInTheGridTurnsAcceptOn()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            form.DataGridViewTeams.Rows(0).Cells("TeamName").Value = "Support Desk"
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonReject)
+        End Using
+    End Sub
+
     ' Teams: Refresh with the grids shown reloads them and keeps the current team.
     <Fact>
     Public Sub TeamsGridsReloadWhileShown()
