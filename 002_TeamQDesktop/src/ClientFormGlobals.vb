@@ -537,11 +537,12 @@ Module ClientFormGlobals
     ''' committed blank, and the grid keeps its new-row state and a row without data, so the next
     ''' add is lost. A manage window calls this once for each grid it binds to a binding source
     ''' through which users add rows. Under Mono, once the grid has added, the rows it added
-    ''' besides the last, and a row it added that the user left untouched, are dropped, the last
-    ''' is committed, the grid's new-row state is ended and its rows are built again from the
-    ''' list, with the current cell on that row, which the user then fills in. Windows' grid adds
-    ''' one row and cancels it when left untouched, so there nothing is done. setButtonStates is the
-    ''' window's routine that works out its buttons from the rows' changes and errors.
+    ''' besides the last, and a row it added that the user left untouched (for another row or out
+    ''' of the grid), are dropped, the last is committed, the grid's new-row state is ended and its
+    ''' rows are built again from the list, with the current cell on that row, which the user then
+    ''' fills in. Windows' grid adds one row and cancels it when left untouched, so there nothing is
+    ''' done. setButtonStates is the window's routine that works out its buttons from the rows'
+    ''' changes and errors.
     ''' </summary>
     Friend Sub KeepOneNewRow(grid As DataGridView, setButtonStates As MethodInvoker)
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
@@ -551,14 +552,14 @@ Module ClientFormGlobals
         Dim v_Values As Object() = Nothing
         Dim v_Queued, v_Busy As Boolean
         Dim v_Untouched = Function() v_Fresh IsNot Nothing AndAlso v_Fresh.Row.RowState = DataRowState.Added AndAlso v_Fresh.Row.ItemArray.SequenceEqual(v_Values)
-        Dim v_Rebuild As MethodInvoker =
-            Sub()
+        Dim v_Rebuild As Action(Of Boolean) =
+            Sub(leaving As Boolean)
                 v_Queued = False
                 v_Busy = True
                 Dim v_Column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
                 Dim v_Focused = grid.ContainsFocus
                 Dim v_New = v_Added.Count > 0
-                Dim v_Keep = If(v_New, v_Added.Last(), TryCast(v_Source.Current, DataRowView))
+                Dim v_Keep = If(v_New, v_Added.Last(), If(leaving, Nothing, TryCast(v_Source.Current, DataRowView)))
                 Dim v_Drop = v_Added.Take(v_Added.Count - 1).ToList()
                 If v_Fresh IsNot v_Keep AndAlso v_Untouched() Then v_Drop.Add(v_Fresh)
                 v_Added.Clear()
@@ -586,13 +587,13 @@ Module ClientFormGlobals
                     v_Values = v_Keep.Row.ItemArray
                 End If
                 ' The editor that had the focus is gone, so the grid takes it back for the typing.
-                If v_Focused Then grid.Focus()
+                If v_Focused AndAlso Not leaving Then grid.Focus()
                 v_Busy = False
             End Sub
         Dim v_Queue = Sub()
                           If v_Queued Then Return
                           v_Queued = True
-                          grid.BeginInvoke(v_Rebuild)
+                          grid.BeginInvoke(v_Rebuild, False)
                       End Sub
         AddHandler v_Source.AddingNew, Sub() v_Queue()
         AddHandler v_Source.ListChanged,
@@ -607,6 +608,11 @@ Module ClientFormGlobals
         AddHandler v_Source.CurrentChanged,
             Sub()
                 If Not v_Busy AndAlso v_Source.Current IsNot v_Fresh AndAlso v_Untouched() Then v_Queue()
+            End Sub
+        ' Leaving the grid, for a button for example, leaves the added row too.
+        AddHandler grid.Leave,
+            Sub()
+                If Not v_Busy AndAlso Not v_Queued AndAlso v_Untouched() Then v_Rebuild(True)
             End Sub
     End Sub
 
