@@ -257,6 +257,24 @@ Public Class ManageWindowsTests
         Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Agents WHERE AgentID IS NULL OR AgentID = ''")))
     End Sub
 
+    ' Agents: a row entered through the grid's new row and left untouched for another row is gone,
+    ' so Accept saves nothing and asks nothing.
+    <Fact>
+    Public Sub AgentRowLeftUntouchedIsDropped()
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewAgents
+            Dim count = grid.Rows.Count
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("AgentID")
+            Pump()
+            grid.CurrentCell = grid.Rows(0).Cells("AgentID")
+            Pump()
+            Assert.Equal(count, grid.Rows.Count)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM Agents WHERE AgentID IS NULL OR AgentID = ''")))
+    End Sub
+
     ' Busy codes: a new code is created and assigned to team 10.
     <Fact>
     Public Sub BusyCodeIsCreatedAndAssigned()
