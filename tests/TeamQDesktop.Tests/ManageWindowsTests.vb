@@ -427,8 +427,8 @@ Public Class ManageWindowsTests
         Next
     End Sub
 
-    ' Busy codes: a new row the grid committed untouched (as Mono's grid does) gets "Code cannot be
-    ' blank" and is not saved, while the code entered beside it is.
+    ' Busy codes: a new row committed blank (as Accept commits the grid's pending new row) gets "Code
+    ' cannot be blank" and is not saved, while the code entered beside it is.
     <Fact>
     Public Sub UntouchedNewRowIsRefusedAndNotSaved()
         Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
