@@ -532,6 +532,16 @@ Module ClientFormGlobals
     End Function
 
     ''' <summary>
+    ''' True when a row of the binding source other than row already holds value in column, for
+    ''' the windows' duplicate checks. The row's own value is no duplicate: Mono's grid writes a
+    ''' cell back unchanged when it leaves it.
+    ''' </summary>
+    Friend Function OtherRowHolds(source As BindingSource, column As String, value As Object, row As DataRow) As Boolean
+        Dim v_Index = source.Find(column, value)
+        Return v_Index > -1 AndAlso DirectCast(source(v_Index), DataRowView).Row IsNot row
+    End Function
+
+    ''' <summary>
     ''' Mono's grid, as the user enters its new row, removes that row while its cell is current,
     ''' which ends its own new-row state, so it adds a second list row at once: the first is
     ''' committed blank, and the grid keeps its new-row state and a row without data, so the next

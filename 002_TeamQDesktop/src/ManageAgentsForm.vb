@@ -574,9 +574,8 @@ Public Class ManageAgentsForm
                     'If changing an AgentID, agent must be signed out
                     e.Row.RowError = String.Format("Cannot change {0} for agent {1} while agent is signed in", "AgentID", v_Original)
                 ' Find searches the agents loaded into this form through the unfiltered agents
-                ' binding source. The row's own ID is no duplicate: Mono's grid writes it back
-                ' unchanged.
-                Case m_AgentsBindingSource.Find("AgentID", v_Proposed) > -1 AndAlso CType(m_AgentsBindingSource(m_AgentsBindingSource.Find("AgentID", v_Proposed)), DataRowView).Row IsNot e.Row
+                ' binding source.
+                Case ClientFormGlobals.OtherRowHolds(m_AgentsBindingSource, "AgentID", v_Proposed, e.Row)
                     'This AgentID already exists
                     e.Row.RowError = "AgentID " & v_Proposed & " already exists"
                 Case Else

@@ -556,8 +556,7 @@ Public Class ManageBusyCodesForm
         If e.Column.ColumnName = CodeColumn Then
             If String.IsNullOrEmpty(ProposedValue) Then
                 e.Row.RowError = "Code cannot be blank"
-            ' A code's own value, which Mono's grid writes back unchanged, is no duplicate.
-            ElseIf m_CodesBindingSource.Find(CodeColumn, ProposedValue) > -1 AndAlso CType(m_CodesBindingSource(m_CodesBindingSource.Find(CodeColumn, ProposedValue)), DataRowView).Row IsNot e.Row Then
+            ElseIf ClientFormGlobals.OtherRowHolds(m_CodesBindingSource, CodeColumn, ProposedValue, e.Row) Then
                 e.Row.RowError = "Code " & ProposedValue & " already exists"
             Else
                 ' ClearErrors clears the whole row, including an error set earlier for another

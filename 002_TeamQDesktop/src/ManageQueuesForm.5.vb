@@ -47,10 +47,8 @@ Partial Public Class ManageQueuesForm
             Else
 
                 ' Setting RowError only records the problem and does not cancel the edit, so the
-                ' duplicate or blank value is still stored in the row. The row's own ID is no
-                ' duplicate: Mono's grid writes a cell back unchanged when it leaves it.
-                Dim findResults As Int32 = m_QueuesBindingSource.Find("QueueID", proposedValue)
-                If findResults > -1 AndAlso CType(m_QueuesBindingSource(findResults), DataRowView).Row IsNot e.Row Then
+                ' duplicate or blank value is still stored in the row.
+                If ClientFormGlobals.OtherRowHolds(m_QueuesBindingSource, "QueueID", proposedValue, e.Row) Then
                     e.Row.RowError = "QueueID " & proposedValue & " already exists"
                     Return
                 End If

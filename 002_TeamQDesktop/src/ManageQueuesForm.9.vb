@@ -52,9 +52,7 @@ Partial Public Class ManageQueuesForm
       If e.Column.ColumnName = "PhraseName" Then
          If String.IsNullOrEmpty(l_NewValue) Then
             e.Row.RowError = "PhraseName cannot be blank"
-         ' The row's own name is no duplicate: Mono's grids write a cell back unchanged when they leave it.
-         ElseIf m_PhraseCatalogBindingSource.Find("PhraseName", l_NewValue) > -1 AndAlso
-               CType(m_PhraseCatalogBindingSource(m_PhraseCatalogBindingSource.Find("PhraseName", l_NewValue)), DataRowView).Row IsNot e.Row Then
+         ElseIf ClientFormGlobals.OtherRowHolds(m_PhraseCatalogBindingSource, "PhraseName", l_NewValue, e.Row) Then
             e.Row.RowError = "PhraseName '" & l_NewValue & "' already exists"
          Else                                 ' Valid phrase name entered
             e.Row.ClearErrors()

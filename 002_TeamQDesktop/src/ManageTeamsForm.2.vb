@@ -507,8 +507,8 @@ Partial Public Class ManageTeamsForm
                 e.Row.RowError = "TeamID cannot be blank"
             Else
                 ' Any other row in the teams binding source whose TeamID already equals the
-                ' proposed value makes it a duplicate; Mono's grid writes a row's own ID back unchanged.
-                If Me.m_TeamsBindingSource.Find("TeamID", proposedvalue) > -1 AndAlso CType(m_TeamsBindingSource(m_TeamsBindingSource.Find("TeamID", proposedvalue)), DataRowView).Row IsNot e.Row Then
+                ' proposed value makes it a duplicate.
+                If ClientFormGlobals.OtherRowHolds(m_TeamsBindingSource, "TeamID", proposedvalue, e.Row) Then
                     e.Row.RowError = "TeamID " & proposedvalue & " already exists"
                 Else
                     ' ClearErrors removes every error on the row, not only the TeamID one.
