@@ -520,13 +520,13 @@ Module ClientFormGlobals
     ''' </summary>
     Friend Function CheckRowsDeletedByKey(grid As DataGridView, e As KeyEventArgs, userDeletingRow As DataGridViewRowCancelEventHandler) As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return False
-        Dim v_Rows = grid.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
-        If e.KeyCode <> Keys.Delete OrElse Not grid.AllowUserToDeleteRows OrElse v_Rows.Count = 0 Then Return False
+        Dim rows = grid.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
+        If e.KeyCode <> Keys.Delete OrElse Not grid.AllowUserToDeleteRows OrElse rows.Count = 0 Then Return False
         grid.CurrentCell = Nothing
-        For Each v_Row In v_Rows
-            Dim v_Deleting As New DataGridViewRowCancelEventArgs(v_Row)
-            userDeletingRow(grid, v_Deleting)
-            v_Row.Selected = Not v_Deleting.Cancel
+        For Each row In rows
+            Dim deleting As New DataGridViewRowCancelEventArgs(row)
+            userDeletingRow(grid, deleting)
+            row.Selected = Not deleting.Cancel
         Next
         Return True
     End Function
@@ -537,8 +537,8 @@ Module ClientFormGlobals
     ''' cell back unchanged when it leaves it.
     ''' </summary>
     Friend Function OtherRowHolds(source As BindingSource, column As String, value As Object, row As DataRow) As Boolean
-        Dim v_Index = source.Find(column, value)
-        Return v_Index > -1 AndAlso DirectCast(source(v_Index), DataRowView).Row IsNot row
+        Dim index = source.Find(column, value)
+        Return index > -1 AndAlso DirectCast(source(index), DataRowView).Row IsNot row
     End Function
 
     ''' <summary>
@@ -556,73 +556,74 @@ Module ClientFormGlobals
     ''' </summary>
     Friend Sub KeepOneNewRow(grid As DataGridView, setButtonStates As MethodInvoker)
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
-        Dim v_Source = DirectCast(grid.DataSource, BindingSource)
-        Dim v_Added As New List(Of DataRowView)
-        Dim v_Fresh As DataRowView = Nothing
-        Dim v_Values As Object() = Nothing
-        Dim v_Queued, v_Busy As Boolean
-        Dim v_Untouched = Function() v_Fresh IsNot Nothing AndAlso v_Fresh.Row.RowState = DataRowState.Added AndAlso v_Fresh.Row.ItemArray.SequenceEqual(v_Values)
-        Dim v_Rebuild As Action(Of Boolean) =
+        Dim source = DirectCast(grid.DataSource, BindingSource)
+        Dim added As New List(Of DataRowView)
+        Dim fresh As DataRowView = Nothing
+        Dim values As Object() = Nothing
+        Dim queued As Boolean
+        Dim busy As Boolean
+        Dim untouched = Function() fresh IsNot Nothing AndAlso fresh.Row.RowState = DataRowState.Added AndAlso fresh.Row.ItemArray.SequenceEqual(values)
+        Dim rebuild As Action(Of Boolean) =
             Sub(leaving As Boolean)
-                v_Queued = False
-                v_Busy = True
-                Dim v_Column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
-                Dim v_Focused = grid.ContainsFocus
-                Dim v_New = v_Added.Count > 0
-                Dim v_Keep = If(v_New, v_Added.Last(), If(leaving, Nothing, TryCast(v_Source.Current, DataRowView)))
-                Dim v_Drop = v_Added.Take(v_Added.Count - 1).ToList()
-                If v_Fresh IsNot v_Keep AndAlso v_Untouched() Then v_Drop.Add(v_Fresh)
-                v_Added.Clear()
+                queued = False
+                busy = True
+                Dim column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
+                Dim focused = grid.ContainsFocus
+                Dim hasAdded = added.Count > 0
+                Dim keep = If(hasAdded, added.Last(), If(leaving, Nothing, TryCast(source.Current, DataRowView)))
+                Dim drop = added.Take(added.Count - 1).ToList()
+                If fresh IsNot keep AndAlso untouched() Then drop.Add(fresh)
+                added.Clear()
                 If grid.IsCurrentCellInEditMode Then grid.CancelEdit()
-                v_Source.EndEdit()
+                source.EndEdit()
                 GetType(DataGridView).GetField("new_row_editing", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(grid, False)
                 grid.CurrentCell = Nothing
-                v_Drop.ForEach(Sub(r) r.Row.Delete())
+                drop.ForEach(Sub(r) r.Row.Delete())
                 ' Without the new row, the grid's Clear removes every row before they are built.
-                Dim v_AllowAdd = grid.AllowUserToAddRows
+                Dim allowAdd = grid.AllowUserToAddRows
                 grid.AllowUserToAddRows = False
-                v_Source.ResetBindings(False)
-                grid.AllowUserToAddRows = v_AllowAdd
-                Dim v_Index = If(v_Keep Is Nothing, -1, v_Source.IndexOf(v_Keep))
-                If v_Index >= 0 Then grid.CurrentCell = grid(v_Column, v_Index)
-                If v_New AndAlso v_Index >= 0 Then
+                source.ResetBindings(False)
+                grid.AllowUserToAddRows = allowAdd
+                Dim index = If(keep Is Nothing, -1, source.IndexOf(keep))
+                If index >= 0 Then grid.CurrentCell = grid(column, index)
+                If hasAdded AndAlso index >= 0 Then
                     ' As the added row becomes current, Mono's binding manager writes the window's
                     ' bound controls into it, which runs the window's column checks on a row that
                     ' is not filled in yet.
-                    If v_Keep.Row.HasErrors Then
-                        v_Keep.Row.ClearErrors()
+                    If keep.Row.HasErrors Then
+                        keep.Row.ClearErrors()
                         setButtonStates()
                     End If
-                    v_Fresh = v_Keep
-                    v_Values = v_Keep.Row.ItemArray
+                    fresh = keep
+                    values = keep.Row.ItemArray
                 End If
                 ' The editor that had the focus is gone, so the grid takes it back for the typing.
-                If v_Focused AndAlso Not leaving Then grid.Focus()
-                v_Busy = False
+                If focused AndAlso Not leaving Then grid.Focus()
+                busy = False
             End Sub
-        Dim v_Queue = Sub()
-                          If v_Queued Then Return
-                          v_Queued = True
-                          grid.BeginInvoke(v_Rebuild, False)
+        Dim queue = Sub()
+                          If queued Then Return
+                          queued = True
+                          grid.BeginInvoke(rebuild, False)
                       End Sub
-        AddHandler v_Source.AddingNew, Sub() v_Queue()
-        AddHandler v_Source.ListChanged,
+        AddHandler source.AddingNew, Sub() queue()
+        AddHandler source.ListChanged,
             Sub(sender As Object, e As ListChangedEventArgs)
-                If v_Busy OrElse e.ListChangedType <> ListChangedType.ItemAdded OrElse e.NewIndex < 0 OrElse e.NewIndex >= v_Source.Count Then Return
-                Dim v_Row = TryCast(v_Source(e.NewIndex), DataRowView)
-                If v_Row IsNot Nothing AndAlso v_Row.IsNew AndAlso Not v_Added.Contains(v_Row) Then v_Added.Add(v_Row)
+                If busy OrElse e.ListChangedType <> ListChangedType.ItemAdded OrElse e.NewIndex < 0 OrElse e.NewIndex >= source.Count Then Return
+                Dim row = TryCast(source(e.NewIndex), DataRowView)
+                If row IsNot Nothing AndAlso row.IsNew AndAlso Not added.Contains(row) Then added.Add(row)
             End Sub
         ' No cell the grid moves to while its rows are built again opens an editor, whose value
         ' it would commit as it moves on.
-        AddHandler grid.CellBeginEdit, Sub(sender As Object, e As DataGridViewCellCancelEventArgs) e.Cancel = e.Cancel OrElse v_Busy
-        AddHandler v_Source.CurrentChanged,
+        AddHandler grid.CellBeginEdit, Sub(sender As Object, e As DataGridViewCellCancelEventArgs) e.Cancel = e.Cancel OrElse busy
+        AddHandler source.CurrentChanged,
             Sub()
-                If Not v_Busy AndAlso v_Source.Current IsNot v_Fresh AndAlso v_Untouched() Then v_Queue()
+                If Not busy AndAlso source.Current IsNot fresh AndAlso untouched() Then queue()
             End Sub
         ' Leaving the grid, for a button for example, leaves the added row too.
         AddHandler grid.Leave,
             Sub()
-                If Not v_Busy AndAlso Not v_Queued AndAlso v_Untouched() Then v_Rebuild(True)
+                If Not busy AndAlso Not queued AndAlso untouched() Then rebuild(True)
             End Sub
     End Sub
 

@@ -988,7 +988,8 @@ Public Class ManageBusyCodesForm
                 .DataPropertyName = .Name
 
                 ' Enabled is stored as the integers 0 and 1, so the check box maps to those rather
-                ' than to Boolean; the Boolean table column takes them as False and True.
+                ' than to Boolean.
+                ' The Boolean table column takes them as False and True.
                 .ValueType = GetType(Integer)
                 .FalseValue = 0
                 .TrueValue = 1
@@ -1350,7 +1351,8 @@ Public Class ManageBusyCodesForm
         m_CodesBindingSource.ResetBindings(False)
         AddHandler m_CodesBindingSource.CurrentChanged, AddressOf m_CodesBindingSource_CurrentChanged
 
-        'Set the filter on the team assignments (the placeholder off, as in CurrentChanged)
+        'Set the filter on the team assignments
+        ' The placeholder is off meanwhile, as in CurrentChanged.
         DataGridViewAssignments.AllowUserToAddRows = False
         prvSetAssignmentsFilter()
 

@@ -174,8 +174,9 @@ Partial Public Class ManageQueuesForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & NumericUpDown.Name)
         With NumericUpDown
             ' The value is written only when it differs from the bound column, so focusing and
-            ' leaving a box does not touch the row. A disabled box is skipped: Mono validates every
-            ' child on close, the disabled Set Priority box too, whose column may be NULL.
+            ' leaving a box does not touch the row.
+            ' A disabled box is skipped: Mono validates every child on close, the disabled Set
+            ' Priority box too, whose column may be NULL.
             If .Enabled AndAlso .Value <> CType(m_QueuesBindingSource.Current, DataRowView)(.DataBindings(0).BindingMemberInfo.BindingMember) Then
                 .DataBindings(0).WriteValue()
             End If

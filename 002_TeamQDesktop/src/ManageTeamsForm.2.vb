@@ -101,10 +101,14 @@ Partial Public Class ManageTeamsForm
         End If
 
     End Sub
-    ''' <summary>
-    ''' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
-    ''' </summary>
-    Private Sub DataGridViewTeams_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewTeams.KeyDown
+    '------------------------------------------------------------------------------------------------------------
+    '   Name: DataGridViewTeams_KeyDown
+    ' Inputs: (sender as Object) - object that raised the event
+    '         (e as KeyEventArgs) - data associated with the event
+    ' Output: NONE
+    '    Use: Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first
+    '------------------------------------------------------------------------------------------------------------
+    Private Sub DataGridViewTeams_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewTeams.KeyDown
         ' The buttons are worked out again once the grid has removed the rows.
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewTeams, e, AddressOf DataGridViewTeams_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub

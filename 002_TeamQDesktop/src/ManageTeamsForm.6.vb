@@ -512,8 +512,8 @@ Partial Public Class ManageTeamsForm
         AddHandler m_TeamsBindingSource.CurrentChanged, AddressOf m_TeamsBindingSource_CurrentChanged
         AddHandler m_TeamsBindingSource.CurrentItemChanged, AddressOf m_TeamsBindingSource_CurrentItemChanged
 
-        ' Runs only after the teams table is refilled, so it sees the reloaded current team. The
-        ' placeholder is off meanwhile, as in m_TeamsBindingSource_CurrentChanged.
+        ' Runs only after the teams table is refilled, so it sees the reloaded current team.
+        ' The placeholder is off meanwhile, as in m_TeamsBindingSource_CurrentChanged.
         DataGridViewMembers.AllowUserToAddRows = False
         prvSetMembersFilter()
 

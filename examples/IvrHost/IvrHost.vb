@@ -52,7 +52,8 @@ Module IvrHost
             Dim caller As New TeamQGridValue(opt("ani"))
             Dim input As TeamQGridValue = If(opt("input") = "", Nothing, New TeamQGridValue(opt("input")))
             qcall = tq.CreateCall(queue?.QueueID, team.TeamID, If(queue?.CallPriority, 0), caller, New TeamQGridValue(opt("dnis")), caller, input, Nothing, Nothing)
-            Dim holdPhrase = "HoldMusic", firstWait = CInt(opt("timeout"))
+            Dim holdPhrase = "HoldMusic"
+            Dim firstWait = CInt(opt("timeout"))
             If queue IsNot Nothing Then
                 With queue.HoldMusicList.MusicList
                     holdPhrase = ""
