@@ -3,8 +3,9 @@
 <Collection("TeamQ script client")>
 Public Class ScriptClientQueueTests
 
-    ' What the IVR example does with --queue: the queue as the library reads it gives the call its hold audio list
-    ' and play mode (here queue 500's list, saved with two phrases and Rotate, as the queue editor saves them).
+    ' The library's part of a queue's hold audio: the script data reads a queue's hold phrase list (its phrases by
+    ' list item) and play mode as the queue's rows hold them, and a call given that list in Rotate plays the next
+    ' phrase each time it queues. The queue, its list and items are this test's own rows, removed again.
     <Fact>
     Public Sub AQueuesHoldAudioListPlaysInItsPlayModeWhileTheCallWaits()
         Using db As New SqlClient.SqlConnection(StandIns.DatabaseConnectionString), line As New IvrLine(), desk As New DesktopAgent()
@@ -17,27 +18,39 @@ Public Class ScriptClientQueueTests
                               cmd.ExecuteNonQuery()
                           End Using
                       End Sub
-            Dim list As New Guid("C1000000-0000-0000-0000-000000000500")
-            sql("DELETE FROM QueueMusicListItems WHERE MusicListGuid = @p0", {list})
-            sql("UPDATE QueueMusicLists SET PlayMode = @p1 WHERE GUID = @p0", {list, CInt(TeamQMusicListPlayModes.Rotate)})
-            Dim phrases = {"F0000000-0000-0000-0000-000000000002", "F0000000-0000-0000-0000-000000000001"}
-            For listItem = 0 To 1
-                Dim item = Guid.NewGuid()
-                sql("INSERT INTO QueueSpeechItems (GUID, PhraseGuid) VALUES (@p0, @p1)", {item, New Guid(phrases(listItem))})
-                sql("INSERT INTO QueueMusicListItems (GUID, MusicListGuid, ListItem, SpeechItem) VALUES (@p0, @p1, @p2, @p3)", {Guid.NewGuid(), list, listItem, item})
-            Next
+            Dim queueGuid = Guid.NewGuid()
+            Dim queueID = "H" & queueGuid.ToString("N").Substring(0, 8)
+            Dim list = Guid.NewGuid()
+            Dim items = {Guid.NewGuid(), Guid.NewGuid()}
+            Try
+                sql("INSERT INTO Queues (GUID, QueueID, QueueName, PrimaryTeam, HoldMusicList) VALUES (@p0, @p1, @p1, @p2, @p3)",
+                    {queueGuid, queueID, New Guid("70000000-0000-0000-0000-000000000010"), list})
+                sql("INSERT INTO QueueMusicLists (GUID, MusicListID, PlayMode) VALUES (@p0, @p1, @p2)", {list, queueID, CInt(TeamQMusicListPlayModes.Rotate)})
+                ' List item 1 stored first: the order is the list items', not the rows'.
+                Dim phrases = {"F0000000-0000-0000-0000-000000000001", "F0000000-0000-0000-0000-000000000002"}
+                For listItem = 1 To 0 Step -1
+                    sql("INSERT INTO QueueSpeechItems (GUID, PhraseGuid) VALUES (@p0, @p1)", {items(listItem), New Guid(phrases(listItem))})
+                    sql("INSERT INTO QueueMusicListItems (GUID, MusicListGuid, ListItem, SpeechItem) VALUES (@p0, @p1, @p2, @p3)", {Guid.NewGuid(), list, listItem, items(listItem)})
+                Next
 
-            Dim queue = line.Client.ScriptData.GetQueueInfo("500")
-            Dim c = line.Client.CreateCall(queue.QueueID, queue.PrimaryTeam.Team.TeamID, queue.CallPriority, New TeamQGridValue("5550100"), Nothing, Nothing, Nothing, Nothing, Nothing)
-            c.Initialize()
-            With queue.HoldMusicList.MusicList
-                c.QueueParameters.HoldPhraseList = .Items.OrderBy(Function(i) i.ListItem).Select(Function(i) i.SpeechItem.Phrase.PhraseName).ToList()
-                c.QueueParameters.HoldPhraseListPlayMode = .PlayMode
-            End With
-            Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent(1))
-            Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent(1))
+                Dim held = line.Client.ScriptData.GetQueueInfo(queueID).HoldMusicList.MusicList
+                Dim holdPhrases = held.Items.OrderBy(Function(i) i.ListItem).Select(Function(i) i.SpeechItem.Phrase.PhraseName).ToList()
+                Assert.Equal({"Welcome", "PleaseHold"}, holdPhrases)
+                Assert.Equal(TeamQMusicListPlayModes.Rotate, held.PlayMode)
 
-            Assert.Equal({"add PleaseHold", "add Welcome"}, line.Done.Where(Function(d) d.StartsWith("add")))
+                Dim c = line.Client.CreateCall("10", New TeamQGridValue("5550100"), Nothing, Nothing, Nothing, Nothing)
+                c.Initialize()
+                c.QueueParameters.HoldPhraseList = holdPhrases
+                c.QueueParameters.HoldPhraseListPlayMode = held.PlayMode
+                Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent(1))
+                Assert.Equal(TeamQCallStatus.Timeout, c.QueueForAgent(1))
+                Assert.Equal({"add Welcome", "add PleaseHold"}, line.Done.Where(Function(d) d.StartsWith("add")))
+            Finally
+                sql("DELETE FROM QueueMusicListItems WHERE MusicListGuid = @p0", {list})
+                sql("DELETE FROM QueueSpeechItems WHERE GUID IN (@p0, @p1)", {items(0), items(1)})
+                sql("DELETE FROM QueueMusicLists WHERE GUID = @p0", {list})
+                sql("DELETE FROM Queues WHERE GUID = @p0", {queueGuid})
+            End Try
         End Using
     End Sub
 
