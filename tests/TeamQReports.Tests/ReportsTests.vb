@@ -100,6 +100,45 @@ Public Class ReportsTests
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cell.DataGridView, {New DataGridViewCellEventArgs(cell.ColumnIndex, cell.RowIndex)})
     End Sub
 
+    ''' <summary>The grids shown after each label that starts so, up to the next such label: a
+    ''' group's heading or summary, and what stands under it.</summary>
+    Private Shared Function GridsAfter(viewer As Control, labelStart As String) As List(Of KeyValuePair(Of String, List(Of DataGridView)))
+        Dim groups As New List(Of KeyValuePair(Of String, List(Of DataGridView)))
+        For Each c As Control In Shown(viewer)
+            If TypeOf c Is Label AndAlso c.Text.StartsWith(labelStart) Then
+                groups.Add(New KeyValuePair(Of String, List(Of DataGridView))(c.Text, New List(Of DataGridView)))
+            ElseIf TypeOf c Is DataGridView AndAlso groups.Count > 0 Then
+                groups.Last().Value.Add(CType(c, DataGridView))
+            End If
+        Next
+        Return groups
+    End Function
+
+    ''' <summary>The sum of a summary grid's count column.</summary>
+    Private Shared Function Counted(grid As DataGridView, header As String) As Integer
+        Dim column As Integer = grid.Columns.Cast(Of DataGridViewColumn).Single(Function(x) x.HeaderText = header).Index
+        Return grid.Rows.Cast(Of DataGridViewRow).Sum(Function(r) CInt(r.Cells(column).Value))
+    End Function
+
+    ''' <summary>Runs one statement with its values as @p0, @p1, ...</summary>
+    Private Shared Sub Execute(sql As String, ParamArray values() As Object)
+        Using cn As New SqlConnection(StandIns.DatabaseConnectionString)
+            cn.Open()
+            Using cmd As New SqlCommand(sql, cn)
+                For i As Integer = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("@p" & i, If(values(i), DBNull.Value))
+                Next
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>A call of a team, taken by an agent and from a queue where these are given.</summary>
+    Private Shared Sub AddCall(team As String, agent As String, Optional queue As String = Nothing)
+        Execute("INSERT INTO CallLog (GUID, CallGuid, CallID, CallType, StartTime, HoldSeconds, ConnectSeconds, WrapSeconds, AgentID, EndStatus, TeamID, QueueID) " &
+                "VALUES (@p0, @p0, 3, 0, @p1, 5, 50, 5, @p2, 0, @p3, @p4)", Guid.NewGuid(), Date.Now.AddMinutes(-20), agent, team, queue)
+    End Sub
+
     <Fact>
     Public Sub Logon_RefusesAWrongCodeAndReadsTheRoleOfTheSeededUser()
         Using cx As New CXWebServices.CCXAPI("127.0.0.1")
@@ -144,29 +183,65 @@ Public Class ReportsTests
         ' team, and one call with and one without an agent in a second team.
         Dim secondTeam As String = TeamId & "1"
         Dim secondAgent As String = AgentId & "1"
-        Using cn As New SqlConnection(StandIns.DatabaseConnectionString)
-            cn.Open()
-            For Each c In {New With {.Team = TeamId, .Agent = CObj(DBNull.Value)}, New With {.Team = secondTeam, .Agent = CObj(secondAgent)}, New With {.Team = secondTeam, .Agent = CObj(DBNull.Value)}}
-                Using cmd As New SqlCommand("INSERT INTO CallLog (GUID, CallGuid, CallID, CallType, StartTime, HoldSeconds, ConnectSeconds, WrapSeconds, AgentID, EndStatus, TeamID) VALUES (@GUID, @GUID, 3, 0, @StartTime, 5, 50, 5, @AgentID, 0, @TeamID)", cn)
-                    cmd.Parameters.AddWithValue("@GUID", Guid.NewGuid())
-                    cmd.Parameters.AddWithValue("@StartTime", Date.Now.AddMinutes(-20))
-                    cmd.Parameters.AddWithValue("@AgentID", c.Agent)
-                    cmd.Parameters.AddWithValue("@TeamID", c.Team)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
+        AddCall(TeamId, Nothing)
+        AddCall(secondTeam, secondAgent)
+        AddCall(secondTeam, Nothing)
         Using form = ViewReport("TeamCallActivityByAgent", TeamId, True, toId:=secondTeam)
             ' Each group shows its summary (counts, durations), then the calls listed under it.
-            Dim controls = Shown(form.ReportViewerMain).ToList()
-            Dim summaries = controls.Where(Function(c) c.Text.StartsWith("TeamCallStatsCountsDataSet:")).ToList()
-            For Each summary As Control In summaries
-                Dim grids = controls.SkipWhile(Function(c) c IsNot summary).OfType(Of DataGridView).Take(3).ToList()
-                Dim counted As Integer = grids(0).Rows.Cast(Of DataGridViewRow).Sum(Function(r) CInt(r.Cells(grids(0).Columns.Cast(Of DataGridViewColumn).Single(Function(x) x.HeaderText = "CallCount").Index).Value))
-                Assert.Equal(grids(2).Rows.Count, counted)
-            Next
+            Dim summaries = GridsAfter(form.ReportViewerMain, "TeamCallStatsCountsDataSet:")
+            Assert.All(summaries, Sub(s) Assert.Equal(s.Value(2).Rows.Count, Counted(s.Value(0), "CallCount")))
             Assert.Equal(4, summaries.Count)
-            Assert.Contains("TeamID: " & secondTeam & "  AgentID: " & secondAgent, controls.Select(Function(c) c.Text))
+            Dim headings = Shown(form.ReportViewerMain).Select(Function(c) c.Text).ToList()
+            Assert.Contains("TeamID: " & secondTeam & "  AgentID: " & secondAgent, headings)
+            Assert.Contains("TeamID: " & TeamId & "  AgentID: None", headings)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TeamCallListingByAgent_ListsAnAgentsCallsUnderEachOfHisTeams()
+        Dim firstTeam As String = TeamId & "5"
+        Dim secondTeam As String = TeamId & "6"
+        Dim agent As String = AgentId & "5"
+        AddCall(firstTeam, agent)
+        AddCall(firstTeam, agent)
+        AddCall(firstTeam, Nothing)
+        AddCall(secondTeam, agent)
+        Using form = ViewReport("TeamCallListingByAgent", firstTeam, True, toId:=secondTeam)
+            Dim groups = GridsAfter(form.ReportViewerMain, "TeamID: ").Select(Function(g) g.Key & " | " & g.Value(0).Rows.Count)
+            Assert.Equal({"TeamID: " & firstTeam & "  AgentID: " & agent & " | 2", "TeamID: " & firstTeam & "  AgentID: None | 1",
+                          "TeamID: " & secondTeam & "  AgentID: " & agent & " | 1"}.OrderBy(Function(x) x), groups.OrderBy(Function(x) x))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueueCallActivityByTeam_SummarisesExactlyTheCallsOfEachQueueAndTeam()
+        ' A team answering two calls of one queue and one of another.
+        Dim team As String = TeamId & "2"
+        Dim firstQueue As String = QueueId & "2"
+        Dim secondQueue As String = QueueId & "3"
+        AddCall(team, Nothing, firstQueue)
+        AddCall(team, Nothing, firstQueue)
+        AddCall(team, Nothing, secondQueue)
+        Using form = ViewReport("QueueCallActivityByTeam", firstQueue, True, toId:=secondQueue)
+            Dim summaries = GridsAfter(form.ReportViewerMain, "QueueCallStatsCountsDataSet:")
+            Assert.All(summaries, Sub(s) Assert.Equal(s.Value(2).Rows.Count, Counted(s.Value(0), "CallCount")))
+            Assert.Equal(2, summaries.Count)
+            Assert.Contains("QueueID: " & secondQueue & "  TeamID: " & team, Shown(form.ReportViewerMain).Select(Function(c) c.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QueueCallListingByTeam_ListsATeamsCallsUnderEachOfItsQueues()
+        Dim team As String = TeamId & "7"
+        Dim firstQueue As String = QueueId & "7"
+        Dim secondQueue As String = QueueId & "8"
+        AddCall(team, Nothing, firstQueue)
+        AddCall(team, Nothing, firstQueue)
+        AddCall(team, Nothing, secondQueue)
+        Using form = ViewReport("QueueCallListingByTeam", firstQueue, True, toId:=secondQueue)
+            Dim groups = GridsAfter(form.ReportViewerMain, "QueueID: ").Select(Function(g) g.Key & " | " & g.Value(0).Rows.Count)
+            Assert.Equal({"QueueID: " & firstQueue & "  TeamID: " & team & " | 2", "QueueID: " & secondQueue & "  TeamID: " & team & " | 1"}.OrderBy(Function(x) x),
+                         groups.OrderBy(Function(x) x))
         End Using
     End Sub
 
@@ -186,6 +261,32 @@ Public Class ReportsTests
             Dim text As String = ShownText(form.ReportViewerMain)
             Assert.Contains("AgentStatusActivityDataSet: 2 row(s)", text)
             Assert.Contains("AgentStatusStatisticsDataSet: 2 row(s)", text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TeamStatusActivityByAgent_SummarisesAnAgentsStatusesInEachOfHisTeamsApart()
+        ' An agent in two teams, with two statuses.
+        Dim firstTeam As String = TeamId & "3"
+        Dim secondTeam As String = TeamId & "4"
+        Dim agent As String = AgentId & "3"
+        Dim agentGuid As Guid = Guid.NewGuid()
+        Execute("INSERT INTO Agents (GUID, AgentID, AgentName) VALUES (@p0, @p1, 'Two Teams Agent')", agentGuid, agent)
+        For Each team As String In {firstTeam, secondTeam}
+            Dim teamGuid As Guid = Guid.NewGuid()
+            Execute("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", teamGuid, team)
+            Execute("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, @p1, @p2)", Guid.NewGuid(), teamGuid, agentGuid)
+        Next
+        For Each started As Integer In {-20, -10}
+            Execute("INSERT INTO AgentLog (GUID, AgentGuid, AgentID, AgentStatus, StatusStartTime, StatusEndTime, CallType) VALUES (@p0, @p1, @p2, 1, @p3, @p4, 0)",
+                    Guid.NewGuid(), agentGuid, agent, Date.Now.AddMinutes(started), Date.Now.AddMinutes(started + 5))
+        Next
+        Using form = ViewReport("TeamStatusActivityByAgent", firstTeam, True, toId:=secondTeam)
+            ' Each group shows its summary, then the statuses listed under it.
+            Dim summaries = GridsAfter(form.ReportViewerMain, "TeamStatusStatisticsDataSet:")
+            Assert.All(summaries, Sub(s) Assert.Equal(s.Value(1).Rows.Count, Counted(s.Value(0), "StatusCount")))
+            Assert.Equal(2, summaries.Count)
+            Assert.Contains("ReportTeamID: " & secondTeam & "  AgentID: " & agent, Shown(form.ReportViewerMain).Select(Function(c) c.Text))
         End Using
     End Sub
 
