@@ -628,6 +628,36 @@ Module ClientFormGlobals
     End Sub
 
     ''' <summary>
+    ''' Mono's grid, when RejectChanges removes the added row its current cell is on, moves the
+    ''' cell onto the new-row placeholder, which starts a blank row that the window's reload then
+    ''' trips over. A window's Reject calls this for its grids before RejectChanges: under Mono
+    ''' their current cells are cleared, as the Delete key's checks do; Windows' grid needs nothing.
+    ''' </summary>
+    Friend Sub LeaveRowsBeforeReject(ParamArray grids As DataGridView())
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        For Each grid In grids
+            grid.CurrentCell = Nothing
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid writes a cell's value back when its editor is left without an edit, and its
+    ''' binding manager writes a window's bound controls back into the current row, so a row counts
+    ''' as changed though it holds the values it was loaded with: the status reads changes pending,
+    ''' Accept writes the row again and Close asks to save. A window calls this once for each table
+    ''' it edits through a grid: under Mono, a changed row whose values all equal its original ones,
+    ''' and that has no error, is taken back to unchanged. Windows' grid writes nothing back.
+    ''' </summary>
+    Friend Sub IgnoreUnchangedEdits(table As DataTable)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        AddHandler table.RowChanged,
+            Sub(sender As Object, e As DataRowChangeEventArgs)
+                If e.Action <> DataRowAction.Change OrElse e.Row.RowState <> DataRowState.Modified OrElse e.Row.HasErrors Then Return
+                If table.Columns.Cast(Of DataColumn)().All(Function(c) Equals(e.Row(c, DataRowVersion.Original), e.Row(c))) Then e.Row.AcceptChanges()
+            End Sub
+    End Sub
+
+    ''' <summary>
     ''' Wrapper around the MessageBoxForm class used to present messages.
     ''' </summary>
     ''' <param name="MessageText">The message.</param>

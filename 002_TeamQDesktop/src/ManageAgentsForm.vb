@@ -933,6 +933,7 @@ Public Class ManageAgentsForm
         '-----------------------------------------------------
         'Fill the data adapter with a new data table
         m_AgentsDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_AgentsDataTable)
         ' The table's column names come from the SELECT above. The grid columns below and the row
         ' lookups elsewhere use these names.
         m_AgentsDataAdapter.Fill(m_AgentsDataTable)
@@ -1200,6 +1201,7 @@ Public Class ManageAgentsForm
         '-----------------------------------------------------
         'Fill the data adapter with a new data table
         m_MembershipsDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_MembershipsDataTable)
         ' The 0/1 flags are read into Boolean columns, the value Mono's check box cell shows and
         ' keeps (it reads 1 as unchecked and writes 0 back); the Int parameters send them as 0/1.
         For Each v_Flag As String In {"Supervisor", "ReceiveCalls", "AllowBusy", "AllowPending", "MakeCalls"}
@@ -1482,6 +1484,7 @@ Public Class ManageAgentsForm
             DataGridViewMemberships.CancelEdit()
             m_AgentsBindingSource.EndEdit()
             m_MembershipsBindingSource.EndEdit()
+            ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewAgents, DataGridViewMemberships)
             'Reset agents and memberships data table values
             m_AgentsDataTable.RejectChanges()
             m_MembershipsDataTable.RejectChanges()

@@ -935,6 +935,7 @@ Public Class ManageBusyCodesForm
 
         'Initialize the Busy Codes table data table for the binding source
         m_CodesDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_CodesDataTable)
         ' The validation and CurrentChanged handlers are attached only after the Fill below, so
         ' loading rows triggers neither.
         m_CodesBindingSource = New BindingSource
@@ -1122,6 +1123,7 @@ Public Class ManageBusyCodesForm
 
         'Initialize the Team Assignments table data table and binding source
         m_TeamAssignmentsDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_TeamAssignmentsDataTable)
         m_TeamAssignmentsBindingSource = New BindingSource
 
         ' Boolean for the check box cell, as for the codes' Enabled.
@@ -1285,10 +1287,11 @@ Public Class ManageBusyCodesForm
         'will allow us to roll back pending changes.
         DataGridViewBusyCodes.CancelEdit()
         m_CodesBindingSource.EndEdit()
-        m_CodesDataTable.RejectChanges()
-
         DataGridViewAssignments.CancelEdit()
         m_TeamAssignmentsBindingSource.EndEdit()
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewBusyCodes, DataGridViewAssignments)
+        m_CodesDataTable.RejectChanges()
+
         m_TeamAssignmentsDataTable.RejectChanges()
 
         ' RejectChanges restores only what was loaded; the refill then brings in anything changed

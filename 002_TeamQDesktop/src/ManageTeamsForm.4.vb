@@ -146,6 +146,7 @@ Partial Public Class ManageTeamsForm
             End With
         End With
         m_CodeAssignmentsDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_CodeAssignmentsDataTable)
         ' Boolean for the check box cell, as for the teams' flags.
         m_CodeAssignmentsDataTable.Columns.Add("Enabled", GetType(Boolean))
         m_CodeAssignmentsDataAdapter.Fill(m_CodeAssignmentsDataTable)

@@ -158,6 +158,7 @@ Partial Public Class ManageTeamsForm
         ' Fill opens the connection if it is closed and closes it again, so no explicit Open is
         ' needed here.
         m_MembersDataTable = New DataTable()
+        ClientFormGlobals.IgnoreUnchangedEdits(m_MembersDataTable)
         ' Boolean flag columns for the check box cells, as for the teams' flags.
         For Each flag As String In {"Supervisor", "ReceiveCalls", "AllowBusy", "AllowPending", "MakeCalls"}
             m_MembersDataTable.Columns.Add(flag, GetType(Boolean))

@@ -181,6 +181,7 @@ Partial Public Class ManageTeamsForm
         ' The table is filled before it is bound, and the handlers are attached after DataSource
         ' is set. Neither the first load nor the first binding raises them.
         m_TeamsDataTable = New DataTable()
+        ClientFormGlobals.IgnoreUnchangedEdits(m_TeamsDataTable)
         ' The 0/1 flags are read into Boolean columns, the value Mono's check box cell shows and
         ' keeps (it reads 1 as unchecked and writes 0 back); the Int parameters send them as 0/1.
         For Each flag As String In {"AllowIdle", "AllowWrapup", "AllowHold", "AllowRedirect"}
@@ -583,12 +584,13 @@ Partial Public Class ManageTeamsForm
         ' row into the table, so RejectChanges can remove added rows and restore modified ones.
         DataGridViewTeams.CancelEdit()
         m_TeamsBindingSource.EndEdit()
-        m_TeamsDataTable.RejectChanges()
         DataGridViewMembers.CancelEdit()
         m_MembersBindingSource.EndEdit()
-        m_MembersDataTable.RejectChanges()
         DataGridViewBusyCodes.CancelEdit()
         m_CodeAssignmentsBindingSource.EndEdit()
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewTeams, DataGridViewMembers, DataGridViewBusyCodes)
+        m_TeamsDataTable.RejectChanges()
+        m_MembersDataTable.RejectChanges()
         m_CodeAssignmentsDataTable.RejectChanges()
         ' Reloads even after RejectChanges, so rows changed by others since the last load are
         ' shown too.
