@@ -658,6 +658,36 @@ Module ClientFormGlobals
     End Sub
 
     ''' <summary>
+    ''' Mono's combo box cell opens its editor on the list's first item instead of the cell's value,
+    ''' so a click into the cell and out writes that item over the value. A window calls this once
+    ''' for each grid with combo box cells: under Mono the editor is set to the cell's value once it
+    ''' is shown. Windows' editor opens on the cell's value itself.
+    ''' </summary>
+    Friend Sub KeepComboCellValues(grid As DataGridView)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        AddHandler grid.EditingControlShowing,
+            Sub(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+                Dim combo = TryCast(e.Control, ComboBox)
+                Dim value = grid.CurrentCell.Value
+                ' The grid sets the editor's text after this event, so the value follows it.
+                If combo IsNot Nothing Then grid.BeginInvoke(Sub() If grid.EditingControl Is combo Then combo.SelectedValue = value)
+            End Sub
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo box cell commits the chosen item's shown name instead of its value, which an
+    ''' integer column refuses with a Data Error. A window's DataError handler calls this first:
+    ''' under Mono the chosen item's value is stored instead, as Windows' cell does, and True is
+    ''' returned, so no error is shown.
+    ''' </summary>
+    Friend Function StoreComboCellChoice(grid As DataGridView, e As DataGridViewDataErrorEventArgs) As Boolean
+        Dim combo = TryCast(grid.EditingControl, ComboBox)
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse combo Is Nothing OrElse combo.SelectedValue Is Nothing Then Return False
+        grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = combo.SelectedValue
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Wrapper around the MessageBoxForm class used to present messages.
     ''' </summary>
     ''' <param name="MessageText">The message.</param>

@@ -296,12 +296,7 @@ Public Class ManageAgentsForm
     End Sub
     Private Sub DataGridViewAgents_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridViewAgents.DataError
         TeamQTrace.TraceEvent(System.Reflection.MethodBase.GetCurrentMethod().Name & " Error=" & e.Exception.Message)
-        ' Mono's combo box cell commits the item's shown name instead of its Id, which the
-        ' integer column refuses; the chosen item's Id is stored instead, as Windows' cell does.
-        Dim v_ComboBox As ComboBox = TryCast(DataGridViewAgents.EditingControl, ComboBox)
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso v_ComboBox IsNot Nothing AndAlso v_ComboBox.SelectedValue IsNot Nothing Then
-            DataGridViewAgents.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = v_ComboBox.SelectedValue
-        Else
+        If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewAgents, e) Then
             MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
         ' Cancelling the edit puts back the cell's previous value, or keeps the Id just stored.
@@ -411,7 +406,9 @@ Public Class ManageAgentsForm
     End Sub
     Private Sub DataGridViewMemberships_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridViewMemberships.DataError
         TeamQTrace.TraceEvent(System.Reflection.MethodBase.GetCurrentMethod().Name & " Error=" & e.Exception.Message)
-        MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewMemberships, e) Then
+            MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
         If DataGridViewMemberships.IsCurrentCellInEditMode Then
             'Cancel edit to avoid triggering cell leave event with possible infinite loop
             DataGridViewMemberships.CancelEdit()
@@ -1086,6 +1083,7 @@ Public Class ManageAgentsForm
         'Set grid data source to binding source
         DataGridViewAgents.DataSource = m_AgentsBindingSource
         ClientFormGlobals.KeepOneNewRow(DataGridViewAgents, AddressOf prvSetButtonStates)
+        ClientFormGlobals.KeepComboCellValues(DataGridViewAgents)
 
     End Sub
     ''' <summary>
@@ -1365,6 +1363,7 @@ Public Class ManageAgentsForm
         'Set grid data sources to the binding source(s)
         Me.DataGridViewMemberships.DataSource = Me.m_MembershipsBindingSource
         ClientFormGlobals.KeepOneNewRow(DataGridViewMemberships, AddressOf prvSetButtonStates)
+        ClientFormGlobals.KeepComboCellValues(DataGridViewMemberships)
 
     End Sub
     ''' <summary>

@@ -323,6 +323,7 @@ Partial Public Class ManageTeamsForm
         ' bind the grid views to the binding source
         DataGridViewMembers.DataSource = m_MembersBindingSource
         ClientFormGlobals.KeepOneNewRow(DataGridViewMembers, AddressOf prvSetButtonStates)
+        ClientFormGlobals.KeepComboCellValues(DataGridViewMembers)
     End Sub
 
 #End Region

@@ -440,6 +440,7 @@ Partial Public Class ManageTeamsForm
         ' Bound last, so the grid uses the columns built above.
         DataGridViewTeams.DataSource = m_TeamsBindingSource
         ClientFormGlobals.KeepOneNewRow(DataGridViewTeams, AddressOf prvSetButtonStates)
+        ClientFormGlobals.KeepComboCellValues(DataGridViewTeams)
     End Sub
 
     ''' <summary>

@@ -678,11 +678,13 @@ Partial Public Class ManageTeamsForm
 
         TeamQTrace.TraceEvent(Reflection.MethodInfo.GetCurrentMethod.Name & " Error=" & e.Exception.Message)
 
-        MessageBox.Show(e.Exception.Message & vbCrLf &
-                        " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")",
-                        "Data Error",
-                        MessageBoxButtons.OK,
-                        MessageBoxIcon.Exclamation)
+        If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewMembers, e) Then
+            MessageBox.Show(e.Exception.Message & vbCrLf &
+                            " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")",
+                            "Data Error",
+                            MessageBoxButtons.OK,
+                            MessageBoxIcon.Exclamation)
+        End If
 
         ' Cancelling the edit restores the previous value after the error message, so the grid is
         ' not left holding an unconvertible entry.
@@ -848,11 +850,13 @@ Partial Public Class ManageTeamsForm
 
         TeamQTrace.TraceEvent(Reflection.MethodInfo.GetCurrentMethod.Name & " Error=" & e.Exception.Message)
 
-        MessageBox.Show(e.Exception.Message & vbCrLf &
-                        " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")",
-                        "Data Error",
-                        MessageBoxButtons.OK,
-                        MessageBoxIcon.Exclamation)
+        If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewTeams, e) Then
+            MessageBox.Show(e.Exception.Message & vbCrLf &
+                            " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")",
+                            "Data Error",
+                            MessageBoxButtons.OK,
+                            MessageBoxIcon.Exclamation)
+        End If
 
         ' Cancelling the edit restores the previous value after the error message, so the grid is
         ' not left holding an unconvertible entry.
