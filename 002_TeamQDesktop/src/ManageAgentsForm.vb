@@ -282,6 +282,10 @@ Public Class ManageAgentsForm
         ' the button states then see it without the user leaving the row, and a new row is
         ' committed as soon as one value changes.
         m_AgentsBindingSource.EndEdit()
+        ' Mono's binding source raises no CurrentItemChanged for an edit made in the grid, so the
+        ' buttons are worked out here too, as the Teams window does (a duplicate AgentID turns
+        ' Accept off).
+        prvSetButtonStates()
     End Sub
     Private Sub DataGridViewAgents_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewAgents.CurrentCellDirtyStateChanged
         'This event is fired for all cells within the row that is currently being edited
@@ -394,6 +398,7 @@ Public Class ManageAgentsForm
     Private Sub DataGridViewMemberships_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewMemberships.CellValueChanged
         TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & DataGridViewMemberships.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString)
         m_MembershipsBindingSource.EndEdit()
+        prvSetButtonStates()
     End Sub
     Private Sub DataGridViewMemberships_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewMemberships.CurrentCellDirtyStateChanged
         'This event is fired for all cells within the row that is currently being edited
