@@ -94,17 +94,18 @@ Public Class EditUserForm
 
             ' The first flag equal to 1 wins. If none is set, no role button is checked, and the
             ' OK click then falls back to Agent.
-            If (m_DataRow.Cells("is_sysadmin").Value = 1) Then
+            ' The Users window reads the flags as Boolean; CBool takes True as 1 is taken.
+            If (CBool(m_DataRow.Cells("is_sysadmin").Value)) Then
                 RadioButtonAdministrator.Checked = True
-            ElseIf (m_DataRow.Cells("is_supervisor").Value = 1) Then
+            ElseIf (CBool(m_DataRow.Cells("is_supervisor").Value)) Then
                 RadioButtonSupervisor.Checked = True
-            ElseIf (m_DataRow.Cells("is_agent").Value = 1) Then
+            ElseIf (CBool(m_DataRow.Cells("is_agent").Value)) Then
                 RadioButtonAgent.Checked = True
             End If
 
             ' Checking Windows runs its CheckedChanged handler, which clears and disables the
             ' password box.
-            If (m_DataRow.Cells("is_windows").Value = 1) Then
+            If (CBool(m_DataRow.Cells("is_windows").Value)) Then
                 RadioButtonWindowsAccount.Checked = True
             Else
                 RadioButtonDatabaseAccount.Checked = True

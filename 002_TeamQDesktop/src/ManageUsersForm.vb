@@ -137,6 +137,11 @@ Public Class ManageUsersForm
 
         m_UsersDataAdapter = New SqlDataAdapter(MainForm.m_objDB.GetDatabaseUserListingCommand())
         m_UsersDataTable = New DataTable
+        ' The 0/1 flags are read into Boolean columns, the value Mono's check box cell shows (it
+        ' draws 1 unchecked), as the other manage windows do.
+        For Each flag As String In {"is_windows", "is_sysadmin", "is_agent", "is_supervisor"}
+            m_UsersDataTable.Columns.Add(flag, GetType(Boolean))
+        Next
         m_UsersDataAdapter.Fill(m_UsersDataTable)
 
         m_UsersBindingSource = New BindingSource
