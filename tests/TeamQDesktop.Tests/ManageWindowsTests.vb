@@ -325,15 +325,14 @@ Public Class ManageWindowsTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM CallLog WHERE CallID = 9001")))
     End Sub
 
-    ' Logs: the Queue Log tab lists and formats an event of today (InputType Unknown, CallEndStatus None).
+    ' Logs: the Queue Log tab lists an event of today, with its agent.
     <Fact>
     Public Sub QueueLogListsAnEvent()
         Scalar("INSERT INTO QueueEventLog (GUID, EventDateTime, CallID, ActionType, InputType, CallEndStatus, AgentID) VALUES (@p0, @p1, 9003, 0, 0, -1, '1001')", Guid.NewGuid(), DateTime.Now)
         Using form = Shown(New ManageLogsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True})
             form.TabControlLogs.SelectedTab = form.TabPageQueueLog
-            Dim row = form.DataGridViewQueueLog.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("CallID").FormattedValue) = "9003")
-            Assert.NotNull(row.Cells("InputType").FormattedValue)
-            Assert.NotNull(row.Cells("CallEndStatus").FormattedValue)
+            Dim listed = form.DataGridViewQueueLog.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CStr(r.Cells("CallID").FormattedValue) = "9003")
+            Assert.Equal({"1001"}, listed.Select(Function(r) CStr(r.Cells("AgentID").FormattedValue)).ToArray())
         End Using
     End Sub
 
@@ -342,7 +341,10 @@ Public Class ManageWindowsTests
     Public Sub BusyCodeNewRowCellChanges()
         Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
             Dim grid = form.DataGridViewBusyCodes
-            GetType(DataGridView).GetMethod("OnCellValueChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(0, grid.NewRowIndex)})
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("Code")
+            Pump()
+            grid.CurrentRow.Cells("Code").Value = 77
+            Assert.Equal(77, DirectCast(grid.CurrentRow.DataBoundItem, DataRowView)("Code"))
         End Using
     End Sub
 
@@ -512,6 +514,82 @@ Public Class ManageWindowsTests
             Click(form.ButtonAccept)
         End Using
         Assert.Equal(1, CInt(Scalar("SELECT Enabled FROM BusyCodes WHERE Code = 1")))
+    End Sub
+
+    ' Teams: a team typed into the grid's new row and then rejected is gone, with no blank row
+    ' (Mono's grid started one as Reject removed the row its current cell was on).
+    <Fact>
+    Public Sub TeamTypedIntoTheNewRowIsRejected()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewTeams
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("TeamID")
+            Pump()
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "71"
+            grid.EndEdit()
+            Click(form.ButtonReject)
+            Pump()
+            Assert.Equal({"10"}, DirectCast(grid.DataSource, BindingSource).Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray())
+        End Using
+    End Sub
+
+    ' Teams: a cell's editor left without an edit changes nothing, so Accept stays off (Mono's grid
+    ' writes the value back).
+    <Fact>
+    Public Sub TeamCellLeftWithoutAnEditLeavesNothingPending()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewTeams
+            grid.CurrentCell = grid.Rows(0).Cells("TeamName")
+            grid.BeginEdit(True)
+            grid.EndEdit()
+            Pump()
+            Assert.False(form.ButtonAccept.Enabled)
+        End Using
+    End Sub
+
+    ' Teams: the AllowMessage combo box cell opens on the team's value, and another item chosen in
+    ' it is saved without a Data Error.
+    <Fact>
+    Public Sub TeamAllowMessageChosenInTheComboCellIsSaved()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewTeams
+            grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = "10").Cells("AllowMessage")
+            grid.BeginEdit(True)
+            Pump()
+            Dim combo = DirectCast(grid.EditingControl, ComboBox)
+            Assert.Equal(1, combo.SelectedValue)
+            combo.SelectedValue = 0
+            grid.EndEdit()
+            Pump()
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT AllowMessage FROM Teams WHERE TeamID = '10'")))
+        Scalar("UPDATE Teams SET AllowMessage = 1 WHERE TeamID = '10'")
+    End Sub
+
+    ' Agents: an AgentID typed into the new row that another agent holds is refused by the window:
+    ' Accept goes off.
+    <Fact>
+    Public Sub DuplicateAgentIDTypedInTheGridTurnsAcceptOff()
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewAgents
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("AgentID")
+            Pump()
+            grid.CurrentRow.Cells("AgentID").Value = "1001"
+            Assert.False(form.ButtonAccept.Enabled)
+            Assert.Equal("Data error encountered", form.ToolStripStatusLabel.Text)
+            Click(form.ButtonReject)
+        End Using
+    End Sub
+
+    ' Users: the administrator's flags, stored as 1, are cell values that the check box cells show
+    ' ticked.
+    <Fact>
+    Public Sub UsersWindowShowsTheAdministratorsFlagsTicked()
+        Using form = Shown(New ManageUsersForm())
+            Dim admin = form.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("name").Value) = "teamqadmin")
+            Assert.Equal(True, admin.Cells("is_sysadmin").Value)
+        End Using
     End Sub
 
 End Class
