@@ -562,6 +562,7 @@ Module ClientFormGlobals
         Dim values As Object() = Nothing
         Dim queued As Boolean
         Dim busy As Boolean
+        Dim picked As DataRowView = Nothing
         Dim untouched = Function() fresh IsNot Nothing AndAlso fresh.Row.RowState = DataRowState.Added AndAlso fresh.Row.ItemArray.SequenceEqual(values)
         Dim rebuild As Action(Of Boolean) =
             Sub(leaving As Boolean)
@@ -570,7 +571,7 @@ Module ClientFormGlobals
                 Dim column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
                 Dim focused = grid.ContainsFocus
                 Dim hasAdded = added.Count > 0
-                Dim keep = If(hasAdded, added.Last(), If(leaving, Nothing, TryCast(source.Current, DataRowView)))
+                Dim keep = If(hasAdded, added.Last(), If(picked, If(leaving, Nothing, TryCast(source.Current, DataRowView))))
                 Dim drop = added.Take(added.Count - 1).ToList()
                 If fresh IsNot keep AndAlso untouched() Then drop.Add(fresh)
                 added.Clear()
@@ -586,6 +587,8 @@ Module ClientFormGlobals
                 grid.AllowUserToAddRows = allowAdd
                 Dim index = If(keep Is Nothing, -1, source.IndexOf(keep))
                 If index >= 0 Then grid.CurrentCell = grid(column, index)
+                If picked IsNot Nothing AndAlso index >= 0 Then grid.Rows(index).Selected = True
+                picked = Nothing
                 If hasAdded AndAlso index >= 0 Then
                     ' As the added row becomes current, Mono's binding manager writes the window's
                     ' bound controls into it, which runs the window's column checks on a row that
@@ -619,6 +622,16 @@ Module ClientFormGlobals
         AddHandler source.CurrentChanged,
             Sub()
                 If Not busy AndAlso source.Current IsNot fresh AndAlso untouched() Then queue()
+            End Sub
+        ' A row header click selects its row but leaves Mono's grid on its current row, where Windows'
+        ' grid moves to the clicked row and so leaves an added row: an untouched added row is dropped
+        ' for the row selected alone, which becomes current and stays selected (for the Delete key).
+        AddHandler grid.SelectionChanged,
+            Sub()
+                Dim rows = grid.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) r.Index < source.Count).ToList()
+                If busy OrElse queued OrElse rows.Count <> 1 OrElse Not untouched() Then Return
+                picked = TryCast(source(rows(0).Index), DataRowView)
+                If picked Is fresh Then picked = Nothing Else queue()
             End Sub
         ' Leaving the grid, for a button for example, leaves the added row too.
         AddHandler grid.Leave,

@@ -592,4 +592,25 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
+    ' Busy codes: a code typed into the new row, then Enter (Mono's grid starts a blank row), then
+    ' its row header selected and Delete pressed, leaves no row and nothing to save.
+    <Fact>
+    Public Sub BusyCodeAddedAndDeletedBeforeSavingLeavesNothing()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("Code")
+            Pump()
+            grid.CurrentRow.Cells("Code").Value = 77
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("Code")
+            Pump()
+            grid.ClearSelection()
+            grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("Code").Value) = "77").Selected = True
+            Pump()
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Assert.Equal({"1"}, DirectCast(grid.DataSource, BindingSource).Cast(Of DataRowView)().Select(Function(r) Convert.ToString(r("Code"))).ToArray())
+            Assert.False(form.ButtonAccept.Enabled)
+        End Using
+    End Sub
+
 End Class
