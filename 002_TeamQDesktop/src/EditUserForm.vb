@@ -94,7 +94,7 @@ Public Class EditUserForm
 
             ' The first flag equal to 1 wins. If none is set, no role button is checked, and the
             ' OK click then falls back to Agent.
-            ' The Users window reads the flags as Boolean; CBool takes True as 1 is taken.
+            ' The Users window reads the flags as Boolean; CBool takes True and 1 alike.
             If (CBool(m_DataRow.Cells("is_sysadmin").Value)) Then
                 RadioButtonAdministrator.Checked = True
             ElseIf (CBool(m_DataRow.Cells("is_supervisor").Value)) Then
