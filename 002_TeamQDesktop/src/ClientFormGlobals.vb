@@ -562,6 +562,7 @@ Module ClientFormGlobals
         Dim values As Object() = Nothing
         Dim queued As Boolean
         Dim busy As Boolean
+        Dim picked As DataRowView = Nothing
         Dim untouched = Function() fresh IsNot Nothing AndAlso fresh.Row.RowState = DataRowState.Added AndAlso fresh.Row.ItemArray.SequenceEqual(values)
         Dim rebuild As Action(Of Boolean) =
             Sub(leaving As Boolean)
@@ -570,7 +571,7 @@ Module ClientFormGlobals
                 Dim column = If(grid.CurrentCell Is Nothing, 0, grid.CurrentCell.ColumnIndex)
                 Dim focused = grid.ContainsFocus
                 Dim hasAdded = added.Count > 0
-                Dim keep = If(hasAdded, added.Last(), If(leaving, Nothing, TryCast(source.Current, DataRowView)))
+                Dim keep = If(hasAdded, added.Last(), If(picked, If(leaving, Nothing, TryCast(source.Current, DataRowView))))
                 Dim drop = added.Take(added.Count - 1).ToList()
                 If fresh IsNot keep AndAlso untouched() Then drop.Add(fresh)
                 added.Clear()
@@ -586,6 +587,8 @@ Module ClientFormGlobals
                 grid.AllowUserToAddRows = allowAdd
                 Dim index = If(keep Is Nothing, -1, source.IndexOf(keep))
                 If index >= 0 Then grid.CurrentCell = grid(column, index)
+                If picked IsNot Nothing AndAlso index >= 0 Then grid.Rows(index).Selected = True
+                picked = Nothing
                 If hasAdded AndAlso index >= 0 Then
                     ' As the added row becomes current, Mono's binding manager writes the window's
                     ' bound controls into it, which runs the window's column checks on a row that
@@ -620,12 +623,82 @@ Module ClientFormGlobals
             Sub()
                 If Not busy AndAlso source.Current IsNot fresh AndAlso untouched() Then queue()
             End Sub
+        ' A row header click selects its row but leaves Mono's grid on its current row, where Windows'
+        ' grid moves to the clicked row and so leaves an added row: an untouched added row is dropped
+        ' for the row selected alone, which becomes current and stays selected (for the Delete key).
+        AddHandler grid.SelectionChanged,
+            Sub()
+                Dim rows = grid.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) r.Index < source.Count).ToList()
+                If busy OrElse queued OrElse rows.Count <> 1 OrElse Not untouched() Then Return
+                picked = TryCast(source(rows(0).Index), DataRowView)
+                If picked Is fresh Then picked = Nothing Else queue()
+            End Sub
         ' Leaving the grid, for a button for example, leaves the added row too.
         AddHandler grid.Leave,
             Sub()
                 If Not busy AndAlso Not queued AndAlso untouched() Then rebuild(True)
             End Sub
     End Sub
+
+    ''' <summary>
+    ''' Mono's grid, when RejectChanges removes the added row its current cell is on, moves the
+    ''' cell onto the new-row placeholder, which starts a blank row that the window's reload then
+    ''' trips over. A window's Reject calls this for its grids before RejectChanges: under Mono
+    ''' their current cells are cleared, as the Delete key's checks do; Windows' grid needs nothing.
+    ''' </summary>
+    Friend Sub LeaveRowsBeforeReject(ParamArray grids As DataGridView())
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        For Each grid In grids
+            grid.CurrentCell = Nothing
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid writes a cell's value back when its editor is left without an edit, and its
+    ''' binding manager writes a window's bound controls back into the current row, so a row counts
+    ''' as changed though it holds the values it was loaded with: the status reads changes pending,
+    ''' Accept writes the row again and Close asks to save. A window calls this once for each table
+    ''' it edits through a grid: under Mono, a changed row whose values all equal its original ones,
+    ''' and that has no error, is taken back to unchanged. Windows' grid writes nothing back.
+    ''' </summary>
+    Friend Sub IgnoreUnchangedEdits(table As DataTable)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        AddHandler table.RowChanged,
+            Sub(sender As Object, e As DataRowChangeEventArgs)
+                If e.Action <> DataRowAction.Change OrElse e.Row.RowState <> DataRowState.Modified OrElse e.Row.HasErrors Then Return
+                If table.Columns.Cast(Of DataColumn)().All(Function(c) Equals(e.Row(c, DataRowVersion.Original), e.Row(c))) Then e.Row.AcceptChanges()
+            End Sub
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo box cell opens its editor on the list's first item instead of the cell's value,
+    ''' so a click into the cell and out writes that item over the value. A window calls this once
+    ''' for each grid with combo box cells: under Mono the editor is set to the cell's value once it
+    ''' is shown. Windows' editor opens on the cell's value itself.
+    ''' </summary>
+    Friend Sub KeepComboCellValues(grid As DataGridView)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        AddHandler grid.EditingControlShowing,
+            Sub(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
+                Dim combo = TryCast(e.Control, ComboBox)
+                Dim value = grid.CurrentCell.Value
+                ' The grid sets the editor's text after this event, so the value follows it.
+                If combo IsNot Nothing Then grid.BeginInvoke(Sub() If grid.EditingControl Is combo Then combo.SelectedValue = value)
+            End Sub
+    End Sub
+
+    ''' <summary>
+    ''' Mono's combo box cell commits the chosen item's shown name instead of its value, which an
+    ''' integer column refuses with a Data Error. A window's DataError handler calls this first:
+    ''' under Mono the chosen item's value is stored instead, as Windows' cell does, and True is
+    ''' returned, so no error is shown.
+    ''' </summary>
+    Friend Function StoreComboCellChoice(grid As DataGridView, e As DataGridViewDataErrorEventArgs) As Boolean
+        Dim combo = TryCast(grid.EditingControl, ComboBox)
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse combo Is Nothing OrElse combo.SelectedValue Is Nothing Then Return False
+        grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = combo.SelectedValue
+        Return True
+    End Function
 
     ''' <summary>
     ''' Wrapper around the MessageBoxForm class used to present messages.

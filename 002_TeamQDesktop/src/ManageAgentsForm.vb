@@ -282,6 +282,10 @@ Public Class ManageAgentsForm
         ' the button states then see it without the user leaving the row, and a new row is
         ' committed as soon as one value changes.
         m_AgentsBindingSource.EndEdit()
+        ' Mono's binding source raises no CurrentItemChanged for an edit made in the grid, so the
+        ' buttons are worked out here too, as the Teams window does (a duplicate AgentID turns
+        ' Accept off).
+        prvSetButtonStates()
     End Sub
     Private Sub DataGridViewAgents_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewAgents.CurrentCellDirtyStateChanged
         'This event is fired for all cells within the row that is currently being edited
@@ -296,12 +300,7 @@ Public Class ManageAgentsForm
     End Sub
     Private Sub DataGridViewAgents_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridViewAgents.DataError
         TeamQTrace.TraceEvent(System.Reflection.MethodBase.GetCurrentMethod().Name & " Error=" & e.Exception.Message)
-        ' Mono's combo box cell commits the item's shown name instead of its Id, which the
-        ' integer column refuses; the chosen item's Id is stored instead, as Windows' cell does.
-        Dim v_ComboBox As ComboBox = TryCast(DataGridViewAgents.EditingControl, ComboBox)
-        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso v_ComboBox IsNot Nothing AndAlso v_ComboBox.SelectedValue IsNot Nothing Then
-            DataGridViewAgents.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = v_ComboBox.SelectedValue
-        Else
+        If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewAgents, e) Then
             MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
         ' Cancelling the edit puts back the cell's previous value, or keeps the Id just stored.
@@ -399,6 +398,7 @@ Public Class ManageAgentsForm
     Private Sub DataGridViewMemberships_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewMemberships.CellValueChanged
         TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod().Name & " Row=" & e.RowIndex.ToString & ", Col=" & e.ColumnIndex.ToString & ", Value=" & DataGridViewMemberships.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString)
         m_MembershipsBindingSource.EndEdit()
+        prvSetButtonStates()
     End Sub
     Private Sub DataGridViewMemberships_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewMemberships.CurrentCellDirtyStateChanged
         'This event is fired for all cells within the row that is currently being edited
@@ -411,7 +411,9 @@ Public Class ManageAgentsForm
     End Sub
     Private Sub DataGridViewMemberships_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DataGridViewMemberships.DataError
         TeamQTrace.TraceEvent(System.Reflection.MethodBase.GetCurrentMethod().Name & " Error=" & e.Exception.Message)
-        MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewMemberships, e) Then
+            MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
         If DataGridViewMemberships.IsCurrentCellInEditMode Then
             'Cancel edit to avoid triggering cell leave event with possible infinite loop
             DataGridViewMemberships.CancelEdit()
@@ -933,6 +935,7 @@ Public Class ManageAgentsForm
         '-----------------------------------------------------
         'Fill the data adapter with a new data table
         m_AgentsDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_AgentsDataTable)
         ' The table's column names come from the SELECT above. The grid columns below and the row
         ' lookups elsewhere use these names.
         m_AgentsDataAdapter.Fill(m_AgentsDataTable)
@@ -1085,6 +1088,7 @@ Public Class ManageAgentsForm
         'Set grid data source to binding source
         DataGridViewAgents.DataSource = m_AgentsBindingSource
         ClientFormGlobals.KeepOneNewRow(DataGridViewAgents, AddressOf prvSetButtonStates)
+        ClientFormGlobals.KeepComboCellValues(DataGridViewAgents)
 
     End Sub
     ''' <summary>
@@ -1200,6 +1204,7 @@ Public Class ManageAgentsForm
         '-----------------------------------------------------
         'Fill the data adapter with a new data table
         m_MembershipsDataTable = New DataTable
+        ClientFormGlobals.IgnoreUnchangedEdits(m_MembershipsDataTable)
         ' The 0/1 flags are read into Boolean columns, the value Mono's check box cell shows and
         ' keeps (it reads 1 as unchecked and writes 0 back); the Int parameters send them as 0/1.
         For Each v_Flag As String In {"Supervisor", "ReceiveCalls", "AllowBusy", "AllowPending", "MakeCalls"}
@@ -1363,6 +1368,7 @@ Public Class ManageAgentsForm
         'Set grid data sources to the binding source(s)
         Me.DataGridViewMemberships.DataSource = Me.m_MembershipsBindingSource
         ClientFormGlobals.KeepOneNewRow(DataGridViewMemberships, AddressOf prvSetButtonStates)
+        ClientFormGlobals.KeepComboCellValues(DataGridViewMemberships)
 
     End Sub
     ''' <summary>
@@ -1482,6 +1488,7 @@ Public Class ManageAgentsForm
             DataGridViewMemberships.CancelEdit()
             m_AgentsBindingSource.EndEdit()
             m_MembershipsBindingSource.EndEdit()
+            ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewAgents, DataGridViewMemberships)
             'Reset agents and memberships data table values
             m_AgentsDataTable.RejectChanges()
             m_MembershipsDataTable.RejectChanges()
