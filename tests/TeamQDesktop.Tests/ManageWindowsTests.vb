@@ -522,6 +522,8 @@ Public Class ManageWindowsTests
     Public Sub TeamTypedIntoTheNewRowIsRejected()
         Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
             Dim grid = form.DataGridViewTeams
+            Dim teamIDs = Function() DirectCast(grid.DataSource, BindingSource).Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray()
+            Dim saved = teamIDs()
             grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("TeamID")
             Pump()
             grid.BeginEdit(True)
@@ -529,7 +531,7 @@ Public Class ManageWindowsTests
             grid.EndEdit()
             Click(form.ButtonReject)
             Pump()
-            Assert.Equal({"10"}, DirectCast(grid.DataSource, BindingSource).Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray())
+            Assert.Equal(saved, teamIDs())
         End Using
     End Sub
 
