@@ -193,12 +193,17 @@ Partial Public Class ManageQueuesForm
     Private Sub NumericUpDownPromptCount_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownPromptCount.Validated
         Dim NumericUpDown As NumericUpDown = CType(sender, NumericUpDown)
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name)
+        Dim changed As Boolean
         With NumericUpDown
-            If .Value <> CType(m_QueuesBindingSource.Current, DataRowView)(.DataBindings(0).BindingMemberInfo.BindingMember) Then
+            changed = .Value <> CType(m_QueuesBindingSource.Current, DataRowView)(.DataBindings(0).BindingMemberInfo.BindingMember)
+            If changed Then
                 .DataBindings(0).WriteValue()
             End If
         End With
         m_QueuesBindingSource.EndEdit()
+        ' Mono validates every child on close, also a box the user never left: an unchanged count
+        ' turns no holding menu off there.
+        If Not changed AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then Exit Sub
         ' A prompt count of 0 switches the holding menu off. It does this by unchecking the box
         ' and calling its MouseUp handler directly with Nothing as e. That handler must not depend
         ' on its event arguments.
@@ -363,6 +368,20 @@ Partial Public Class ManageQueuesForm
             .ValueMember = "GUID"
             .DataSource = m_MusicListItemsBindingSource
         End With
+
+        ' Mono's layout counts a docked child's margins into its autosized parent at every pass,
+        ' so the Settings panels grew without end, until drawing them failed: they keep the size
+        ' of their cell.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Dim keepSize As Action(Of Control) = Nothing
+            keepSize = Sub(parent As Control)
+                           For Each child As Control In parent.Controls
+                               If child.Dock = DockStyle.Fill Then child.AutoSize = False
+                               keepSize(child)
+                           Next
+                       End Sub
+            keepSize(TableLayoutPanelSettings)
+        End If
 
     End Sub
 

@@ -458,6 +458,10 @@ Partial Public Class ManageQueuesForm
         ' The binding source is attached last, after every column exists and auto-generation is
         ' off.
         Me.DataGridViewQueues.DataSource = Me.m_QueuesBindingSource
+        ClientFormGlobals.KeepOneNewRow(Me.DataGridViewQueues, AddressOf Me.prvSetButtonStates)
+        ' Mono's grid writes a blank QueueID back as "" when Return leaves the new row; starting
+        ' blank as "" keeps that row untouched, so it is dropped as it is left.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then m_QueuesDataTable.Columns("QueueID").DefaultValue = ""
 
     End Sub
 

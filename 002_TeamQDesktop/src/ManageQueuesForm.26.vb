@@ -40,6 +40,7 @@ Partial Public Class ManageQueuesForm
         'If there are no new records, or if the DataSet HasChanges, and
         'NoErrors exist, enable the Accept button.
         'Otherwise, disable Accept.
+        ClientFormGlobals.AcceptUnchangedRows(m_QueuesFormDataSet)
 
         If (Not m_QueuesFormDataSet Is Nothing) _
         AndAlso (m_QueuesFormDataSet.HasChanges() _

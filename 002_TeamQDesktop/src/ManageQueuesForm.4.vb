@@ -144,6 +144,7 @@ Partial Public Class ManageQueuesForm
 
     Private Sub m_QueuesDataAdapter_RowUpdating(ByVal sender As Object, ByVal e As System.Data.SqlClient.SqlRowUpdatingEventArgs) _
         Handles m_QueuesDataAdapter.RowUpdating
+        If ClientFormGlobals.SkipBlankNewRow(e, "QueueID") Then Exit Sub
         ' An added row has no Original version, so its values are logged from Current. Modified
         ' and deleted rows log their Original values, so a rename shows the old QueueID and
         ' QueueName.

@@ -183,6 +183,10 @@ Partial Public Class ManageQueuesForm
             .EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
             .EndEdit()
          Else
+            ' Under Mono, an editor opened in the row the grid is still adding makes the grid add
+            ' another row as that row is committed (ClientFormGlobals.KeepOneNewRow): the typing
+            ' opens the editor there.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso DirectCast(.Rows(e.RowIndex).DataBoundItem, DataRowView).IsNew Then Exit Sub
             If .EditMode <> DataGridViewEditMode.EditOnEnter Then
                .EditMode = DataGridViewEditMode.EditOnEnter
                .BeginEdit(True)
@@ -297,6 +301,10 @@ Partial Public Class ManageQueuesForm
    Private Sub DataGridViewQueues_KeyDown(sender As Object, e As KeyEventArgs) _
          Handles DataGridViewQueues.KeyDown
       TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " " & e.KeyCode.ToString)
+      ' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
+      If ClientFormGlobals.CheckRowsDeletedByKey(Me.DataGridViewQueues, e, AddressOf Me.DataGridViewQueues_UserDeletingRow) Then
+         BeginInvoke(New MethodInvoker(AddressOf Me.prvSetButtonStates))
+      End If
 
       If e.KeyCode = Keys.Escape AndAlso CType(Me.m_QueuesBindingSource.Current, DataRowView).IsNew Then
          TeamQTrace.TraceVerbose("User canceling a new row edit")
