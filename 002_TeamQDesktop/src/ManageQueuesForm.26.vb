@@ -832,6 +832,13 @@ Partial Public Class ManageQueuesForm
         Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As DataGridViewCellStyle, formattedValueTypeConverter As TypeConverter, valueTypeConverter As TypeConverter) As Object
             Return If(CBool(formattedValue), TrueValue, FalseValue)
         End Function
+        ' Mono's cell also draws and toggles from its raw value, which it reads as a tick only when
+        ' it is a Boolean: under Mono the column's TrueValue reads as True, any other as False.
+        Protected Overrides Function GetValue(rowIndex As Integer) As Object
+            Dim value As Object = MyBase.GetValue(rowIndex)
+            If Type.GetType("Mono.Runtime") Is Nothing OrElse value Is Nothing OrElse TypeOf value Is Boolean Then Return value
+            Return value.Equals(TrueValue)
+        End Function
     End Class
 
     Private Sub prvMenuSelectionsGridEditingControlShowing(ByVal sender As DataGridView, ByVal e As DataGridViewEditingControlShowingEventArgs)
