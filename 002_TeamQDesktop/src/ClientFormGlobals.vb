@@ -628,20 +628,21 @@ Module ClientFormGlobals
     End Sub
 
     ''' <summary>
-    ''' Mono's grids and bound controls write values back unchanged (a cell as the user leaves it,
-    ''' a combo box as its row becomes current), which marks the row Modified with nothing
-    ''' changed, so a window shows changes pending and asks to save them. Under Mono, each such
-    ''' row of the data set is marked unchanged again, before the window counts its changes.
-    ''' Windows' controls write back only what the user changed, so there nothing is done.
+    ''' DataSet.HasChanges for the manage windows. Mono's grids and bound controls write values
+    ''' back unchanged (a cell as the user leaves it, a combo box as its row becomes current),
+    ''' which marks the row Modified with nothing changed, so a window showed changes pending and
+    ''' asked to save them. Under Mono such a row counts as no change. Windows' controls write
+    ''' back only what the user changed, so there this is HasChanges.
     ''' </summary>
-    Friend Sub AcceptUnchangedRows(dataSet As DataSet)
-        If Type.GetType("Mono.Runtime") Is Nothing OrElse dataSet Is Nothing Then Return
+    Friend Function HasChangesMade(dataSet As DataSet) As Boolean
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return dataSet.HasChanges()
         For Each table As DataTable In dataSet.Tables
             Dim columns = table.Columns.Cast(Of DataColumn)()
-            Dim unchanged = table.Rows.Cast(Of DataRow)().Where(Function(r) r.RowState = DataRowState.Modified AndAlso Not r.HasVersion(DataRowVersion.Proposed) AndAlso columns.All(Function(c) r(c, DataRowVersion.Original).Equals(r(c)))).ToList()
-            unchanged.ForEach(Sub(r) r.AcceptChanges())
+            If table.Rows.Cast(Of DataRow)().Any(Function(r) r.RowState = DataRowState.Added OrElse r.RowState = DataRowState.Deleted OrElse
+                (r.RowState = DataRowState.Modified AndAlso columns.Any(Function(c) Not r(c, DataRowVersion.Original).Equals(r(c))))) Then Return True
         Next
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' Wrapper around the MessageBoxForm class used to present messages.

@@ -85,7 +85,7 @@ Partial Public Class ManageQueuesForm
     Private Sub ButtonRefresh_Click(sender As Object, e As EventArgs) Handles ButtonRefresh.Click
         TeamQTrace.TraceVerbose(GetCurrentMethod.Name)
         ' Pending changes must be saved or discarded before any refresh.
-        If m_QueuesFormDataSet.HasChanges Then
+        If ClientFormGlobals.HasChangesMade(m_QueuesFormDataSet) Then
             Dim dr As DialogResult = MessageDialog("Data changes are pending. Save data changes?", "Refresh Data", MessageBoxForm.MessageButtonConstants.YesNoCancel, MessageBoxForm.MessageIconConstants.Question, FormStartPosition.CenterParent, False)
             Select Case dr
                 Case Windows.Forms.DialogResult.Yes
@@ -205,6 +205,9 @@ Partial Public Class ManageQueuesForm
             Else
                 ' No current selection. We will add the new item and the LastPosition will be 0. (The position used to set the new ListItem.)
                 lastPosition = 0
+                ' Mono's list box drops its selection after each add, where Windows' keeps the new
+                ' phrase selected: there the new phrase follows the list's last one.
+                If Type.GetType("Mono.Runtime") IsNot Nothing Then lastPosition = ListBoxHoldAudioPhraseList.Items.Count
             End If
 
             Dim musicListItemGuid As Guid

@@ -40,10 +40,9 @@ Partial Public Class ManageQueuesForm
         'If there are no new records, or if the DataSet HasChanges, and
         'NoErrors exist, enable the Accept button.
         'Otherwise, disable Accept.
-        ClientFormGlobals.AcceptUnchangedRows(m_QueuesFormDataSet)
 
         If (Not m_QueuesFormDataSet Is Nothing) _
-        AndAlso (m_QueuesFormDataSet.HasChanges() _
+        AndAlso (ClientFormGlobals.HasChangesMade(m_QueuesFormDataSet) _
           OrElse DataGridViewQueues.IsCurrentRowDirty _
           OrElse DataGridViewPhraseCatalog.IsCurrentRowDirty) Then
 

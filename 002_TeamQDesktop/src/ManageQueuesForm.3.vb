@@ -129,8 +129,7 @@ Partial Public Class ManageQueuesForm
         ' The dataset is created late in Load. If Load failed before that point, it is still
         ' Nothing and the form closes without a save prompt.
         If m_QueuesFormDataSet IsNot Nothing Then
-            ClientFormGlobals.AcceptUnchangedRows(m_QueuesFormDataSet)
-            If m_QueuesFormDataSet.HasChanges Then
+            If ClientFormGlobals.HasChangesMade(m_QueuesFormDataSet) Then
 
                 'Prompt to save changes
                 Me.BringToFront()
