@@ -4,7 +4,7 @@
 ''' takes it, completes the transfer (or reports the timeout, overflow or callback) and hangs up.
 ''' IvrHost.exe [--db "connection string"] [--team 10] [--ani 5551234] [--dnis 8005550100] [--input 42]
 '''             [--timeout 120] [--overflow 10]      (Ctrl+C while on hold: the caller hangs up)
-''' IvrHost.exe --queue 600 [--db ...] [--ani ...] [--dnis ...] [--input ...]   (the queue's settings instead of
+''' IvrHost.exe --queue 500 [--db ...] [--ani ...] [--dnis ...] [--input ...]   (the queue's settings instead of
 '''             --team, --timeout and --overflow; the queue's menus and inputs are the IVR's own script)
 ''' </summary>
 Module IvrHost
@@ -61,14 +61,30 @@ Module IvrHost
                     qcall.QueueParameters.HoldPhraseListPlayMode = .PlayMode
                     qcall.QueueParameters.HoldPhraseListFillMode = .FillMode
                 End With
-                If opt("overflow") <> "" Then firstWait = queue.OverflowWaitSeconds
+                If opt("overflow") <> "" AndAlso (queue.OverflowMode And TeamQOverflowModes.WaitTime) <> 0 Then firstWait = queue.OverflowWaitSeconds
             End If
             qcall.LineNumber = 1
             qcall.Initialize()
             Say("call " & qcall.CallID & " for team " & team.TeamID & " (" & team.TeamName & "): " & tq.TeamAgentsAvailable(team.TeamID) & " agent(s) available, " & tq.TeamCallsWaiting(team.TeamID) & " call(s) waiting")
 
-            Dim status As TeamQCallStatus = qcall.QueueForAgent(holdPhrase, firstWait)
-            If status <> TeamQCallStatus.AgentReady AndAlso status <> TeamQCallStatus.Message AndAlso status <> TeamQCallStatus.Route AndAlso opt("overflow") <> "" Then
+            ' A queue overflows only on what its overflow mode names: no agent of its team signed in, more
+            ' calls waiting in its team than it allows, or its overflow wait run out, also with no agent
+            ' signed in all that time. Without a queue, the --overflow team takes any unanswered call.
+            Dim mode = If(queue Is Nothing, TeamQOverflowModes.None, queue.OverflowMode)
+            Dim callsQueued = (mode And TeamQOverflowModes.CallsQueued) <> 0 AndAlso tq.TeamCallsWaiting(team.TeamID) > queue.OverflowCallsWaiting
+            Dim status As TeamQCallStatus = If(callsQueued AndAlso opt("overflow") <> "", TeamQCallStatus.Waiting, qcall.QueueForAgent(holdPhrase, firstWait))
+            If status = TeamQCallStatus.NoAgents AndAlso (mode And (TeamQOverflowModes.NoAgentsAvailable Or TeamQOverflowModes.WaitTime)) = TeamQOverflowModes.WaitTime AndAlso opt("overflow") <> "" Then
+                Say("no agent of team " & team.TeamID & " is signed in: hold the caller for the overflow wait of " & firstWait & " s")
+                For i = 1 To firstWait
+                    If m_callerHungUp Then Throw New OperationCanceledException("The caller hung up.")
+                    Threading.Thread.Sleep(1000)
+                Next
+                status = TeamQCallStatus.Timeout
+            End If
+            Dim overflows = If(queue Is Nothing, status <> TeamQCallStatus.AgentReady AndAlso status <> TeamQCallStatus.Message AndAlso status <> TeamQCallStatus.Route,
+                callsQueued OrElse (status = TeamQCallStatus.NoAgents AndAlso (mode And TeamQOverflowModes.NoAgentsAvailable) <> 0) OrElse
+                (status = TeamQCallStatus.Timeout AndAlso (mode And TeamQOverflowModes.WaitTime) <> 0))
+            If overflows AndAlso opt("overflow") <> "" Then
                 Dim priority = If(queue Is Nothing, -1, queue.OverflowPriority)
                 Say("no agent took the call: overflow to team " & opt("overflow") & If(priority = -1, "", " at priority " & priority))
                 If qcall.Overflow(opt("overflow"), priority) Then status = qcall.QueueForAgent(holdPhrase, CInt(opt("timeout")))
