@@ -280,6 +280,8 @@ Public Class ManageQueuesFormTests
     Public Sub CloseClosesAQueueWithoutAnOverflowPriority()
         Dim f = Open()
         SelectQueue(f, "500")
+        ' Mono validates every child on close, the dialog tab's prompt count too.
+        OpenTab(f, "TabPageQueueDialog")
         f.Close()
         Assert.True(f.IsDisposed)
     End Sub
@@ -296,7 +298,7 @@ Public Class ManageQueuesFormTests
     End Sub
 
     <Fact>
-    Public Sub ATickedChoiceIsSaved()
+    Public Sub ATickedChoiceIsSavedAndDrawnTickedAndAClickUnticksIt()
         Dim id = NewQueueID()
         Dim f = Open()
         AddQueue(f, id)
@@ -313,7 +315,114 @@ Public Class ManageQueuesFormTests
         Dim choice = Member(f, "_selectionMenuItems").Items(0).GUID.ToString()
         Save(f)
 
+        Dim f2 = Open()
+        SelectQueue(f2, id)
+        Assert.Equal(11, CInt(Rows(f2, "m_MenuItemsDataTable", "GUID = '" & choice & "'")(0)("ActionType")))
+        ' Reopened, the box is drawn from the cell's value, ticked; the user's click toggles it, the handler commits it.
+        OpenTab(f2, "TabPageStandardInput")
+        grid = DirectCast(Member(f2, "DataGridViewInputSelectionChoices"), DataGridView)
+        Dim cell = grid.Rows(0).Cells("ActionType")
+        Assert.Equal(True, cell.Value)
+        grid.CurrentCell = cell
+        GetType(DataGridViewCell).GetMethod("OnContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(cell, {New DataGridViewCellEventArgs(cell.ColumnIndex, 0)})
+        Run(f2, "DataGridViewInputSelectionChoices_CellContentClick", grid, New DataGridViewCellEventArgs(cell.ColumnIndex, 0))
+        Save(f2)
         SelectQueue(Open(), id)
-        Assert.Equal(11, CInt(Rows(m_forms(1), "m_MenuItemsDataTable", "GUID = '" & choice & "'")(0)("ActionType")))
+        Assert.Equal(0, CInt(Rows(m_forms(2), "m_MenuItemsDataTable", "GUID = '" & choice & "'")(0)("ActionType")))
+    End Sub
+
+    ' A user's click into the grid's new row: the cell becomes current, the grid's click handler runs.
+    Private Shared Sub ClickNewRow(f As ManageQueuesForm)
+        Dim grid = DirectCast(Member(f, "DataGridViewQueues"), DataGridView)
+        grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("QueueID")
+        Run(f, "DataGridViewQueues_CellClick", grid, New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex))
+        For i = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TwoQueuesTypedIntoTheNewRowAreSavedAndNoBlankOne()
+        Dim ids = {NewQueueID(), NewQueueID()}
+        Dim f = Open()
+        Dim grid = DirectCast(Member(f, "DataGridViewQueues"), DataGridView)
+        For Each id In ids
+            ClickNewRow(f)
+            grid.CurrentRow.Cells("QueueID").Value = id
+        Next
+        Save(f)
+        Dim queues = Rows(Open(), "m_QueuesDataTable", "QueueID IN ('" & String.Join("', '", ids) & "') OR QueueID = '' OR QueueID IS NULL")
+        Assert.Equal(ids.OrderBy(Function(i) i), queues.Select(Function(q) CStr(q("QueueID"))).OrderBy(Function(i) i))
+    End Sub
+
+    ' A row the grid committed blank gets the editor's message and is not saved.
+    <Fact>
+    Public Sub ABlankQueueIsNotSaved()
+        Dim f = Open()
+        Dim row = AddQueue(f, "")
+        Run(f, "prvAcceptDataChanges", True)
+        Assert.Equal("QueueID cannot be blank", row.RowError)
+        Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '' OR QueueID IS NULL"))
+    End Sub
+
+    ' Return in the new row writes its blank QueueID back and moves on; the row left untouched is dropped.
+    <Fact>
+    Public Sub ReturnInTheNewRowLeavesNoQueueBehind()
+        Dim f = Open()
+        Dim grid = DirectCast(Member(f, "DataGridViewQueues"), DataGridView)
+        Dim count = DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows.Count
+        ClickNewRow(f)
+        grid.CurrentRow.Cells("QueueID").Value = ""
+        grid.CurrentCell = grid.Rows(0).Cells("QueueID")
+        Application.DoEvents()
+        Assert.Equal(count, DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows.Count)
+    End Sub
+
+    ' Mono's grid writes a cell back as it is left, its bound combo boxes write 0 over 0: no change to save.
+    <Fact>
+    Public Sub ValuesWrittenBackUnchangedAreNoChange()
+        Dim f = Open()
+        Dim q = SelectQueue(f, "500")
+        q("QueueID") = "500"
+        q("TTSLanguageID") = q("TTSLanguageID")
+        q.EndEdit()
+        Run(f, "prvSetButtonStates")
+        Assert.False(DirectCast(Member(f, "ButtonAccept"), Button).Enabled)
+        f.Close()
+        Assert.True(f.IsDisposed)
+        Assert.Empty(m_messages)
+    End Sub
+
+    <Fact>
+    Public Sub TwoHoldPhrasesAddedInTurnKeepTheirOrder()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        Dim list = AddQueue(f, id)("HoldMusicList").ToString
+        Run(f, "ButtonHoldAudioPhraseAdd_Click", f, EventArgs.Empty)
+        Dim firstItem = Rows(f, "m_MusicListItemsDataTable", "MusicListGuid = '" & list & "'").Single()("GUID")
+        Run(f, "ButtonHoldAudioPhraseAdd_Click", f, EventArgs.Empty)
+        Save(f)
+
+        SelectQueue(Open(), id)
+        Dim saved = Rows(m_forms(1), "m_MusicListItemsDataTable", "MusicListGuid = '" & list & "'")
+        Assert.Equal({0, 1}, saved.Select(Function(r) CInt(r("ListItem"))).OrderBy(Function(i) i))
+        Assert.Equal(0, CInt(saved.Single(Function(r) r("GUID").Equals(firstItem))("ListItem")))
+    End Sub
+
+    ' Mono's layout grew the Settings tab's panels at every pass, as each queue became current, until drawing failed.
+    <Fact>
+    Public Sub TheSettingsPanelsKeepTheirSizeAsQueuesChange()
+        Dim f = Open()
+        AddQueue(f, NewQueueID())
+        Dim panel = DirectCast(Member(f, "PanelHoldAudio"), Panel)
+        Dim height = panel.Height
+        For i = 1 To 3
+            SelectQueue(f, "500")
+            Application.DoEvents()
+            SelectQueue(f, CStr(DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows.Cast(Of DataRow)().Last()("QueueID")))
+            Application.DoEvents()
+        Next
+        Assert.Equal(height, panel.Height)
     End Sub
 End Class
