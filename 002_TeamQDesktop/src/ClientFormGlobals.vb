@@ -629,17 +629,19 @@ Module ClientFormGlobals
 
     ''' <summary>
     ''' DataSet.HasChanges for the manage windows. Mono's grids and bound controls write values
-    ''' back unchanged (a cell as the user leaves it, a combo box as its row becomes current),
-    ''' which marks the row Modified with nothing changed, so a window showed changes pending and
-    ''' asked to save them. Under Mono such a row counts as no change. Windows' controls write
-    ''' back only what the user changed, so there this is HasChanges.
+    ''' back unchanged (a cell as the user leaves it, a combo box as its row becomes current, a
+    ''' text box its blank over DBNull as the window closes), which marks the row Modified with
+    ''' nothing changed, so a window showed changes pending and asked to save them. Under Mono
+    ''' such a row counts as no change. Windows' controls write back only what the user changed,
+    ''' so there this is HasChanges.
     ''' </summary>
     Friend Function HasChangesMade(dataSet As DataSet) As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return dataSet.HasChanges()
         For Each table As DataTable In dataSet.Tables
             Dim columns = table.Columns.Cast(Of DataColumn)()
             If table.Rows.Cast(Of DataRow)().Any(Function(r) r.RowState = DataRowState.Added OrElse r.RowState = DataRowState.Deleted OrElse
-                (r.RowState = DataRowState.Modified AndAlso columns.Any(Function(c) Not r(c, DataRowVersion.Original).Equals(r(c))))) Then Return True
+                (r.RowState = DataRowState.Modified AndAlso columns.Any(Function(c) Not r(c, DataRowVersion.Original).Equals(r(c)) AndAlso
+                    Not (IsDBNull(r(c, DataRowVersion.Original)) AndAlso "".Equals(r(c)))))) Then Return True
         Next
         Return False
     End Function
