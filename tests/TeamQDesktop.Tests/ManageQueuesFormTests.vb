@@ -384,7 +384,7 @@ Public Class ManageQueuesFormTests
     Public Sub ValuesWrittenBackUnchangedAreNoChange()
         Dim f = Open()
         Dim q = SelectQueue(f, "500")
-        q("QueueID") = "500"
+        q("QueueName") = q("QueueName")
         q("TTSLanguageID") = q("TTSLanguageID")
         q.EndEdit()
         Run(f, "prvSetButtonStates")
