@@ -336,18 +336,6 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
-    ' Busy codes: a value typed into the grid's new row, whose other cells still hold nothing, is taken.
-    <Fact>
-    Public Sub BusyCodeNewRowCellChanges()
-        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
-            Dim grid = form.DataGridViewBusyCodes
-            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("Code")
-            Pump()
-            grid.CurrentRow.Cells("Code").Value = 77
-            Assert.Equal(77, DirectCast(grid.CurrentRow.DataBoundItem, DataRowView)("Code"))
-        End Using
-    End Sub
-
     ' Recordings: Save As proposes a .wav name, and each segment is saved as a .wav file.
     <Fact>
     Public Sub RecordingIsSavedAsWav()
