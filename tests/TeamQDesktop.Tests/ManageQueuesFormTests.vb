@@ -271,7 +271,11 @@ Public Class ManageQueuesFormTests
         q = SelectQueue(f3, newID)
         Assert.Equal(newID & " Max Wait", Rows(f3, "m_ActionListsDataTable", "GUID = '" & q("MaxWaitActionList").ToString & "'")(0)("Name"))
 
-        q.Row.Delete()
+        ' Deleted as the user does, with the Delete key on its selected row.
+        Dim grid = DirectCast(Member(f3, "DataGridViewQueues"), DataGridView)
+        grid.ClearSelection()
+        grid.Rows(DirectCast(Member(f3, "m_QueuesBindingSource"), BindingSource).IndexOf(q)).Selected = True
+        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
         Save(f3)
         Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '" & newID & "'"))
     End Sub
