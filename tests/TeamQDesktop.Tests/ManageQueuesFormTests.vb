@@ -272,10 +272,7 @@ Public Class ManageQueuesFormTests
         Assert.Equal(newID & " Max Wait", Rows(f3, "m_ActionListsDataTable", "GUID = '" & q("MaxWaitActionList").ToString & "'")(0)("Name"))
 
         ' Deleted as the user does, with the Delete key on its selected row.
-        Dim grid = DirectCast(Member(f3, "DataGridViewQueues"), DataGridView)
-        grid.ClearSelection()
-        grid.Rows(DirectCast(Member(f3, "m_QueuesBindingSource"), BindingSource).IndexOf(q)).Selected = True
-        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+        ManageWindowsTests.PressDelete(DirectCast(Member(f3, "DataGridViewQueues"), DataGridView), "QueueID", newID)
         Save(f3)
         Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '" & newID & "'"))
     End Sub

@@ -93,7 +93,7 @@ Public Class ManageWindowsTests
     End Function
 
     ' Selects the row whose column holds the value and presses Delete in the grid, as the user does.
-    Private Shared Sub PressDelete(grid As DataGridView, column As String, value As String)
+    Friend Shared Sub PressDelete(grid As DataGridView, column As String, value As String)
         Dim row = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(column).Value) = value)
         grid.CurrentCell = row.Cells(column)
         grid.ClearSelection()
