@@ -427,11 +427,40 @@ Partial Public Class MainForm
 
     Private Async Sub _joinedCallbackMonitor()
         Dim ctr As Integer = -1
+        Dim callID As Integer = m_Agent.ConnectedCallID
+        Dim callGuid As Guid = Guid.Empty
+        prvTrySelectCallGuid(callID, callGuid)
 
         Dim retCallRecordingState = Await Task.Run(Function()
-                                                       _joinProcessStartRecording(m_Agent.ConnectedCallID)
-                                                       Return m_LineJoinSupport.LineJoinIsRecording
+                                                       _joinProcessStartRecording(callID)
+                                                       Return TeamQCallRecordingStatus.Recording
                                                    End Function)
+        ' Each second while the join lasts: the agent's hang-up, or the line leaving the join, ends
+        ' it. Else the recording request the toolbar wrote for the call is carried out here, as the
+        ' IVR does for a call it holds, and a recording that reached the system's maximum segment
+        ' length (minutes) goes on in a new segment.
+        Do While m_LineJoinSupport IsNot Nothing
+            ctr += 1
+            Await Task.Delay(1000)
+            If m_Agent.Status <> TeamQAgentStatus.Connected AndAlso m_Agent.Status <> TeamQAgentStatus.Making Then
+                _joinProcessJoinedCallEnded(callID, JoinStatus.Joined)
+            ElseIf (Await Task.Run(Function() m_LineJoinSupport.LineJoinWait())) = JoinStatus.NotJoined Then
+                _joinProcessJoinedCallEnded(callID, JoinStatus.NotJoined)
+            Else
+                retCallRecordingState = m_objDB.GetCallRecordingStatus(callGuid)
+                TeamQTrace.TraceVerbose(String.Format("_joinedCallbackMonitor() Pass {0} Status={1}", ctr, retCallRecordingState))
+                Select Case retCallRecordingState
+                    Case TeamQCallRecordingStatus.Recording_Pause_Requested : _joinProcessPauseRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Resume_Requested : _joinProcessResumeRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Remove_Requested : _joinProcessEraseRecording(callID)
+                    Case TeamQCallRecordingStatus.StopPending : _joinProcessStopRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Requested : _joinProcessStartRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording
+                        Dim maxLength As Integer = m_objTQClient.SystemSettings.MaxCallRecSegmentLength
+                        If maxLength > 0 AndAlso m_LineJoinSupport.LineJoinRecordingLength >= maxLength * 60000 Then _joinProcessRestartRecording(callID)
+                End Select
+            End If
+        Loop
     End Sub
 
     ''' <summary>
