@@ -401,11 +401,14 @@ Public Class CXService
                 </cx:LineAttachProperties>}
     End Function
 
-    ''' <summary>With PreserveJoin 1 a joined line leaves the session but stays in its join.</summary>
+    ''' <summary>
+    ''' With PreserveJoin 1 a joined line leaves the session but stays in its join while a session holds
+    ''' the other line; the last to leave ends the join, as there are no phones here to go on with it.
+    ''' </summary>
     Private Function LineDetach(s As Session, req As XElement) As IEnumerable(Of XElement)
         Dim line As Line = AttachedLine(s)
         s.Line = Nothing
-        If req.<PreserveJoin>.Value = "1" AndAlso line.JoinedTo IsNot Nothing Then
+        If req.<PreserveJoin>.Value = "1" AndAlso line.JoinedTo IsNot Nothing AndAlso line.JoinedTo.Owner IsNot Nothing Then
             If line.Recording IsNot Nothing Then StopRecording(line)
             line.Owner = Nothing
         Else

@@ -74,6 +74,11 @@ Partial Public Class Procedures
         Dim status = Num(c, "@NewSessionStatus")
         SetRecording(c, rec("CallGuid"), "SessionStatus", "RecSessionStatus", status)
         If status = 3 Then SetRecording(c, rec("CallGuid"), "RecMixTime", Nothing, NowT())
+        ' The mixing at Complete: the temporary objects a desktop's joined call stored (TempObjectID) become
+        ' the segments Manage Recordings fetches, from the CX stand-in's Temp folder.
+        Dim temps = Regex.Matches(CStr(If(F(rec, "Recording"), "")), "<TempObjectID>([^<]+)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value)
+        If status = 3 AndAlso temps.Any() Then SetRecording(c, rec("CallGuid"), "Recording", Nothing, "<Recording>" & String.Concat(
+            temps.Select(Function(id) "<Segment><SpeechFolder>Temp</SpeechFolder><MixedObjectID>" & id & "</MixedObjectID></Segment>")) & "</Recording>")
         Return 0
     End Function
 
