@@ -268,8 +268,8 @@ Partial Public Class MainForm
 
                         dgCol.DisplayIndex = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value)
                         If dgCol.DisplayIndex > Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Then
-                            ' Mono's grid does not shift the others and may leave this column after the one
-                            ' that held its place: that one goes past the last.
+                            ' Mono's grid does not shift the others and may leave this column after
+                            ' the one that held its place: that one goes past the last.
                             DataGridViewAgents.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = dgCol.DisplayIndex - 1).DisplayIndex = DataGridViewAgents.Columns.Count
                         End If
                         dgCol.DefaultCellStyle.Format = col.Elements(ns.GetName(CL_ElementName_Column_Format)).Value
@@ -322,8 +322,8 @@ Partial Public Class MainForm
 
                         dgCol.DisplayIndex = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value)
                         If dgCol.DisplayIndex > Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Then
-                            ' Mono's grid does not shift the others and may leave this column after the one
-                            ' that held its place: that one goes past the last.
+                            ' Mono's grid does not shift the others and may leave this column after
+                            ' the one that held its place: that one goes past the last.
                             DataGridViewCalls.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = dgCol.DisplayIndex - 1).DisplayIndex = DataGridViewCalls.Columns.Count
                         End If
                         dgCol.DefaultCellStyle.Format = col.Elements(ns.GetName(CL_ElementName_Column_Format)).Value
@@ -372,8 +372,8 @@ Partial Public Class MainForm
 
                         dgCol.DisplayIndex = Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value)
                         If dgCol.DisplayIndex > Convert.ToInt32(col.Elements(ns.GetName(CL_ElementName_Column_DisplayIndex)).Value) Then
-                            ' Mono's grid does not shift the others and may leave this column after the one
-                            ' that held its place: that one goes past the last.
+                            ' Mono's grid does not shift the others and may leave this column after
+                            ' the one that held its place: that one goes past the last.
                             DataGridViewCallbacks.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = dgCol.DisplayIndex - 1).DisplayIndex = DataGridViewCallbacks.Columns.Count
                         End If
                         dgCol.DefaultCellStyle.Format = col.Elements(ns.GetName(CL_ElementName_Column_Format)).Value
