@@ -11,8 +11,9 @@ Public Class MainFormTests
         Loop
     End Sub
 
-    <Fact>
-    Public Sub LoggedOnAgentSeesAQueuedCallArriveByItself()
+    ' Shows a main window, logs the seeded agent on through its LogonForm and runs a job in it; a modal box
+    ' other than the logon and message boxes goes to answer, which tells whether it answered it.
+    Private Shared Sub WithLoggedOnAgent(job As Action(Of MainForm, List(Of String)), Optional answer As Func(Of Form, Boolean) = Nothing)
         WindowErrors.FailTheTest()
         StandIns.EnsureDatabase()
         StandIns.EnsureCXServer()
@@ -35,18 +36,13 @@ Public Class MainFormTests
                                           ElseIf TypeOf f Is MessageBoxForm Then
                                               boxes.Add(DirectCast(f, MessageBoxForm).LabelMessageText.Text)
                                               f.DialogResult = DialogResult.Yes
-                                          Else
+                                          ElseIf answer Is Nothing OrElse Not answer(f) Then
                                               Console.WriteLine("Closed the box " & f.Text)
                                               f.DialogResult = DialogResult.Cancel
                                           End If
                                       Next
                                   End Sub
         answerer.Start()
-        Dim callerHungUp As Boolean = False
-        Dim script As New TeamQScriptClient With {.StatusPollingInterval = 200, .GetPhraseLengthMethod = Function(phrase) 30000L,
-            .AddPhraseToSentenceMethod = Sub(phrase) Console.WriteLine("IVR: add " & phrase), .PlayMethod = Sub(sync, dialOver, startPos) Console.WriteLine("IVR: play"),
-            .StopPlayMethod = Sub(waitForFinish) Console.WriteLine("IVR: stop"), .ClearInputMethod = Sub() Console.WriteLine("IVR: clear input"),
-            .HasCallerDisconnectedMethod = Function() callerHungUp, .HangupExceptionMethod = Sub() Throw New OperationCanceledException()}
         Dim form As New MainForm()
         Try
             form.Show()
@@ -56,29 +52,96 @@ Public Class MainFormTests
             ' An agent left signed in by an earlier run is signed out by the first logon (answered Yes).
             If Not form.FileLogoffToolStripMenuItem.Enabled Then logon.Invoke(form, Nothing)
             Assert.True(form.FileLogoffToolStripMenuItem.Enabled, "the agent is logged on")
-            ' The Agent Status tab lists the agent and reselects him without an error box.
-            form.TabControl.SelectedTab = form.TabPageAgents
-            Assert.Contains(form.DataGridViewAgents.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("AgentID").Value) = "1001")
-            Assert.DoesNotContain(boxes, Function(b) b.Contains("Object reference"))
-
-            script.Startup(StandIns.DatabaseConnectionString)
-            Dim queued As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550161"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
-            queued.Initialize()
-            Dim holding = Threading.Tasks.Task.Run(Function() queued.QueueForAgent("HoldMusic", 60))
-            Dim inGrid = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CInt(r.Cells("CallID").Value) = queued.CallID)
-            Pump(inGrid, 15)
-            Assert.True(inGrid(), "call " & queued.CallID & " arrived in the calls grid")
-
-            callerHungUp = True
-            Assert.ThrowsAny(Of Exception)(Sub() holding.Wait(10000))
+            job(form, boxes)
         Finally
-            ' Also when an assert fails: the caller hangs up, and closing the window (its logoff box answered
-            ' Yes) logs the agent off and stops the query notifications, so none reaches a disposed window.
-            callerHungUp = True
+            ' Also when an assert fails: closing the window (its logoff box answered Yes) logs the agent off and
+            ' stops the query notifications, so none reaches a disposed window.
             form.Close()
             form.Dispose()
             answerer.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoggedOnAgentSeesAQueuedCallArriveByItself()
+        Dim callerHungUp As Boolean = False
+        Dim script As New TeamQScriptClient With {.StatusPollingInterval = 200, .GetPhraseLengthMethod = Function(phrase) 30000L,
+            .AddPhraseToSentenceMethod = Sub(phrase) Console.WriteLine("IVR: add " & phrase), .PlayMethod = Sub(sync, dialOver, startPos) Console.WriteLine("IVR: play"),
+            .StopPlayMethod = Sub(waitForFinish) Console.WriteLine("IVR: stop"), .ClearInputMethod = Sub() Console.WriteLine("IVR: clear input"),
+            .HasCallerDisconnectedMethod = Function() callerHungUp, .HangupExceptionMethod = Sub() Throw New OperationCanceledException()}
+        Try
+            WithLoggedOnAgent(Sub(form, boxes)
+                                  ' The Agent Status tab lists the agent and reselects him without an error box.
+                                  form.TabControl.SelectedTab = form.TabPageAgents
+                                  Assert.Contains(form.DataGridViewAgents.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("AgentID").Value) = "1001")
+                                  Assert.DoesNotContain(boxes, Function(b) b.Contains("Object reference"))
+
+                                  script.Startup(StandIns.DatabaseConnectionString)
+                                  Dim queued As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550161"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
+                                  queued.Initialize()
+                                  Dim holding = Threading.Tasks.Task.Run(Function() queued.QueueForAgent("HoldMusic", 60))
+                                  Dim inGrid = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().Any(Function(r) CInt(r.Cells("CallID").Value) = queued.CallID)
+                                  Pump(inGrid, 15)
+                                  Assert.True(inGrid(), "call " & queued.CallID & " arrived in the calls grid")
+
+                                  callerHungUp = True
+                                  Assert.ThrowsAny(Of Exception)(Sub() holding.Wait(10000))
+                              End Sub)
+        Finally
+            ' Also when an assert fails the caller hangs up, so that the script ends.
+            callerHungUp = True
             script.Shutdown()
+        End Try
+    End Sub
+
+    ' A callback taken with Dial (click to call, join) is joined and its recording starts; Stop asks for a
+    ' pause, which the join's monitor carries out, so the toolbar offers Resume. Hang up ends the join.
+    <Fact>
+    Public Sub JoinedCallbackRecordingPausesOnStop()
+        Dim exec = Sub(sql As String, value As Integer)
+                       Using cn As New SqlConnection(StandIns.DatabaseConnectionString), cmd As New SqlCommand(sql, cn)
+                           cmd.Parameters.AddWithValue("@p0", value)
+                           cn.Open()
+                           cmd.ExecuteNonQuery()
+                       End Using
+                   End Sub
+        StandIns.EnsureDatabase()
+        exec("UPDATE SystemSettings SET ClickToCallEnabled = @p0, CallJoinEnabled = @p0", 1)
+        exec("UPDATE Agents SET DialTransferType = @p0 WHERE AgentID = '1001'", TeamQTransferTypes.Join)
+        exec("UPDATE Teams SET DefaultCallRecMode = @p0 WHERE TeamID = '10'", TeamQCallRecordingModes.OnDemand)
+        Dim script As New TeamQScriptClient()
+        Try
+            WithLoggedOnAgent(Sub(form, boxes)
+                                  script.Startup(StandIns.DatabaseConnectionString)
+                                  Dim callback As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550283"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
+                                  callback.Initialize()
+                                  callback.RequestCallback(New TeamQGridValue("5550283"))
+                                  callback.Disconnect()
+                                  Dim row = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells("CallbackNumber").FormattedValue) = "5550283" AndAlso r.Cells("AssignedAgentID").FormattedValue.ToString() = "")
+                                  Pump(Function() row() IsNot Nothing, 15)
+                                  form.DataGridViewCalls.CurrentCell = row().Cells("CallbackNumber")
+                                  form.ToolStripButtonTakeCall.PerformClick()
+                                  Pump(Function() form.ToolStripButtonStopRec.Enabled, 20)
+                                  form.ToolStripButtonStopRec.PerformClick()
+                                  Pump(Function() form.ToolStripButtonStartRec.Text = "Resume", 10)
+                                  Dim offered As String = form.ToolStripButtonStartRec.Text
+                                  form.ToolStripButtonNextCall.PerformClick()
+                                  Dim joined = Function() GetType(MainForm).GetField("m_LineJoinSupport", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form) IsNot Nothing
+                                  Pump(Function() Not joined(), 10)
+                                  Assert.Equal("Resume", offered)
+                                  Assert.False(joined(), "the hang-up ended the join")
+                              End Sub,
+                              Function(f)
+                                  Dim dialog = TryCast(f, MakeCallForm)
+                                  If dialog Is Nothing Then Return False
+                                  If dialog.LineJoinSupport Is Nothing Then dialog.ButtonDial.PerformClick() Else dialog.ButtonSubmitResult.PerformClick()
+                                  Return True
+                              End Function)
+        Finally
+            script.Shutdown()
+            exec("UPDATE SystemSettings SET ClickToCallEnabled = @p0, CallJoinEnabled = @p0", 0)
+            exec("UPDATE Agents SET DialTransferType = @p0 WHERE AgentID = '1001'", TeamQTransferTypes.Supervised)
+            exec("UPDATE Teams SET DefaultCallRecMode = @p0 WHERE TeamID = '10'", TeamQCallRecordingModes.Disabled)
         End Try
     End Sub
 
