@@ -224,6 +224,7 @@ Partial Public Class ManageQueuesForm
         _selectionActionList.EndEdit()
         _user0ActionList.EndEdit()
         _user1ActionList.EndEdit()
+        prvEndRowEdits(m_ActionListsDataTable)
         m_ActionListsDataAdapter.ContinueUpdateOnError = True
         m_ActionListsDataAdapter.Update(m_ActionListsDataTable)
         If m_ActionListsDataTable.HasErrors Then
@@ -282,6 +283,18 @@ Partial Public Class ManageQueuesForm
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's DataRowView keeps a value written through it as an edit of its row until the edit is
+    ''' ended, and the Bound* objects end only the current queue's: the lists and input items of
+    ''' another queue, renamed with its QueueID, have their edits ended here. Windows' DataRowView
+    ''' writes the value into the row at once.
+    ''' </summary>
+    Private Sub prvEndRowEdits(ByVal table As DataTable)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        For Each row As DataRow In table.Rows
+            If row.HasVersion(DataRowVersion.Proposed) Then row.EndEdit()
+        Next
+    End Sub
 
     ' Save the InputItems data
     Private Sub prvSaveInputItemsData()
@@ -299,6 +312,7 @@ Partial Public Class ManageQueuesForm
 
         _user0InputItem.EndEdit()
         _user1InputItem.EndEdit()
+        prvEndRowEdits(m_InputItemsDataTable)
 
         m_InputItemsDataAdapter.ContinueUpdateOnError = True
         m_InputItemsDataAdapter.Update(m_InputItemsDataTable)
