@@ -385,6 +385,15 @@ Partial Public Class ManageQueuesForm
             'First, turn off event handlers to prevent rules from processing while data is midflight
             prvEnableEventHandlers(False)
 
+            ' Under Mono the grid commits a row as the user enters its new row and drops it when left
+            ' untouched (ClientFormGlobals.KeepOneNewRow). Such a row was never saved: the lists its
+            ' queue list links go with it, the input lists too, which the cascade below leaves.
+            If e.Row.RowState = DataRowState.Added AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+                For Each item In m_ActionListItemsDataTable.Select("ActionListGuid = '" & e.Row.Item("QueueActionList").ToString & "'")
+                    Array.ForEach(m_ActionListsDataTable.Select("GUID = '" & item("ActionGuid").ToString & "'"), Sub(list) list.Delete())
+                Next
+            End If
+
             'Retrieve the action list rows for all of the different action lists 
             'and mark them for deletion.
 
