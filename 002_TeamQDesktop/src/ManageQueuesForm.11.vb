@@ -372,17 +372,18 @@ Partial Public Class ManageQueuesForm
         ' Mono's layout counts a docked child's margins into its autosized parent at every pass,
         ' so the Settings panels grew without end, until drawing them failed: they keep the size
         ' of their cell.
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            Dim keepSize As Action(Of Control) = Nothing
-            keepSize = Sub(parent As Control)
-                           For Each child As Control In parent.Controls
-                               If child.Dock = DockStyle.Fill Then child.AutoSize = False
-                               keepSize(child)
-                           Next
-                       End Sub
-            keepSize(TableLayoutPanelSettings)
-        End If
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then prvKeepDockedChildrenSize(TableLayoutPanelSettings)
 
+    End Sub
+
+    ''' <summary>
+    ''' Turns AutoSize off for each child of parent, at every depth, that fills its cell.
+    ''' </summary>
+    Private Sub prvKeepDockedChildrenSize(ByVal parent As Control)
+        For Each child As Control In parent.Controls
+            If child.Dock = DockStyle.Fill Then child.AutoSize = False
+            prvKeepDockedChildrenSize(child)
+        Next
     End Sub
 
     Private Sub prvEnableQueueSettingsControls(Enable As Boolean)
