@@ -87,7 +87,8 @@ Module IvrHost
             If overflows AndAlso opt("overflow") <> "" Then
                 Dim priority = If(queue Is Nothing, -1, queue.OverflowPriority)
                 Say("no agent took the call: overflow to team " & opt("overflow") & If(priority = -1, "", " at priority " & priority))
-                If qcall.Overflow(opt("overflow"), priority) Then status = qcall.QueueForAgent(holdPhrase, CInt(opt("timeout")))
+                ' Overflow answers False when no agent of the overflow team is signed in.
+                If qcall.Overflow(opt("overflow"), priority) Then status = qcall.QueueForAgent(holdPhrase, CInt(opt("timeout"))) Else status = qcall.Status
             End If
 
             With qcall.QueueReturnValues
@@ -101,7 +102,7 @@ Module IvrHost
                     Case TeamQCallStatus.Route
                         Say("redirect the caller to " & .TransferExtension)
                     Case Else
-                        Say(If(status = TeamQCallStatus.NoAgents, "no agent is signed in", If(status = TeamQCallStatus.OnHold, "the agent holds the call", "the hold time ran out")) & "; a callback to " & caller.DisplayValue & " is requested")
+                        Say(If(status = TeamQCallStatus.NoAgents, "no agent of team " & qcall.TeamID & " is signed in", If(status = TeamQCallStatus.OnHold, "the agent holds the call", "the hold time ran out")) & "; a callback to " & caller.DisplayValue & " is requested")
                         qcall.RequestCallback()
                 End Select
             End With
