@@ -255,7 +255,7 @@ Public Class ManageQueuesFormTests
     End Sub
 
     <Fact>
-    Public Sub ARenamedQueueRenamesItsListsAndADeletedQueueIsGone()
+    Public Sub ARenamedQueueRenamesItsLists()
         Dim id = NewQueueID()
         Dim newID = (CInt(id) + 1).ToString()
         Dim f = Open()
@@ -270,21 +270,36 @@ Public Class ManageQueuesFormTests
         Dim f3 = Open()
         q = SelectQueue(f3, newID)
         Assert.Equal(newID & " Max Wait", Rows(f3, "m_ActionListsDataTable", "GUID = '" & q("MaxWaitActionList").ToString & "'")(0)("Name"))
+    End Sub
 
-        ' Deleted as the user does, with the Delete key on its selected row.
-        ManageWindowsTests.PressDelete(DirectCast(Member(f3, "DataGridViewQueues"), DataGridView), "QueueID", newID)
-        Save(f3)
-        Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '" & newID & "'"))
+    ' Deleted as the user does, with the Delete key on its selected row, the last one, under the grid's current
+    ' cell, where Mono's grid would start a blank row that the save refuses.
+    <Fact>
+    Public Sub AQueueDeletedWithTheDeleteKeyIsGone()
+        Dim id = NewQueueID()
+        Dim f = Open()
+        AddQueue(f, id)
+        Save(f)
+        ManageWindowsTests.PressDelete(DirectCast(Member(f, "DataGridViewQueues"), DataGridView), "QueueID", id)
+        Application.DoEvents()
+        Save(f)
+        Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '" & id & "' OR QueueID = ''"))
     End Sub
 
     <Fact>
     Public Sub CloseClosesAQueueWithoutAnOverflowPriority()
         Dim f = Open()
+        ' The user comes to 500 from another queue, saved (Mono writes the dialog phrases' blank boxes over
+        ' their DBNull names as the window closes).
+        AddQueue(f, NewQueueID())
+        Save(f)
         SelectQueue(f, "500")
         ' Mono validates every child on close, the dialog tab's prompt count too.
         OpenTab(f, "TabPageQueueDialog")
+        OpenTab(f, "TabPageQueuePhrases")
         f.Close()
         Assert.True(f.IsDisposed)
+        Assert.Empty(m_messages)
     End Sub
 
     <Fact>
@@ -352,9 +367,12 @@ Public Class ManageQueuesFormTests
             ClickNewRow(f)
             grid.CurrentRow.Cells("QueueID").Value = id
         Next
+        ' Another queue is current at Accept; each new queue's eleven lists still carry its ID.
+        SelectQueue(f, "500")
         Save(f)
         Dim queues = Rows(Open(), "m_QueuesDataTable", "QueueID IN ('" & String.Join("', '", ids) & "') OR QueueID = '' OR QueueID IS NULL")
         Assert.Equal(ids.OrderBy(Function(i) i), queues.Select(Function(q) CStr(q("QueueID"))).OrderBy(Function(i) i))
+        Assert.Equal({11, 11}, ids.Select(Function(i) Rows(m_forms(1), "m_ActionListsDataTable", "Name LIKE '" & i & " %'").Length))
     End Sub
 
     ' A row the grid committed blank gets the editor's message and is not saved.
@@ -367,17 +385,19 @@ Public Class ManageQueuesFormTests
         Assert.Empty(Rows(Open(), "m_QueuesDataTable", "QueueID = '' OR QueueID IS NULL"))
     End Sub
 
-    ' Return in the new row writes its blank QueueID back and moves on; the row left untouched is dropped.
+    ' Return in the new row writes its blank QueueID back and moves on; the row left untouched is dropped, with
+    ' every list and item it was given.
     <Fact>
     Public Sub ReturnInTheNewRowLeavesNoQueueBehind()
         Dim f = Open()
         Dim grid = DirectCast(Member(f, "DataGridViewQueues"), DataGridView)
-        Dim count = DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows.Count
+        Dim tables = {"m_QueuesDataTable", "m_ActionListsDataTable", "m_ActionListItemsDataTable"}
+        Dim counts = tables.Select(Function(t) DirectCast(Member(f, t), DataTable).Rows.Count).ToList()
         ClickNewRow(f)
         grid.CurrentRow.Cells("QueueID").Value = ""
         grid.CurrentCell = grid.Rows(0).Cells("QueueID")
         Application.DoEvents()
-        Assert.Equal(count, DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows.Count)
+        Assert.Equal(counts, tables.Select(Function(t) DirectCast(Member(f, t), DataTable).Rows.Count))
     End Sub
 
     ' Mono's grid writes a cell back as it is left, its bound combo boxes write 0 over 0: no change to save.
