@@ -260,16 +260,22 @@ Public Class ManageQueuesFormTests
         Dim newID = (CInt(id) + 1).ToString()
         Dim f = Open()
         Dim row = AddQueue(f, id)
+        OpenTab(f, "TabPageStandardInput")
+        Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
+        enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
+        Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
         Save(f)
 
-        Dim q = SelectQueue(Open(), id)
-        Dim f2 = m_forms(1)
-        q("QueueID") = newID
-        DirectCast(Member(f2, "m_QueuesBindingSource"), BindingSource).EndEdit()
+        Dim f2 = Open()
+        Dim grid = DirectCast(Member(f2, "DataGridViewQueues"), DataGridView)
+        grid.CurrentCell = grid.Rows(DirectCast(Member(f2, "m_QueuesBindingSource"), BindingSource).Find("QueueID", id)).Cells("QueueID")
+        grid.CurrentCell.Value = newID
+        ' Another queue is current at Accept; the renamed queue's lists and input item still take its new ID.
+        SelectQueue(f2, "500")
         Save(f2)
         Dim f3 = Open()
-        q = SelectQueue(f3, newID)
-        Assert.Equal(newID & " Max Wait", Rows(f3, "m_ActionListsDataTable", "GUID = '" & q("MaxWaitActionList").ToString & "'")(0)("Name"))
+        Assert.Equal(11, Rows(f3, "m_ActionListsDataTable", "Name LIKE '" & newID & " %'").Length)
+        Assert.Single(Rows(f3, "m_InputItemsDataTable", "ItemID = '" & newID & " CallbackNumber'"))
     End Sub
 
     ' Deleted as the user does, with the Delete key on its selected row, the last one, under the grid's current
