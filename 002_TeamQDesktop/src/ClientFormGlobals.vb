@@ -503,7 +503,7 @@ Module ClientFormGlobals
     ''' handlers call this first: such a row gets the window's own "cannot be blank" error, as an
     ''' edit would have given it, and is not sent; the save reports it like any failed row.
     ''' </summary>
-    Friend Function SkipBlankNewRow(e As Data.Common.RowUpdatingEventArgs, keyColumn As String) As Boolean
+    Friend Function SkipBlankNewRow(ByVal e As Data.Common.RowUpdatingEventArgs, ByVal keyColumn As String) As Boolean
         If e.Row.RowState <> DataRowState.Added OrElse e.Row(keyColumn).ToString <> "" Then Return False
         e.Row.RowError = keyColumn & " cannot be blank"
         e.Status = UpdateStatus.SkipCurrentRow
@@ -518,11 +518,15 @@ Module ClientFormGlobals
     ''' onto the new-row placeholder as its row goes, which starts a blank row. Returns True when
     ''' rows were checked.
     ''' </summary>
-    Friend Function CheckRowsDeletedByKey(grid As DataGridView, e As KeyEventArgs, userDeletingRow As DataGridViewRowCancelEventHandler) As Boolean
+    Friend Function CheckRowsDeletedByKey(ByVal grid As DataGridView, ByVal e As KeyEventArgs, ByVal userDeletingRow As DataGridViewRowCancelEventHandler) As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return False
         Dim rows = grid.SelectedRows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
         If e.KeyCode <> Keys.Delete OrElse Not grid.AllowUserToDeleteRows OrElse rows.Count = 0 Then Return False
         grid.CurrentCell = Nothing
+        ' Mono's grid raises no CellClick for a row header, so the windows' row-header branch has
+        ' not left the edit-on-enter mode: as the rows go, the grid would open an editor on the row
+        ' it moves to, and the next Accept would commit it blank.
+        grid.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
         For Each row In rows
             Dim deleting As New DataGridViewRowCancelEventArgs(row)
             userDeletingRow(grid, deleting)
@@ -536,7 +540,7 @@ Module ClientFormGlobals
     ''' the windows' duplicate checks. The row's own value is no duplicate: Mono's grid writes a
     ''' cell back unchanged when it leaves it.
     ''' </summary>
-    Friend Function OtherRowHolds(source As BindingSource, column As String, value As Object, row As DataRow) As Boolean
+    Friend Function OtherRowHolds(ByVal source As BindingSource, ByVal column As String, ByVal value As Object, ByVal row As DataRow) As Boolean
         Dim index = source.Find(column, value)
         Return index > -1 AndAlso DirectCast(source(index), DataRowView).Row IsNot row
     End Function
@@ -554,7 +558,7 @@ Module ClientFormGlobals
     ''' done. setButtonStates is the window's routine that works out its buttons from the rows'
     ''' changes and errors.
     ''' </summary>
-    Friend Sub KeepOneNewRow(grid As DataGridView, setButtonStates As MethodInvoker)
+    Friend Sub KeepOneNewRow(ByVal grid As DataGridView, ByVal setButtonStates As MethodInvoker)
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
         Dim source = DirectCast(grid.DataSource, BindingSource)
         Dim added As New List(Of DataRowView)
@@ -575,8 +579,10 @@ Module ClientFormGlobals
                 Dim drop = added.Take(added.Count - 1).ToList()
                 If fresh IsNot keep AndAlso untouched() Then drop.Add(fresh)
                 added.Clear()
-                If grid.IsCurrentCellInEditMode Then grid.CancelEdit()
+                ' The added row is committed before the editor goes: where the grid added it alone
+                ' (in a window opened with several rows), its CancelEdit would drop it and add another.
                 source.EndEdit()
+                If grid.IsCurrentCellInEditMode Then grid.CancelEdit()
                 GetType(DataGridView).GetField("new_row_editing", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(grid, False)
                 grid.CurrentCell = Nothing
                 drop.ForEach(Sub(r) r.Row.Delete())
@@ -643,13 +649,25 @@ Module ClientFormGlobals
     ''' <summary>
     ''' Mono's grid, when RejectChanges removes the added row its current cell is on, moves the
     ''' cell onto the new-row placeholder, which starts a blank row that the window's reload then
-    ''' trips over. A window's Reject calls this for its grids before RejectChanges: under Mono
-    ''' their current cells are cleared, as the Delete key's checks do; Windows' grid needs nothing.
+    ''' trips over; with several added rows it moves the cell onto the next one and opens an editor
+    ''' there, whose row goes next. A window's Reject calls this for its grids before RejectChanges:
+    ''' under Mono their current cells are cleared, as the Delete key's checks do, and again as
+    ''' each row goes, and no editor opens until the Reject is done; Windows' grid needs nothing.
     ''' </summary>
-    Friend Sub LeaveRowsBeforeReject(ParamArray grids As DataGridView())
+    Friend Sub LeaveRowsBeforeReject(ByVal ParamArray grids As DataGridView())
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
         For Each grid In grids
             grid.CurrentCell = Nothing
+            Dim source = TryCast(grid.DataSource, BindingSource)
+            If source Is Nothing Then Continue For
+            Dim noEditor As DataGridViewCellCancelEventHandler = Sub(sender As Object, e As DataGridViewCellCancelEventArgs) e.Cancel = True
+            Dim leave As ListChangedEventHandler = Sub(sender As Object, e As ListChangedEventArgs) If e.ListChangedType = ListChangedType.ItemDeleted Then grid.CurrentCell = Nothing
+            AddHandler grid.CellBeginEdit, noEditor
+            AddHandler source.ListChanged, leave
+            grid.BeginInvoke(Sub()
+                                 RemoveHandler grid.CellBeginEdit, noEditor
+                                 RemoveHandler source.ListChanged, leave
+                             End Sub)
         Next
     End Sub
 
@@ -661,7 +679,7 @@ Module ClientFormGlobals
     ''' it edits through a grid: under Mono, a changed row whose values all equal its original ones,
     ''' and that has no error, is taken back to unchanged. Windows' grid writes nothing back.
     ''' </summary>
-    Friend Sub IgnoreUnchangedEdits(table As DataTable)
+    Friend Sub IgnoreUnchangedEdits(ByVal table As DataTable)
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
         AddHandler table.RowChanged,
             Sub(sender As Object, e As DataRowChangeEventArgs)
@@ -676,7 +694,7 @@ Module ClientFormGlobals
     ''' for each grid with combo box cells: under Mono the editor is set to the cell's value once it
     ''' is shown. Windows' editor opens on the cell's value itself.
     ''' </summary>
-    Friend Sub KeepComboCellValues(grid As DataGridView)
+    Friend Sub KeepComboCellValues(ByVal grid As DataGridView)
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
         AddHandler grid.EditingControlShowing,
             Sub(sender As Object, e As DataGridViewEditingControlShowingEventArgs)
@@ -693,7 +711,7 @@ Module ClientFormGlobals
     ''' under Mono the chosen item's value is stored instead, as Windows' cell does, and True is
     ''' returned, so no error is shown.
     ''' </summary>
-    Friend Function StoreComboCellChoice(grid As DataGridView, e As DataGridViewDataErrorEventArgs) As Boolean
+    Friend Function StoreComboCellChoice(ByVal grid As DataGridView, ByVal e As DataGridViewDataErrorEventArgs) As Boolean
         Dim combo = TryCast(grid.EditingControl, ComboBox)
         If Type.GetType("Mono.Runtime") Is Nothing OrElse combo Is Nothing OrElse combo.SelectedValue Is Nothing Then Return False
         grid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = combo.SelectedValue
@@ -708,7 +726,7 @@ Module ClientFormGlobals
     ''' such a row counts as no change. Windows' controls write back only what the user changed,
     ''' so there this is HasChanges.
     ''' </summary>
-    Friend Function HasChangesMade(dataSet As DataSet) As Boolean
+    Friend Function HasChangesMade(ByVal dataSet As DataSet) As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return dataSet.HasChanges()
         For Each table As DataTable In dataSet.Tables
             Dim columns = table.Columns.Cast(Of DataColumn)()

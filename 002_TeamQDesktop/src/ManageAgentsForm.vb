@@ -702,7 +702,7 @@ Public Class ManageAgentsForm
             If String.IsNullOrEmpty(v_Proposed) Then
                 'An empty value isn't allowed
                 e.Row.RowError = "TeamID cannot be blank"
-            ElseIf m_MembershipsBindingSource.Find("TeamID", v_Proposed) > -1 Then
+            ElseIf ClientFormGlobals.OtherRowHolds(m_MembershipsBindingSource, "TeamID", v_Proposed, e.Row) Then
                 'This TeamID already exists for the agent
                 If Not v_Proposed = v_Original Then
                     ' Re-entering the row's saved TeamID is not an error and leaves the row's

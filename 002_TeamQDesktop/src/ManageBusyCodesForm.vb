@@ -364,12 +364,10 @@ Public Class ManageBusyCodesForm
                 ' The binding source is filtered to the current busy code, so this duplicate check
                 ' covers only that code's assignments. The same team may still be assigned to
                 ' other codes.
-                Dim Index As Integer = m_TeamAssignmentsBindingSource.Find(TeamIDColumn, ProposedValue)
-                ' Find also hits this row itself when the typed TeamID equals its loaded value,
-                ' which is why a match is accepted when the value goes back to the Original
-                ' version. A new row has no Original version, so CurrentValue stays "" and any
-                ' match is an error.
-                If Index > -1 Then
+                ' This row itself is no match (Mono's grid writes its TeamID back as the next new
+                ' row is entered); another row's match is accepted when the value goes back to the
+                ' Original version. A new row has no Original version, so CurrentValue stays "".
+                If ClientFormGlobals.OtherRowHolds(m_TeamAssignmentsBindingSource, TeamIDColumn, ProposedValue, e.Row) Then
                     'This means there is already a row in the assignments table for this team.
                     'That's OK as long as we're going back to the original assignment value.
                     If ProposedValue <> CurrentValue Then
@@ -1285,13 +1283,13 @@ Public Class ManageBusyCodesForm
 
         'We have to manually cancel any edits or new row additions before the RejectChanges
         'will allow us to roll back pending changes.
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewBusyCodes, DataGridViewAssignments)
         DataGridViewBusyCodes.CancelEdit()
         m_CodesBindingSource.EndEdit()
-        DataGridViewAssignments.CancelEdit()
-        m_TeamAssignmentsBindingSource.EndEdit()
-        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewBusyCodes, DataGridViewAssignments)
         m_CodesDataTable.RejectChanges()
 
+        DataGridViewAssignments.CancelEdit()
+        m_TeamAssignmentsBindingSource.EndEdit()
         m_TeamAssignmentsDataTable.RejectChanges()
 
         ' RejectChanges restores only what was loaded; the refill then brings in anything changed

@@ -201,13 +201,10 @@ Partial Public Class ManageTeamsForm
                 End If
 
                 ' Check for uniqueness in this table
-                iLastPosition = Me.m_MembersBindingSource.Find("AgentID", sProposedValue)
-                ' Find returns -1 when there is no match. It searches only rows visible through
-                ' the binding source, so any filter on it narrows the uniqueness check. A match
-                ' equal to this row's original value counts as re-entering the same agent. It
-                ' passes without an error, but it also leaves AgentName unrefreshed and earlier
-                ' errors uncleared.
-                If iLastPosition > -1 Then
+                ' Find searches only rows visible through the binding source, so any filter on it
+                ' narrows the uniqueness check. This row itself is no match: Mono's grid writes its
+                ' AgentID back as the next new row is entered.
+                If ClientFormGlobals.OtherRowHolds(Me.m_MembersBindingSource, "AgentID", sProposedValue, e.Row) Then
                     If Not sProposedValue = sOriginalValue Then
                         e.Row.RowError = "AgentID " & sProposedValue & " already exists"
                     End If
@@ -469,10 +466,9 @@ Partial Public Class ManageTeamsForm
                 End If
 
                 ' Check for uniqueness in this table
-                iLastPosition = Me.m_CodeAssignmentsBindingSource.Find("Code", sProposedValue)
-                ' Same rule as AgentID: a match counts as a duplicate unless it equals this row's
-                ' original value. For a new row the original is "", so any match is a duplicate.
-                If iLastPosition > -1 Then
+                ' Same rule as AgentID: another row's match counts as a duplicate unless it equals
+                ' this row's original value. For a new row the original is "".
+                If ClientFormGlobals.OtherRowHolds(Me.m_CodeAssignmentsBindingSource, "Code", sProposedValue, e.Row) Then
                     If Not sProposedValue = sOriginalValue Then
                         e.Row.RowError = "Assignment for Code " & sProposedValue & " already exists"
                     End If

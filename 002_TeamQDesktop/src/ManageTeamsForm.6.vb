@@ -583,15 +583,15 @@ Partial Public Class ManageTeamsForm
 
         ' CancelEdit drops the cell being typed in. EndEdit pushes the binding source's pending
         ' row into the table, so RejectChanges can remove added rows and restore modified ones.
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewTeams, DataGridViewMembers, DataGridViewBusyCodes)
         DataGridViewTeams.CancelEdit()
         m_TeamsBindingSource.EndEdit()
+        m_TeamsDataTable.RejectChanges()
         DataGridViewMembers.CancelEdit()
         m_MembersBindingSource.EndEdit()
+        m_MembersDataTable.RejectChanges()
         DataGridViewBusyCodes.CancelEdit()
         m_CodeAssignmentsBindingSource.EndEdit()
-        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewTeams, DataGridViewMembers, DataGridViewBusyCodes)
-        m_TeamsDataTable.RejectChanges()
-        m_MembersDataTable.RejectChanges()
         m_CodeAssignmentsDataTable.RejectChanges()
         ' Reloads even after RejectChanges, so rows changed by others since the last load are
         ' shown too.
