@@ -41,8 +41,8 @@ Public Class ManageWindowsTests
                          "DELETE FROM CallRecordings WHERE CallID = 9101", "DELETE FROM Teams WHERE TeamID IN ('71', '72')",
                          "DELETE FROM Memberships WHERE AgentGUID IN (SELECT GUID FROM Agents WHERE AgentID IN ('4711', '4712'))",
                          "DELETE FROM Agents WHERE AgentID IN ('4711', '4712')",
-                         "DELETE FROM TeamBusyCodes WHERE BusyCodeGUID IN (SELECT GUID FROM BusyCodes WHERE Code = 77)",
-                         "DELETE FROM BusyCodes WHERE Code = 77"}
+                         "DELETE FROM TeamBusyCodes WHERE BusyCodeGUID IN (SELECT GUID FROM BusyCodes WHERE Code IN (77, 78))",
+                         "DELETE FROM BusyCodes WHERE Code IN (77, 78)"}
             Scalar(statement)
         Next
     End Sub
@@ -521,6 +521,84 @@ Public Class ManageWindowsTests
             Pump()
             Assert.Equal(saved, teamIDs())
         End Using
+    End Sub
+
+    ' Teams, in a window opened with three teams: each click into the new row adds one row, and two
+    ' teams typed there are rejected with no error (Mono's grid added a blank row besides the typed
+    ' one, and Reject moved its cell onto the next added row as it removed the first).
+    <Fact>
+    Public Sub TwoTeamsTypedIntoTheNewRowAreRejected()
+        For Each id In {"71", "72"}
+            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
+        Next
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim grid = form.DataGridViewTeams
+            Dim teams = DirectCast(grid.DataSource, BindingSource)
+            Dim saved = teams.Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray()
+            For Each id In {"73", "74"}
+                grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("TeamID")
+                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+                Pump()
+                grid.CurrentRow.Cells("TeamID").Value = id
+            Next
+            Assert.Equal(saved.Length + 2, teams.Count)
+            Click(form.ButtonReject)
+            Pump()
+            Assert.Equal(saved, teams.Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray())
+        End Using
+    End Sub
+
+    ' Teams: two members typed one after the other into a team's Members grid are both saved by one
+    ' Accept (Mono's grid writes the first one's AgentID back as the next new row is entered, which
+    ' the duplicate check took for a second member).
+    <Fact>
+    Public Sub TwoMembersTypedIntoTheGridAreSaved()
+        Dim team As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, '71', 'Test Team')", team)
+        For Each id In {"4711", "4712"}
+            Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, @p1, 'Test Agent', 0)", Guid.NewGuid(), id)
+        Next
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
+            teams.Position = teams.Find("TeamID", "71")
+            Pump()
+            Dim grid = form.DataGridViewMembers
+            For Each id In {"4711", "4712"}
+                grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("AgentID")
+                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+                Pump()
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = id
+                GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {Keys.Tab})
+                Pump()
+            Next
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE TeamGUID = @p0", team)))
+    End Sub
+
+    ' Busy codes: a code selected and deleted with the Delete key after a cell of the row below it
+    ' was clicked leaves no editor open and is deleted by one Accept (Mono's grid opened an empty
+    ' editor on the row it moved to as the code went, which the Accept committed with a Data Error).
+    <Fact>
+    Public Sub BusyCodeDeletedAboveAClickedCellIsSaved()
+        For Each code In {77, 78}
+            Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, @p1, 'Training', 1)", Guid.NewGuid(), code)
+        Next
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim grid = form.DataGridViewBusyCodes
+            Dim row = Function(code As String) grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("Code").Value) = code)
+            grid.CurrentCell = row("78").Cells("Description")
+            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+            grid.ClearSelection()
+            row("77").Selected = True
+            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            Pump()
+            Assert.False(grid.IsCurrentCellInEditMode)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77")))
     End Sub
 
     ' Teams: a cell's editor left without an edit changes nothing, so Accept stays off (Mono's grid
