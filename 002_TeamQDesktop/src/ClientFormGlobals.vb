@@ -639,6 +639,10 @@ Module ClientFormGlobals
                 picked = TryCast(source(rows(0).Index), DataRowView)
                 If picked Is fresh Then picked = Nothing Else queue()
             End Sub
+        ' Nor does a row header click take the focus from a button, as Windows' grid does (Mono's
+        ' grid raises no CellClick for it, so the windows' row-header branch does not run): the
+        ' grid takes it, so that the Delete key reaches it.
+        AddHandler grid.MouseDown, Sub(sender As Object, e As MouseEventArgs) If grid.HitTest(e.X, e.Y).Type = DataGridViewHitTestType.RowHeader Then grid.Focus()
         ' Leaving the grid, for a button for example, leaves the added row too.
         AddHandler grid.Leave,
             Sub()
