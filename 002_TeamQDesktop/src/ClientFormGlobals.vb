@@ -580,7 +580,7 @@ Module ClientFormGlobals
                 If fresh IsNot keep AndAlso untouched() Then drop.Add(fresh)
                 added.Clear()
                 ' The added row is committed before the editor goes: where the grid added it alone
-                ' (in a window opened with several rows), its CancelEdit would drop it and add another.
+                ' (in a window opened with several rows), CancelEdit would drop it and add another.
                 source.EndEdit()
                 If grid.IsCurrentCellInEditMode Then grid.CancelEdit()
                 GetType(DataGridView).GetField("new_row_editing", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(grid, False)
