@@ -73,12 +73,14 @@ Partial Public Class Procedures
         If rec Is Nothing Then Return 1
         Dim status = Num(c, "@NewSessionStatus")
         SetRecording(c, rec("CallGuid"), "SessionStatus", "RecSessionStatus", status)
-        If status = 3 Then SetRecording(c, rec("CallGuid"), "RecMixTime", Nothing, NowT())
-        ' The mixing at Complete: the temporary objects a desktop's joined call stored (TempObjectID) become
-        ' the segments Manage Recordings fetches, from the CX stand-in's Temp folder.
-        Dim temps = Regex.Matches(CStr(If(F(rec, "Recording"), "")), "<TempObjectID>([^<]+)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value)
-        If status = 3 AndAlso temps.Any() Then SetRecording(c, rec("CallGuid"), "Recording", Nothing, "<Recording>" & String.Concat(
-            temps.Select(Function(id) "<Segment><SpeechFolder>Temp</SpeechFolder><MixedObjectID>" & id & "</MixedObjectID></Segment>")) & "</Recording>")
+        If status = 3 Then
+            SetRecording(c, rec("CallGuid"), "RecMixTime", Nothing, NowT())
+            ' The mixing at Complete: the temporary objects a desktop's joined call stored (TempObjectID) become
+            ' the segments Manage Recordings fetches, from the CX stand-in's Temp folder.
+            Dim temps = Regex.Matches(CStr(If(F(rec, "Recording"), "")), "<TempObjectID>([^<]+)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value).ToList()
+            If temps.Any() Then SetRecording(c, rec("CallGuid"), "Recording", Nothing, "<Recording>" & String.Concat(
+                temps.Select(Function(id) "<Segment><SpeechFolder>Temp</SpeechFolder><MixedObjectID>" & id & "</MixedObjectID></Segment>")) & "</Recording>")
+        End If
         Return 0
     End Function
 
