@@ -72,6 +72,16 @@ Public Class ManageWindowsTests
         Application.DoEvents()
     End Sub
 
+    ' Raises the grid's CellClick on its current cell, as a user's click in the cell does.
+    Private Shared Sub ClickCurrentCell(grid As DataGridView)
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+    End Sub
+
+    ' Presses Delete in the grid, on the rows selected as they are.
+    Private Shared Sub PressDeleteKey(grid As DataGridView)
+        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+    End Sub
+
     ' The binding sources behind the window's grids, with the grids taken off them: Mono's DataGridView
     ' fails on list changes it did not start itself, while the windows' own handlers hang on the sources.
     Private Shared Function Sources(ParamArray grids As DataGridView()) As BindingSource()
@@ -98,7 +108,7 @@ Public Class ManageWindowsTests
         grid.CurrentCell = row.Cells(column)
         grid.ClearSelection()
         row.Selected = True
-        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+        PressDeleteKey(grid)
     End Sub
 
     ' Teams: a team is created, renamed and deleted; a duplicate TeamID is marked on its row.
@@ -188,7 +198,7 @@ Public Class ManageWindowsTests
         Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
             Dim grid = form.DataGridViewBusyCodes
             grid.CurrentCell = grid.CurrentRow.Cells("Description")
-            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+            ClickCurrentCell(grid)
             grid.EditingControl.Text = "Coaching"
             GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {Keys.Tab})
             Pump()
@@ -537,7 +547,7 @@ Public Class ManageWindowsTests
             Dim saved = teams.Cast(Of DataRowView)().Select(Function(r) CStr(r("TeamID"))).ToArray()
             For Each id In {"73", "74"}
                 grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("TeamID")
-                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+                ClickCurrentCell(grid)
                 Pump()
                 grid.CurrentRow.Cells("TeamID").Value = id
             Next
@@ -565,7 +575,7 @@ Public Class ManageWindowsTests
             Dim grid = form.DataGridViewMembers
             For Each id In {"4711", "4712"}
                 grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("AgentID")
-                GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+                ClickCurrentCell(grid)
                 Pump()
                 grid.BeginEdit(True)
                 grid.EditingControl.Text = id
@@ -590,10 +600,10 @@ Public Class ManageWindowsTests
             Dim grid = form.DataGridViewBusyCodes
             Dim row = Function(code As String) grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("Code").Value) = code)
             grid.CurrentCell = row("78").Cells("Description")
-            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
+            ClickCurrentCell(grid)
             grid.ClearSelection()
             row("77").Selected = True
-            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            PressDeleteKey(grid)
             Pump()
             Assert.False(grid.IsCurrentCellInEditMode)
             Click(form.ButtonAccept)
@@ -674,7 +684,7 @@ Public Class ManageWindowsTests
             grid.ClearSelection()
             grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("Code").Value) = "77").Selected = True
             Pump()
-            GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
+            PressDeleteKey(grid)
             Pump()
             Assert.Equal({"1"}, DirectCast(grid.DataSource, BindingSource).Cast(Of DataRowView)().Select(Function(r) Convert.ToString(r("Code"))).ToArray())
             Assert.False(form.ButtonAccept.Enabled)
