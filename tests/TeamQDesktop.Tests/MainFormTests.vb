@@ -121,13 +121,15 @@ Public Class MainFormTests
                                   Pump(Function() row() IsNot Nothing, 15)
                                   form.DataGridViewCalls.CurrentCell = row().Cells("CallbackNumber")
                                   form.ToolStripButtonTakeCall.PerformClick()
-                                  Pump(Function() form.ToolStripButtonStopRec.Enabled, 20)
+                                  ' Under Mono a CX request the monitor makes from a pool thread waited 12 s in the desktop's
+                                  ' trace when earlier tests had left this test host's pool busy.
+                                  Pump(Function() form.ToolStripButtonStopRec.Enabled, 60)
                                   form.ToolStripButtonStopRec.PerformClick()
-                                  Pump(Function() form.ToolStripButtonStartRec.Text = "Resume", 10)
+                                  Pump(Function() form.ToolStripButtonStartRec.Text = "Resume", 30)
                                   Dim offered As String = form.ToolStripButtonStartRec.Text
                                   form.ToolStripButtonNextCall.PerformClick()
                                   Dim joined = Function() GetType(MainForm).GetField("m_LineJoinSupport", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form) IsNot Nothing
-                                  Pump(Function() Not joined(), 10)
+                                  Pump(Function() Not joined(), 30)
                                   Assert.Equal("Resume", offered)
                                   Assert.False(joined(), "the hang-up ended the join")
                               End Sub,
