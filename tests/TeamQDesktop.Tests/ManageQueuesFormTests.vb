@@ -73,9 +73,13 @@ Public Class ManageQueuesFormTests
     Private Shared Function AddQueue(f As ManageQueuesForm, queueID As String) As DataRow
         Dim table = DirectCast(Member(f, "m_QueuesDataTable"), DataTable)
         Dim row = table.NewRow()
-        row("QueueID") = queueID
         row("QueueName") = "Queue " & queueID
         table.Rows.Add(row)
+        ' The ID is set with the new row current, as the user types it there: the window renames the
+        ' current queue's lists and input items with it.
+        Dim source = DirectCast(Member(f, "m_QueuesBindingSource"), BindingSource)
+        source.Position = Enumerable.Range(0, source.Count).First(Function(i) DirectCast(source(i), DataRowView).Row Is row)
+        row("QueueID") = queueID
         SelectQueue(f, queueID)
         Return row
     End Function
