@@ -714,6 +714,7 @@ Partial Public Class ManageQueuesForm
                 _user1InputItem.EndEdit()
                 _user1PromptSpeechItem.EndEdit()
                 _user1MenuItems.EndEdit()
+                ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewQueues, DataGridViewPhraseCatalog)
 
 
                 ' Reload the dataset (discards all changes).

@@ -385,6 +385,37 @@ Public Class ManageQueuesFormTests
         Assert.Equal({11, 11}, ids.Select(Function(i) Rows(m_forms(1), "m_ActionListsDataTable", "Name LIKE '" & i & " %'").Length))
     End Sub
 
+    ' Reject with a typed queue's cell current, then a phrase's: Mono's grid moved the cell off the row as
+    ' RejectChanges removed it, the reload failed ("list position"), or an editor it opened blanked another
+    ' phrase. Nothing is kept, and the next typed queue is saved.
+    <Fact>
+    Public Sub ATypedQueueOrPhraseIsRejectedAndTheNextQueueIsSaved()
+        Dim ids = {NewQueueID(), NewQueueID()}
+        Dim f = Open()
+        Dim grid = DirectCast(Member(f, "DataGridViewQueues"), DataGridView)
+        ClickNewRow(f)
+        grid.CurrentRow.Cells("QueueID").Value = ids(0)
+        Run(f, "ButtonReject_Click", f, EventArgs.Empty)
+        Application.DoEvents()
+        Dim phrases = Function(form As ManageQueuesForm) Rows(form, "m_PhraseCatalogDataTable", "").Select(Function(p) p("PhraseName") & "=" & p("Description").ToString).OrderBy(Function(p) p).ToList()
+        Dim saved = phrases(f)
+        OpenTab(f, "TabPagePhraseCatalog")
+        Dim catalog = DirectCast(Member(f, "DataGridViewPhraseCatalog"), DataGridView)
+        catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
+        Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+        catalog.EditingControl.Text = "Typed" & ids(0)
+        catalog.CurrentCell = catalog.CurrentRow.Cells("Description")
+        Run(f, "ButtonReject_Click", f, EventArgs.Empty)
+        Application.DoEvents()
+        ClickNewRow(f)
+        grid.CurrentRow.Cells("QueueID").Value = ids(1)
+        Save(f)
+        Dim f2 = Open()
+        Dim queues = Rows(f2, "m_QueuesDataTable", "QueueID IN ('" & String.Join("', '", ids) & "') OR QueueID = '' OR QueueID IS NULL")
+        Assert.Equal({ids(1)}, queues.Select(Function(q) CStr(q("QueueID"))))
+        Assert.Equal(saved, phrases(f2))
+    End Sub
+
     ' A row the grid committed blank gets the editor's message and is not saved.
     <Fact>
     Public Sub ABlankQueueIsNotSaved()
