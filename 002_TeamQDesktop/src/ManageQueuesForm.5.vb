@@ -390,7 +390,9 @@ Partial Public Class ManageQueuesForm
             ' queue list links go with it, the input lists too, which the cascade below leaves.
             If e.Row.RowState = DataRowState.Added AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
                 For Each item In m_ActionListItemsDataTable.Select("ActionListGuid = '" & e.Row.Item("QueueActionList").ToString & "'")
-                    Array.ForEach(m_ActionListsDataTable.Select("GUID = '" & item("ActionGuid").ToString & "'"), Sub(list) list.Delete())
+                    For Each list In m_ActionListsDataTable.Select("GUID = '" & item("ActionGuid").ToString & "'")
+                        list.Delete()
+                    Next
                 Next
             End If
 
