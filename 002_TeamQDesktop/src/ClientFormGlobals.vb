@@ -516,7 +516,7 @@ Module ClientFormGlobals
     ''' on each selected row and unselects a refused row. Windows' grid raises the event itself, so
     ''' there nothing is done here. The current cell is cleared so that Mono's grid does not move it
     ''' onto the new-row placeholder as its row goes, which starts a blank row. Returns True when
-    ''' rows were checked.
+    ''' rows were checked. A grid with no checks of its own passes Nothing for userDeletingRow.
     ''' </summary>
     Friend Function CheckRowsDeletedByKey(ByVal grid As DataGridView, ByVal e As KeyEventArgs, ByVal userDeletingRow As DataGridViewRowCancelEventHandler) As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return False
@@ -529,7 +529,7 @@ Module ClientFormGlobals
         grid.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
         For Each row In rows
             Dim deleting As New DataGridViewRowCancelEventArgs(row)
-            userDeletingRow(grid, deleting)
+            If userDeletingRow IsNot Nothing Then userDeletingRow(grid, deleting)
             row.Selected = Not deleting.Cancel
         Next
         Return True

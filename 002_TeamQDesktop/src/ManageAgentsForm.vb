@@ -341,6 +341,12 @@ Public Class ManageAgentsForm
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewAgents, e, AddressOf DataGridViewAgents_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     ''' <summary>
+    ''' Delete in the memberships grid, as in the agents grid; it has no checks of its own.
+    ''' </summary>
+    Private Sub DataGridViewMemberships_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewMemberships.KeyDown
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewMemberships, e, Nothing) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
+    ''' <summary>
     ''' Runs before the grid removes the row. AllowUserToDeleteRows is False in supervisor mode, so
     ''' this is reached only in admin mode.
     ''' </summary>

@@ -738,6 +738,13 @@ Public Class ManageBusyCodesForm
     End Sub
 
     ''' <summary>
+    ''' Delete in the assignments grid, as in the codes grid; it has no checks of its own.
+    ''' </summary>
+    Private Sub DataGridViewAssignments_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewAssignments.KeyDown
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewAssignments, e, Nothing) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
+
+    ''' <summary>
     ''' The deletion is not cancelled; it becomes a pending change saved with the next Accept.
     ''' </summary>
     Private Sub DataGridViewBusyCodes_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles DataGridViewBusyCodes.UserDeletingRow

@@ -113,6 +113,16 @@ Partial Public Class ManageTeamsForm
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewTeams, e, AddressOf DataGridViewTeams_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     '------------------------------------------------------------------------------------------------------------
+    '   Name: DataGridViewMembers_KeyDown
+    ' Inputs: (sender as Object) - object that raised the event
+    '         (e as KeyEventArgs) - data associated with the event
+    ' Output: NONE
+    '    Use: Delete in the Members and Busy Codes grids, as in the teams grid; they have no checks of their own
+    '------------------------------------------------------------------------------------------------------------
+    Private Sub DataGridViewMembers_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewMembers.KeyDown, DataGridViewBusyCodes.KeyDown
+        If ClientFormGlobals.CheckRowsDeletedByKey(DirectCast(sender, DataGridView), e, Nothing) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
+    '------------------------------------------------------------------------------------------------------------
     '   Name: DataGridViewTeams_UserDeletingRow
     ' Inputs: (sender as Object) - object that raised the event
     '         (e as DataGridViewRowCancelEventArgs) - data associated with the event

@@ -38,7 +38,10 @@ Public Class ManageWindowsTests
     ' The rows these tests add, so that a reused database starts and ends without them.
     Private Shared Sub RemoveTestRows()
         For Each statement In {"DELETE FROM CallQueue WHERE CallID = 7001", "DELETE FROM CallLog WHERE CallID IN (9001, 9002)", "DELETE FROM QueueEventLog WHERE CallID = 9003",
-                         "DELETE FROM CallRecordings WHERE CallID = 9101", "DELETE FROM Teams WHERE TeamID IN ('71', '72')",
+                         "DELETE FROM CallRecordings WHERE CallID = 9101",
+                         "DELETE FROM Memberships WHERE TeamGUID IN (SELECT GUID FROM Teams WHERE TeamID IN ('71', '72'))",
+                         "DELETE FROM TeamBusyCodes WHERE TeamGUID IN (SELECT GUID FROM Teams WHERE TeamID IN ('71', '72'))",
+                         "DELETE FROM Teams WHERE TeamID IN ('71', '72')",
                          "DELETE FROM Memberships WHERE AgentGUID IN (SELECT GUID FROM Agents WHERE AgentID IN ('4711', '4712'))",
                          "DELETE FROM Agents WHERE AgentID IN ('4711', '4712')",
                          "DELETE FROM TeamBusyCodes WHERE BusyCodeGUID IN (SELECT GUID FROM BusyCodes WHERE Code IN (77, 78))",
@@ -689,6 +692,107 @@ Public Class ManageWindowsTests
             Assert.Equal({"1"}, DirectCast(grid.DataSource, BindingSource).Cast(Of DataRowView)().Select(Function(r) Convert.ToString(r("Code"))).ToArray())
             Assert.False(form.ButtonAccept.Enabled)
         End Using
+    End Sub
+
+    ' Clicks the key cell of the grid's second row (of three), then the first row's header, and
+    ' presses Delete, as the user deletes a saved child row.
+    Private Shared Sub DeleteFirstRowBesideAKeyCell(grid As DataGridView, key As String)
+        grid.CurrentCell = grid.Rows(1).Cells(key)
+        ClickCurrentCell(grid)
+        Dim header = grid.GetCellDisplayRectangle(-1, 0, False)
+        For Each raise In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(raise, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, header.X + 5, header.Y + 5, 0)})
+        Next
+        PressDeleteKey(grid)
+        Pump()
+    End Sub
+
+    ' Teams: a member and a team's busy code, each deleted by row header and Delete while another
+    ' row's key cell is clicked, are gone after one Accept (Mono's grid opened an editor on the row
+    ' that took the deleted row's place, with the next row's key, which it committed as Accept took
+    ' the focus: a duplicate, and Accept went off).
+    <Fact>
+    Public Sub MemberAndTeamBusyCodeDeletedBesideAKeyCellAreSaved()
+        Dim team As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, '71', 'Test Team')", team)
+        For Each id In {"4711", "4712"}
+            Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, @p1, 'Test Agent', 0)", Guid.NewGuid(), id)
+        Next
+        For Each code In {77, 78}
+            Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, @p1, 'Training', 1)", Guid.NewGuid(), code)
+        Next
+        For Each id In {"1001", "4711", "4712"}
+            Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, @p1, (SELECT GUID FROM Agents WHERE AgentID = @p2))", Guid.NewGuid(), team, id)
+        Next
+        For Each code In {1, 77, 78}
+            Scalar("INSERT INTO TeamBusyCodes (GUID, TeamGUID, BusyCodeGUID, Enabled) VALUES (@p0, @p1, (SELECT GUID FROM BusyCodes WHERE Code = @p2), 1)", Guid.NewGuid(), team, code)
+        Next
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
+            teams.Position = teams.Find("TeamID", "71")
+            Pump()
+            DeleteFirstRowBesideAKeyCell(form.DataGridViewMembers, "AgentID")
+            form.TabControlTeamMembers.SelectedTab = form.TabPageBusyCodes
+            Pump()
+            DeleteFirstRowBesideAKeyCell(form.DataGridViewBusyCodes, "Code")
+            ' Accept takes the focus as it is clicked, which ends the grid's edit.
+            form.ButtonAccept.Focus()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE TeamGUID = @p0", team)))
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes WHERE TeamGUID = @p0", team)))
+    End Sub
+
+    ' Agents: a membership deleted by row header and Delete while another membership's TeamID cell
+    ' is clicked is gone after one Accept.
+    <Fact>
+    Public Sub MembershipDeletedBesideAKeyCellIsSaved()
+        Dim agent As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, '4711', 'Test Agent', 0)", agent)
+        For Each id In {"71", "72"}
+            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
+        Next
+        For Each id In {"10", "71", "72"}
+            Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = @p1), @p2)", Guid.NewGuid(), id, agent)
+        Next
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim agents = DirectCast(form.DataGridViewAgents.DataSource, BindingSource)
+            agents.Position = agents.Find("AgentID", "4711")
+            Pump()
+            DeleteFirstRowBesideAKeyCell(form.DataGridViewMemberships, "TeamID")
+            form.ButtonAccept.Focus()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE AgentGUID = @p0", agent)))
+    End Sub
+
+    ' Busy codes: an assignment deleted by row header and Delete while another assignment's TeamID
+    ' cell is clicked is gone after one Accept.
+    <Fact>
+    Public Sub AssignmentDeletedBesideAKeyCellIsSaved()
+        Dim code As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, 77, 'Training', 1)", code)
+        For Each id In {"71", "72"}
+            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
+        Next
+        For Each id In {"10", "71", "72"}
+            Scalar("INSERT INTO TeamBusyCodes (GUID, TeamGUID, BusyCodeGUID, Enabled) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = @p1), @p2, 1)", Guid.NewGuid(), id, code)
+        Next
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim codes = DirectCast(form.DataGridViewBusyCodes.DataSource, BindingSource)
+            codes.Position = codes.Find("Code", 77)
+            Pump()
+            DeleteFirstRowBesideAKeyCell(form.DataGridViewAssignments, "TeamID")
+            form.ButtonAccept.Focus()
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes WHERE BusyCodeGUID = @p0", code)))
     End Sub
 
 End Class
