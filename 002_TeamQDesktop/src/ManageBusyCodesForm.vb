@@ -493,6 +493,8 @@ Public Class ManageBusyCodesForm
         ' Mono's grid puts the filtered list's position on its new-row placeholder and starts a
         ' blank assignment there; the placeholder is off until prvSetAssignmentsFilter is done.
         DataGridViewAssignments.AllowUserToAddRows = False
+        ' Nor may its editor stay open, which Mono's grid would commit into a row the filter took.
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewAssignments)
         'Set the filter on the TeamAssignments binding source
         prvSetAssignmentsFilter()
 

@@ -19,10 +19,11 @@ Public Class ManageWindowsTests
         Dim data = GetType(TeamQDesktopClient).GetProperty("DesktopData", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(m_client)
         m_systemSettings = DirectCast(GetType(TeamQDesktopClient).GetProperty("SystemSettings", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(m_client), TeamQSystemSettings)
         GetType(MainForm).GetField("m_objDB", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(TeamQDesktop.My.MyProject.Forms.MainForm, data)
-        ' Answers each modal dialog the windows open and keeps the text of their own message boxes.
+        ' Answers each modal dialog the windows open and keeps the text of their own message boxes,
+        ' and the caption of any other box (a grid's Data Error).
         AddHandler m_answerer.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
-                                            If TypeOf f Is MessageBoxForm Then m_messages.Add(DirectCast(f, MessageBoxForm).LabelMessageText.Text)
+                                            m_messages.Add(If(TypeOf f Is MessageBoxForm, DirectCast(f, MessageBoxForm).LabelMessageText.Text, f.Text))
                                             f.DialogResult = If(TypeOf f Is MessageBoxForm, DialogResult.Yes, DialogResult.OK)
                                         Next
                                     End Sub
@@ -793,6 +794,26 @@ Public Class ManageWindowsTests
         End Using
         Assert.Empty(m_messages)
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes WHERE BusyCodeGUID = @p0", code)))
+    End Sub
+
+    ' Busy codes: with a TeamID cell of the assignments clicked, a code typed into the codes grid's
+    ' new row is saved (the assignments filter changed under the cell's open editor, which Mono's
+    ' grid then committed into a row that had left the list: a Data Error).
+    <Fact>
+    Public Sub CodeTypedAfterAnAssignmentCellIsClickedIsSaved()
+        Using form = Shown(New ManageBusyCodesForm With {.DatabaseConnectionString = Cs})
+            Dim assignments = form.DataGridViewAssignments
+            assignments.CurrentCell = assignments.Rows(0).Cells("TeamID")
+            ClickCurrentCell(assignments)
+            Dim grid = form.DataGridViewBusyCodes
+            grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("Code")
+            ClickCurrentCell(grid)
+            Pump()
+            grid.CurrentRow.Cells("Code").Value = 77
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Empty(m_messages)
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77")))
     End Sub
 
 End Class
