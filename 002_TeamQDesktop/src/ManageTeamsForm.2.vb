@@ -204,7 +204,13 @@ Partial Public Class ManageTeamsForm
 
         ' The bound value reaches the team row only when the edit ends. A check box toggled from
         ' the keyboard raises no MouseUp, so that change is not committed by this handler.
+        ' Mono's binding source neither reads the bound controls as the edit ends nor raises
+        ' CurrentItemChanged for it: there the check box's value is written first, as the combo
+        ' boxes below write theirs, and the buttons are worked out after.
+        Dim onMono = Type.GetType("Mono.Runtime") IsNot Nothing
+        If onMono Then CType(sender, CheckBox).DataBindings.Item(0).WriteValue()
         m_TeamsBindingSource.EndEdit()
+        If onMono Then prvSetButtonStates()
     End Sub
 
     '------------------------------------------------------------------------------------------------------------

@@ -816,4 +816,24 @@ Public Class ManageWindowsTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77")))
     End Sub
 
+    ' Teams: a team setting's check box ticked off with one click turns Accept on and is saved
+    ' (Mono's binding source ended the edit without reading the check box, and said nothing).
+    <Fact>
+    Public Sub TeamSettingClickedOnceIsSaved()
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
+            teams.Position = teams.Find("TeamID", "10")
+            Pump()
+            ' The left button's down and up messages, as a click sends them.
+            For Each msg In {&H201, &H202}
+                Dim args As Object() = {Message.Create(form.CheckBoxAllowWrapup.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr(5 << 16 Or 5))}
+                GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.CheckBoxAllowWrapup, args)
+            Next
+            Assert.True(form.ButtonAccept.Enabled)
+            Click(form.ButtonAccept)
+        End Using
+        Assert.Equal(0, CInt(Scalar("SELECT AllowWrapup FROM Teams WHERE TeamID = '10'")))
+        Scalar("UPDATE Teams SET AllowWrapup = 1 WHERE TeamID = '10'")
+    End Sub
+
 End Class
