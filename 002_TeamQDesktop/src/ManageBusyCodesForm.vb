@@ -364,9 +364,12 @@ Public Class ManageBusyCodesForm
                 ' The binding source is filtered to the current busy code, so this duplicate check
                 ' covers only that code's assignments. The same team may still be assigned to
                 ' other codes.
-                ' This row itself is no match (Mono's grid writes its TeamID back as the next new
-                ' row is entered); another row's match is accepted when the value goes back to the
-                ' Original version. A new row has no Original version, so CurrentValue stays "".
+                ' Find also hits this row itself when the typed TeamID equals its loaded value,
+                ' which is why a match is accepted when the value goes back to the Original
+                ' version. A new row has no Original version, so CurrentValue stays "" and any
+                ' match is an error.
+                ' OtherRowHolds counts no match on this row itself: Mono's grid writes its TeamID
+                ' back as the next new row is entered.
                 If ClientFormGlobals.OtherRowHolds(m_TeamAssignmentsBindingSource, TeamIDColumn, ProposedValue, e.Row) Then
                     'This means there is already a row in the assignments table for this team.
                     'That's OK as long as we're going back to the original assignment value.

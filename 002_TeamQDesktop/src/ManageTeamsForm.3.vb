@@ -201,9 +201,13 @@ Partial Public Class ManageTeamsForm
                 End If
 
                 ' Check for uniqueness in this table
-                ' Find searches only rows visible through the binding source, so any filter on it
-                ' narrows the uniqueness check. This row itself is no match: Mono's grid writes its
-                ' AgentID back as the next new row is entered.
+                ' Find returns -1 when there is no match. It searches only rows visible through
+                ' the binding source, so any filter on it narrows the uniqueness check. A match
+                ' equal to this row's original value counts as re-entering the same agent. It
+                ' passes without an error, but it also leaves AgentName unrefreshed and earlier
+                ' errors uncleared.
+                ' OtherRowHolds counts no match on this row itself: Mono's grid writes its AgentID
+                ' back as the next new row is entered.
                 If ClientFormGlobals.OtherRowHolds(Me.m_MembersBindingSource, "AgentID", sProposedValue, e.Row) Then
                     If Not sProposedValue = sOriginalValue Then
                         e.Row.RowError = "AgentID " & sProposedValue & " already exists"
@@ -466,8 +470,9 @@ Partial Public Class ManageTeamsForm
                 End If
 
                 ' Check for uniqueness in this table
-                ' Same rule as AgentID: another row's match counts as a duplicate unless it equals
-                ' this row's original value. For a new row the original is "".
+                ' Same rule as AgentID: a match counts as a duplicate unless it equals this row's
+                ' original value. For a new row the original is "", so any match is a duplicate.
+                ' As there, OtherRowHolds counts no match on this row itself.
                 If ClientFormGlobals.OtherRowHolds(Me.m_CodeAssignmentsBindingSource, "Code", sProposedValue, e.Row) Then
                     If Not sProposedValue = sOriginalValue Then
                         e.Row.RowError = "Assignment for Code " & sProposedValue & " already exists"
