@@ -516,7 +516,7 @@ Module ClientFormGlobals
     ''' on each selected row and unselects a refused row. Windows' grid raises the event itself, so
     ''' there nothing is done here. The current cell is cleared so that Mono's grid does not move it
     ''' onto the new-row placeholder as its row goes, which starts a blank row. Returns True when
-    ''' rows were checked.
+    ''' rows were checked. A grid with no checks of its own passes Nothing for userDeletingRow.
     ''' </summary>
     Friend Function CheckRowsDeletedByKey(ByVal grid As DataGridView, ByVal e As KeyEventArgs, ByVal userDeletingRow As DataGridViewRowCancelEventHandler) As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return False
@@ -529,7 +529,7 @@ Module ClientFormGlobals
         grid.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
         For Each row In rows
             Dim deleting As New DataGridViewRowCancelEventArgs(row)
-            userDeletingRow(grid, deleting)
+            If userDeletingRow IsNot Nothing Then userDeletingRow(grid, deleting)
             row.Selected = Not deleting.Cancel
         Next
         Return True
@@ -657,6 +657,7 @@ Module ClientFormGlobals
     ''' there, whose row goes next. A window's Reject calls this for its grids before RejectChanges:
     ''' under Mono their current cells are cleared, as the Delete key's checks do, and again as
     ''' each row goes, and no editor opens until the Reject is done; Windows' grid needs nothing.
+    ''' The busy codes window calls it too before it filters its assignments grid anew.
     ''' </summary>
     Friend Sub LeaveRowsBeforeReject(ByVal ParamArray grids As DataGridView())
         If Type.GetType("Mono.Runtime") Is Nothing Then Return

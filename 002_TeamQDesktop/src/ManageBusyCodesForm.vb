@@ -364,9 +364,12 @@ Public Class ManageBusyCodesForm
                 ' The binding source is filtered to the current busy code, so this duplicate check
                 ' covers only that code's assignments. The same team may still be assigned to
                 ' other codes.
-                ' This row itself is no match (Mono's grid writes its TeamID back as the next new
-                ' row is entered); another row's match is accepted when the value goes back to the
-                ' Original version. A new row has no Original version, so CurrentValue stays "".
+                ' Find also hits this row itself when the typed TeamID equals its loaded value,
+                ' which is why a match is accepted when the value goes back to the Original
+                ' version. A new row has no Original version, so CurrentValue stays "" and any
+                ' match is an error.
+                ' OtherRowHolds counts no match on this row itself: Mono's grid writes its TeamID
+                ' back as the next new row is entered.
                 If ClientFormGlobals.OtherRowHolds(m_TeamAssignmentsBindingSource, TeamIDColumn, ProposedValue, e.Row) Then
                     'This means there is already a row in the assignments table for this team.
                     'That's OK as long as we're going back to the original assignment value.
@@ -493,6 +496,8 @@ Public Class ManageBusyCodesForm
         ' Mono's grid puts the filtered list's position on its new-row placeholder and starts a
         ' blank assignment there; the placeholder is off until prvSetAssignmentsFilter is done.
         DataGridViewAssignments.AllowUserToAddRows = False
+        ' Nor may its editor stay open, which Mono's grid would commit into a row the filter took.
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewAssignments)
         'Set the filter on the TeamAssignments binding source
         prvSetAssignmentsFilter()
 
@@ -735,6 +740,13 @@ Public Class ManageBusyCodesForm
     Private Sub DataGridViewBusyCodes_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewBusyCodes.KeyDown
         ' The buttons are worked out again once the grid has removed the rows.
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewBusyCodes, e, AddressOf DataGridViewBusyCodes_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
+
+    ''' <summary>
+    ''' Delete in the assignments grid, as in the codes grid; it has no checks of its own.
+    ''' </summary>
+    Private Sub DataGridViewAssignments_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewAssignments.KeyDown
+        If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewAssignments, e, Nothing) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
 
     ''' <summary>

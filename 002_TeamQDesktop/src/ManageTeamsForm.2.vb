@@ -113,6 +113,16 @@ Partial Public Class ManageTeamsForm
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewTeams, e, AddressOf DataGridViewTeams_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     '------------------------------------------------------------------------------------------------------------
+    '   Name: DataGridViewMembers_KeyDown
+    ' Inputs: (sender as Object) - object that raised the event
+    '         (e as KeyEventArgs) - data associated with the event
+    ' Output: NONE
+    '    Use: Delete in the Members and Busy Codes grids, as in the teams grid; they have no checks of their own
+    '------------------------------------------------------------------------------------------------------------
+    Private Sub DataGridViewMembers_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewMembers.KeyDown, DataGridViewBusyCodes.KeyDown
+        If ClientFormGlobals.CheckRowsDeletedByKey(DirectCast(sender, DataGridView), e, Nothing) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
+    End Sub
+    '------------------------------------------------------------------------------------------------------------
     '   Name: DataGridViewTeams_UserDeletingRow
     ' Inputs: (sender as Object) - object that raised the event
     '         (e as DataGridViewRowCancelEventArgs) - data associated with the event
@@ -194,7 +204,13 @@ Partial Public Class ManageTeamsForm
 
         ' The bound value reaches the team row only when the edit ends. A check box toggled from
         ' the keyboard raises no MouseUp, so that change is not committed by this handler.
+        ' Mono's binding source neither reads the bound controls as the edit ends nor raises
+        ' CurrentItemChanged for it: there the check box's value is written first, as the combo
+        ' boxes below write theirs, and the buttons are worked out after.
+        Dim onMono = Type.GetType("Mono.Runtime") IsNot Nothing
+        If onMono Then CType(sender, CheckBox).DataBindings.Item(0).WriteValue()
         m_TeamsBindingSource.EndEdit()
+        If onMono Then prvSetButtonStates()
     End Sub
 
     '------------------------------------------------------------------------------------------------------------
