@@ -765,7 +765,8 @@ Public Class ManageAgentsForm
         ' whenever this runs.
         e.Row.Item("AgentGUID") = CType(m_AgentsBindingSource.Current, DataRowView).Row.Item("GUID")
         ' Flags are stored as 0/1 integers, matching the check box TrueValue/FalseValue and the
-        ' Int parameters of CreateMembership; the Boolean columns take them as False and True.
+        ' Int parameters of CreateMembership.
+        ' The Boolean columns take them as False and True.
         e.Row.Item("Supervisor") = 0
         e.Row.Item("ReceiveCalls") = 0
         e.Row.Item("AllowBusy") = 1
@@ -1264,8 +1265,9 @@ Public Class ManageAgentsForm
             .Name = "Supervisor"
             .HeaderText = .Name
             .DataPropertyName = .Name
-            ' The check boxes map to 0 and 1 because the database holds integers and the save
+            ' The check boxes map to 0 and 1 because the columns hold integers and the save
             ' parameters are Int.
+            ' The columns are Boolean here; the database holds the integers.
             .FalseValue = 0
             .TrueValue = 1
             ' Supervisors cannot grant or remove the supervisor flag.

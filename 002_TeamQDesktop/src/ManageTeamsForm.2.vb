@@ -526,8 +526,9 @@ Partial Public Class ManageTeamsForm
             If String.IsNullOrEmpty(proposedvalue) Then
                 e.Row.RowError = "TeamID cannot be blank"
             Else
-                ' Any other row in the teams binding source whose TeamID already equals the
-                ' proposed value makes it a duplicate.
+                ' Any row in the teams binding source whose TeamID already equals the proposed
+                ' value makes it a duplicate.
+                ' OtherRowHolds counts no match on this row itself.
                 If ClientFormGlobals.OtherRowHolds(m_TeamsBindingSource, "TeamID", proposedvalue, e.Row) Then
                     e.Row.RowError = "TeamID " & proposedvalue & " already exists"
                 Else
