@@ -337,6 +337,8 @@ Partial Public Class MainForm
     ''' m_DataRefreshSem, waiting at most DATA_SEM_WAIT. On timeout the update is dropped with a
     ''' warning and nothing is thrown. A CallID with no matching Guid is skipped silently. Release
     ''' sits in Finally and is reached only after a successful Wait, so the count stays balanced.
+    ''' A joined call's monitor gives its call's Guid as CallGuid, which stands once the call left the
+    ''' grid (a team without wrap-up).
     ''' </summary>
     Private Sub prvProtectedSetCallRecordingDeleted(CallID As Integer)
         TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod.Name)
@@ -357,11 +359,11 @@ Partial Public Class MainForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " Done")
     End Sub
 
-    Private Sub prvProtectedUpdateCallRecordingStatus(CallID As Integer, NewRecordingStatus As TeamQCallRecordingStatus, ObjectRecordingList As XmlElement)
+    Private Sub prvProtectedUpdateCallRecordingStatus(CallID As Integer, NewRecordingStatus As TeamQCallRecordingStatus, ObjectRecordingList As XmlElement, Optional CallGuid As Guid = Nothing)
         TeamQTrace.TraceDebug(String.Format("{0} Status={1}", System.Reflection.MethodBase.GetCurrentMethod.Name, NewRecordingStatus))
         If (m_DataRefreshSem.Wait(DATA_SEM_WAIT)) Then
             Try
-                Dim GuidCallID As Guid = Guid.Empty
+                Dim GuidCallID As Guid = CallGuid
                 If (prvTrySelectCallGuid(CallID, GuidCallID)) Then
                     m_objDB.UpdateCallRecordingStatus(GuidCallID, NewRecordingStatus, ObjectRecordingList)
                 End If
@@ -408,11 +410,11 @@ Partial Public Class MainForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " Done")
     End Sub
 
-    Private Sub prvProtectedUpdateCallRecordingSessionStatus(CallID As Integer, NewSessionStatus As TeamQCallRecordingSessionStatus)
+    Private Sub prvProtectedUpdateCallRecordingSessionStatus(CallID As Integer, NewSessionStatus As TeamQCallRecordingSessionStatus, Optional CallGuid As Guid = Nothing)
         TeamQTrace.TraceDebug(String.Format("{0} Status={1}", System.Reflection.MethodBase.GetCurrentMethod.Name, NewSessionStatus))
         If (m_DataRefreshSem.Wait(DATA_SEM_WAIT)) Then
             Try
-                Dim GuidCallID As Guid = Guid.Empty
+                Dim GuidCallID As Guid = CallGuid
                 If (prvTrySelectCallGuid(CallID, GuidCallID)) Then
                     m_objDB.UpdateCallRecordingSessionStatus(GuidCallID, NewSessionStatus)
                 End If
@@ -443,9 +445,9 @@ Partial Public Class MainForm
             ctr += 1
             Await Task.Delay(1000)
             If m_Agent.Status <> TeamQAgentStatus.Connected AndAlso m_Agent.Status <> TeamQAgentStatus.Making Then
-                _joinProcessJoinedCallEnded(callID, JoinStatus.Joined)
+                _joinProcessJoinedCallEnded(callID, callGuid, JoinStatus.Joined)
             ElseIf (Await Task.Run(Function() m_LineJoinSupport.LineJoinWait())) = JoinStatus.NotJoined Then
-                _joinProcessJoinedCallEnded(callID, JoinStatus.NotJoined)
+                _joinProcessJoinedCallEnded(callID, callGuid, JoinStatus.NotJoined)
             Else
                 retCallRecordingState = m_objDB.GetCallRecordingStatus(callGuid)
                 TeamQTrace.TraceVerbose(String.Format("_joinedCallbackMonitor() Pass {0} Status={1}", ctr, retCallRecordingState))
@@ -469,15 +471,15 @@ Partial Public Class MainForm
     ''' LineJoinDetach. The _joinProcess recording methods dereference m_LineJoinSupport without a
     ''' check, so they may only run while a join exists.
     ''' </summary>
-    Private Sub _joinProcessJoinedCallEnded(ByVal callID As Integer, ByVal joinStatus As CXWebServices.LineManagerTypes.JoinStatus, <System.Runtime.CompilerServices.CallerMemberNameAttribute()> Optional ByVal callerName As String = "")
+    Private Sub _joinProcessJoinedCallEnded(ByVal callID As Integer, ByVal callGuid As Guid, ByVal joinStatus As CXWebServices.LineManagerTypes.JoinStatus, <System.Runtime.CompilerServices.CallerMemberNameAttribute()> Optional ByVal callerName As String = "")
         TeamQTrace.TraceDebug(String.Format("{0}() Ending joined call", callerName))
 
         If (Me.m_LineJoinSupport IsNot Nothing) Then
             If (Me.m_LineJoinSupport.LineJoinIsRecording) Then
                 _joinProcessStopRecording(CInt(callID),
-                           "_joinProcessJoinedCallEnded")
+                           "_joinProcessJoinedCallEnded", callGuid)
             End If
-            prvProtectedUpdateCallRecordingSessionStatus(CInt(callID), TeamQCallRecordingSessionStatus.Completed)
+            prvProtectedUpdateCallRecordingSessionStatus(CInt(callID), TeamQCallRecordingSessionStatus.Completed, callGuid)
             prvUpdateCallRecordIntegerValue(Me.m_Agent.ConnectedCallID, "RecSessionStatus", TeamQCallRecordingSessionStatus.Completed)
             Me.m_LineJoinSupport.PreserveJoinOnDetach = (joinStatus = CXWebServices.LineManagerTypes.JoinStatus.Joined)
             Me.m_LineJoinSupport.LineJoinEnd()
@@ -535,11 +537,11 @@ Partial Public Class MainForm
     ''' Passing False keeps the recording. Its object ID goes to the server as a TempObjectID
     ''' element with the Stopped status.
     ''' </summary>
-    Private Sub _joinProcessStopRecording(ByVal callID As Integer, <System.Runtime.CompilerServices.CallerMemberNameAttribute()> Optional ByVal callerName As String = "")
+    Private Sub _joinProcessStopRecording(ByVal callID As Integer, <System.Runtime.CompilerServices.CallerMemberNameAttribute()> Optional ByVal callerName As String = "", Optional ByVal callGuid As Guid = Nothing)
         TeamQTrace.TraceDebug(String.Format("{0}() Stopping call recording", callerName))
         Me.m_LineJoinSupport.LineJoinRecordingStop(False)
         TeamQTrace.TraceVerbose(String.Format("{0}() Stopped Recording ObjectID='{1}', Length={2}", callerName, Me.m_LineJoinSupport.LineJoinRecordingObjectID, Me.m_LineJoinSupport.LineJoinRecordingLength))
-        prvProtectedUpdateCallRecordingStatus(CInt(callID), TeamQCallRecordingStatus.Stopped, _createXmlElement("TempObjectID", Me.m_LineJoinSupport.LineJoinRecordingObjectID))
+        prvProtectedUpdateCallRecordingStatus(CInt(callID), TeamQCallRecordingStatus.Stopped, _createXmlElement("TempObjectID", Me.m_LineJoinSupport.LineJoinRecordingObjectID), callGuid)
     End Sub
 
     ''' <summary>

@@ -94,49 +94,73 @@ Public Class MainFormTests
         End Try
     End Sub
 
-    ' A callback taken with Dial (click to call, join) is joined and its recording starts; Stop asks for a
-    ' pause, which the join's monitor carries out, so the toolbar offers Resume. Hang up ends the join.
+    ' A callback taken with Dial (click to call, join) on a team without wrap-up is joined and its recording
+    ' starts and runs; Stop asks for a pause, which the join's monitor carries out, so the toolbar offers
+    ' Resume. Hang up ends the join, and the call's own recording keeps its segment and is Completed.
     <Fact>
     Public Sub JoinedCallbackRecordingPausesOnStop()
-        Dim exec = Sub(sql As String, value As Integer)
+        Dim exec = Function(sql As String, value As Integer)
                        Using cn As New SqlConnection(StandIns.DatabaseConnectionString), cmd As New SqlCommand(sql, cn)
                            cmd.Parameters.AddWithValue("@p0", value)
                            cn.Open()
-                           cmd.ExecuteNonQuery()
+                           Return cmd.ExecuteScalar()
                        End Using
-                   End Sub
+                   End Function
         StandIns.EnsureDatabase()
         exec("UPDATE SystemSettings SET ClickToCallEnabled = @p0, CallJoinEnabled = @p0", 1)
         exec("UPDATE Agents SET DialTransferType = @p0 WHERE AgentID = '1001'", TeamQTransferTypes.Join)
         exec("UPDATE Teams SET DefaultCallRecMode = @p0 WHERE TeamID = '10'", TeamQCallRecordingModes.OnDemand)
+        exec("UPDATE Teams SET AllowWrapup = @p0 WHERE TeamID = '10'", 0)
         Dim script As New TeamQScriptClient()
+        Dim presses As Integer = 0, declined As Boolean = False
         Try
             WithLoggedOnAgent(Sub(form, boxes)
                                   script.Startup(StandIns.DatabaseConnectionString)
                                   Dim callback As TeamQCall = script.CreateCall("10", New TeamQGridValue("5550283"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
                                   callback.Initialize()
                                   callback.RequestCallback(New TeamQGridValue("5550283"))
+                                  ' The callback is a call of its own, made from this one.
+                                  Dim own As Integer = CInt(exec("SELECT CallID FROM CallQueue WHERE ParentCallGUID = (SELECT GUID FROM CallQueue WHERE CallID = @p0)", callback.CallID))
                                   callback.Disconnect()
-                                  Dim row = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells("CallbackNumber").FormattedValue) = "5550283" AndAlso r.Cells("AssignedAgentID").FormattedValue.ToString() = "")
+                                  Dim row = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CInt(r.Cells("CallID").Value) = own)
                                   Pump(Function() row() IsNot Nothing, 15)
                                   form.DataGridViewCalls.CurrentCell = row().Cells("CallbackNumber")
                                   form.ToolStripButtonTakeCall.PerformClick()
                                   ' Under Mono a CX request the monitor makes from a pool thread waited 12 s in the desktop's
                                   ' trace when earlier tests had left this test host's pool busy.
-                                  Pump(Function() form.ToolStripButtonStopRec.Enabled, 60)
+                                  Pump(Function() form.ToolStripButtonStopRec.Enabled OrElse declined, 60)
+                                  Assert.False(declined, "Dial joined the callback")
+                                  Dim join = Function() DirectCast(GetType(MainForm).GetField("m_LineJoinSupport", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), CXLineJoinSupport)
+                                  ' The monitor's passes before Stop leave the recording running.
+                                  Pump(Function() False, 3)
+                                  Dim ranBeforeStop As Boolean = form.ToolStripButtonStopRec.Enabled AndAlso join() IsNot Nothing AndAlso Not join().LineJoinIsRecordingPaused
                                   form.ToolStripButtonStopRec.PerformClick()
                                   Pump(Function() form.ToolStripButtonStartRec.Text = "Resume", 30)
                                   Dim offered As String = form.ToolStripButtonStartRec.Text
+                                  Dim pausedOnStop As Boolean = join() IsNot Nothing AndAlso join().LineJoinIsRecordingPaused
                                   form.ToolStripButtonNextCall.PerformClick()
-                                  Dim joined = Function() GetType(MainForm).GetField("m_LineJoinSupport", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form) IsNot Nothing
-                                  Pump(Function() Not joined(), 30)
+                                  Pump(Function() join() Is Nothing, 30)
+                                  Assert.True(ranBeforeStop, "the recording ran until Stop")
                                   Assert.Equal("Resume", offered)
-                                  Assert.False(joined(), "the hang-up ended the join")
+                                  Assert.True(pausedOnStop, "Stop paused the join's recording")
+                                  Assert.True(join() Is Nothing, "the hang-up ended the join")
+                                  Assert.Contains("<Segment>", exec("SELECT Recording FROM CallRecordings WHERE CallID = @p0", own).ToString())
+                                  Assert.Equal(TeamQCallRecordingSessionStatus.Completed, CType(exec("SELECT SessionStatus FROM CallRecordings WHERE CallID = @p0", own), TeamQCallRecordingSessionStatus))
                               End Sub,
                               Function(f)
                                   Dim dialog = TryCast(f, MakeCallForm)
                                   If dialog Is Nothing Then Return False
-                                  If dialog.LineJoinSupport Is Nothing Then dialog.ButtonDial.PerformClick() Else dialog.ButtonSubmitResult.PerformClick()
+                                  ' Dial once, after this tick, so that a box it shows is answered; Submit once joined. A dialog
+                                  ' Dial did not join is closed, and the test fails.
+                                  presses += 1
+                                  If presses = 1 Then
+                                      dialog.BeginInvoke(New Action(AddressOf dialog.ButtonDial.PerformClick))
+                                  ElseIf presses = 2 AndAlso dialog.LineJoinSupport?.LineJoinStatus = JoinStatus.Joined Then
+                                      dialog.ButtonSubmitResult.PerformClick()
+                                  Else
+                                      declined = True
+                                      Return False
+                                  End If
                                   Return True
                               End Function)
         Finally
@@ -144,6 +168,7 @@ Public Class MainFormTests
             exec("UPDATE SystemSettings SET ClickToCallEnabled = @p0, CallJoinEnabled = @p0", 0)
             exec("UPDATE Agents SET DialTransferType = @p0 WHERE AgentID = '1001'", TeamQTransferTypes.Supervised)
             exec("UPDATE Teams SET DefaultCallRecMode = @p0 WHERE TeamID = '10'", TeamQCallRecordingModes.Disabled)
+            exec("UPDATE Teams SET AllowWrapup = @p0 WHERE TeamID = '10'", 1)
         End Try
     End Sub
 
