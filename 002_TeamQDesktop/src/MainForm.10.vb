@@ -817,12 +817,13 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Sets the recording buttons from the connected call: an Envision call follows the local
     ''' recorder, any other recorded call the recording status the server keeps for it. With no
-    ''' connected call, or a call not recorded, every button is off.
+    ''' connected call (in wrap-up too), or a call not recorded, every button is off.
     ''' </summary>
     Private Sub prvAdjustCallRecordingToolStripButtons()
         Dim recMode As TeamQCallRecordingModes = TeamQCallRecordingModes.None
         Dim recStatus As TeamQCallRecordingStatus = TeamQCallRecordingStatus.None
         Dim canRecord As Boolean = m_Agent IsNot Nothing AndAlso m_Agent.ConnectedCallID > 0 AndAlso m_CallQueueDataTable IsNot Nothing AndAlso
+            (m_Agent.Status = TeamQAgentStatus.Connected OrElse m_Agent.Status = TeamQAgentStatus.Making) AndAlso
             prvTrySelectCallRecSettings(m_Agent.ConnectedCallID, recMode, recStatus) AndAlso
             recMode <> TeamQCallRecordingModes.None AndAlso recMode <> TeamQCallRecordingModes.Disabled
 
