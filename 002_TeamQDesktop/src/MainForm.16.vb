@@ -452,11 +452,16 @@ Partial Public Class MainForm
                 retCallRecordingState = m_objDB.GetCallRecordingStatus(callGuid)
                 TeamQTrace.TraceVerbose(String.Format("_joinedCallbackMonitor() Pass {0} Status={1}", ctr, retCallRecordingState))
                 Select Case retCallRecordingState
-                    Case TeamQCallRecordingStatus.Recording_Pause_Requested : _joinProcessPauseRecording(callID)
-                    Case TeamQCallRecordingStatus.Recording_Resume_Requested : _joinProcessResumeRecording(callID)
-                    Case TeamQCallRecordingStatus.Recording_Remove_Requested : _joinProcessEraseRecording(callID)
-                    Case TeamQCallRecordingStatus.StopPending : _joinProcessStopRecording(callID)
-                    Case TeamQCallRecordingStatus.Recording_Requested : _joinProcessStartRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Pause_Requested
+                        _joinProcessPauseRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Resume_Requested
+                        _joinProcessResumeRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Remove_Requested
+                        _joinProcessEraseRecording(callID)
+                    Case TeamQCallRecordingStatus.StopPending
+                        _joinProcessStopRecording(callID)
+                    Case TeamQCallRecordingStatus.Recording_Requested
+                        _joinProcessStartRecording(callID)
                     Case TeamQCallRecordingStatus.Recording
                         Dim maxLength As Integer = m_objTQClient.SystemSettings.MaxCallRecSegmentLength
                         If maxLength > 0 AndAlso m_LineJoinSupport.LineJoinRecordingLength >= maxLength * 60000 Then _joinProcessRestartRecording(callID)

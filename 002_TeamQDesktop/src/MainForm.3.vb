@@ -645,8 +645,8 @@ Partial Public Class MainForm
             ToolStripCallRecording.RenderMode = ToolStripRenderMode.ManagerRenderMode
             StatusStrip.RenderMode = ToolStripRenderMode.ManagerRenderMode
         End If
-        ' Under Mono an auto-sized top panel is one row high once both tool strips would fit side by
-        ' side, so the Recording strip went under the tabs; unsized, the panel takes its rows' height.
+        ' Under Mono an auto-sized top panel is one row high once both tool strips would fit side
+        ' by side, so the Recording strip went under the tabs; unsized, it takes its rows' height.
         If Type.GetType("Mono.Runtime") IsNot Nothing Then ToolStripContainer1.TopToolStripPanel.AutoSize = False
 
         '//Set up Help.
