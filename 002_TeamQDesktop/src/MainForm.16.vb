@@ -461,7 +461,15 @@ Partial Public Class MainForm
                     Case TeamQCallRecordingStatus.StopPending
                         _joinProcessStopRecording(callID)
                     Case TeamQCallRecordingStatus.Recording_Requested
-                        _joinProcessStartRecording(callID)
+                        ' A Start the toolbar offered before it showed the join's recording
+                        ' asks for one that runs.
+                        If Not m_LineJoinSupport.LineJoinIsRecording Then
+                            _joinProcessStartRecording(callID)
+                        ElseIf m_LineJoinSupport.LineJoinIsRecordingPaused Then
+                            _joinProcessResumeRecording(callID)
+                        Else
+                            prvProtectedUpdateCallRecordingStatus(callID, TeamQCallRecordingStatus.Recording, Nothing)
+                        End If
                     Case TeamQCallRecordingStatus.Recording
                         Dim maxLength As Integer = m_objTQClient.SystemSettings.MaxCallRecSegmentLength
                         If maxLength > 0 AndAlso m_LineJoinSupport.LineJoinRecordingLength >= maxLength * 60000 Then _joinProcessRestartRecording(callID)

@@ -134,6 +134,9 @@ Public Class MainFormTests
                                   ' The monitor's passes before Stop leave the recording running.
                                   Pump(Function() False, 3)
                                   Dim ranBeforeStop As Boolean = form.ToolStripButtonStopRec.Enabled AndAlso join() IsNot Nothing AndAlso Not join().LineJoinIsRecordingPaused
+                                  ' A Start pressed before the toolbar showed the recording asks for the one that runs.
+                                  exec("UPDATE CallRecordings SET RecStatus = 3 WHERE CallID = @p0", own)
+                                  Pump(Function() CInt(exec("SELECT RecStatus FROM CallRecordings WHERE CallID = @p0", own)) = TeamQCallRecordingStatus.Recording, 30)
                                   form.ToolStripButtonStopRec.PerformClick()
                                   Pump(Function() form.ToolStripButtonStartRec.Text = "Resume", 30)
                                   Dim offered As String = form.ToolStripButtonStartRec.Text
