@@ -111,6 +111,13 @@ Public Class CXService
     Public Sub New(dataFolder As String, listenAddress As String)
         _config = XElement.Load(Path.Combine(dataFolder, "mailboxes.xml"))
         _recordingsFolder = Path.Combine(dataFolder, "recordings")
+        ' Object IDs go on after those of the recordings kept by earlier runs: a server never repeats one.
+        If Directory.Exists(_recordingsFolder) Then
+            For Each f As String In Directory.EnumerateFiles(_recordingsFolder, "*.wav", SearchOption.AllDirectories)
+                Dim id As Long
+                If Long.TryParse(Path.GetFileNameWithoutExtension(f), id) Then _lastObjectID = Math.Max(_lastObjectID, id)
+            Next
+        End If
         _listenAddress = listenAddress
         Dim started As Long = UnixNow()
         For Each n As XElement In _config.<Nodes>.<Node>
