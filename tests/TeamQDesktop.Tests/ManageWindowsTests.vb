@@ -708,6 +708,13 @@ Public Class ManageWindowsTests
         Pump()
     End Sub
 
+    ' Clicks an enabled button as the user does: it takes the focus first, which ends a grid's edit.
+    Private Shared Sub ClickWithItsFocus(button As Button)
+        button.Focus()
+        Assert.True(button.Enabled)
+        Click(button)
+    End Sub
+
     ' Teams: a member and a team's busy code, each deleted by row header and Delete while another
     ' row's key cell is clicked, are gone after one Accept (Mono's grid opened an editor on the row
     ' that took the deleted row's place, with the next row's key, which it committed as Accept took
@@ -736,10 +743,7 @@ Public Class ManageWindowsTests
             form.TabControlTeamMembers.SelectedTab = form.TabPageBusyCodes
             Pump()
             DeleteFirstRowBesideAKeyCell(form.DataGridViewBusyCodes, "Code")
-            ' Accept takes the focus as it is clicked, which ends the grid's edit.
-            form.ButtonAccept.Focus()
-            Assert.True(form.ButtonAccept.Enabled)
-            Click(form.ButtonAccept)
+            ClickWithItsFocus(form.ButtonAccept)
         End Using
         Assert.Empty(m_messages)
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE TeamGUID = @p0", team)))
@@ -763,9 +767,7 @@ Public Class ManageWindowsTests
             agents.Position = agents.Find("AgentID", "4711")
             Pump()
             DeleteFirstRowBesideAKeyCell(form.DataGridViewMemberships, "TeamID")
-            form.ButtonAccept.Focus()
-            Assert.True(form.ButtonAccept.Enabled)
-            Click(form.ButtonAccept)
+            ClickWithItsFocus(form.ButtonAccept)
         End Using
         Assert.Empty(m_messages)
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM Memberships WHERE AgentGUID = @p0", agent)))
@@ -788,9 +790,7 @@ Public Class ManageWindowsTests
             codes.Position = codes.Find("Code", 77)
             Pump()
             DeleteFirstRowBesideAKeyCell(form.DataGridViewAssignments, "TeamID")
-            form.ButtonAccept.Focus()
-            Assert.True(form.ButtonAccept.Enabled)
-            Click(form.ButtonAccept)
+            ClickWithItsFocus(form.ButtonAccept)
         End Using
         Assert.Empty(m_messages)
         Assert.Equal(2, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes WHERE BusyCodeGUID = @p0", code)))
