@@ -337,8 +337,8 @@ Partial Public Class MainForm
     ''' m_DataRefreshSem, waiting at most DATA_SEM_WAIT. On timeout the update is dropped with a
     ''' warning and nothing is thrown. A CallID with no matching Guid is skipped silently. Release
     ''' sits in Finally and is reached only after a successful Wait, so the count stays balanced.
-    ''' A joined call's monitor gives its call's Guid as CallGuid, which stands once the call left the
-    ''' grid (a team without wrap-up).
+    ''' A joined call's monitor gives its call's Guid as CallGuid, which stands once the call left
+    ''' the grid (a team without wrap-up).
     ''' </summary>
     Private Sub prvProtectedSetCallRecordingDeleted(CallID As Integer)
         TeamQTrace.TraceDebug(System.Reflection.MethodBase.GetCurrentMethod.Name)
@@ -490,7 +490,7 @@ Partial Public Class MainForm
         If (Me.m_LineJoinSupport IsNot Nothing) Then
             If (Me.m_LineJoinSupport.LineJoinIsRecording) Then
                 _joinProcessStopRecording(CInt(callID),
-                           "_joinProcessJoinedCallEnded", callGuid)
+                           callGuid, "_joinProcessJoinedCallEnded")
             End If
             prvProtectedUpdateCallRecordingSessionStatus(CInt(callID), TeamQCallRecordingSessionStatus.Completed, callGuid)
             prvUpdateCallRecordIntegerValue(Me.m_Agent.ConnectedCallID, "RecSessionStatus", TeamQCallRecordingSessionStatus.Completed)
@@ -550,7 +550,7 @@ Partial Public Class MainForm
     ''' Passing False keeps the recording. Its object ID goes to the server as a TempObjectID
     ''' element with the Stopped status.
     ''' </summary>
-    Private Sub _joinProcessStopRecording(ByVal callID As Integer, <System.Runtime.CompilerServices.CallerMemberNameAttribute()> Optional ByVal callerName As String = "", Optional ByVal callGuid As Guid = Nothing)
+    Private Sub _joinProcessStopRecording(ByVal callID As Integer, Optional ByVal callGuid As Guid = Nothing, <System.Runtime.CompilerServices.CallerMemberNameAttribute()> Optional ByVal callerName As String = "")
         TeamQTrace.TraceDebug(String.Format("{0}() Stopping call recording", callerName))
         Me.m_LineJoinSupport.LineJoinRecordingStop(False)
         TeamQTrace.TraceVerbose(String.Format("{0}() Stopped Recording ObjectID='{1}', Length={2}", callerName, Me.m_LineJoinSupport.LineJoinRecordingObjectID, Me.m_LineJoinSupport.LineJoinRecordingLength))

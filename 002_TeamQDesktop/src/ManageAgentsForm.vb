@@ -303,7 +303,8 @@ Public Class ManageAgentsForm
         If Not ClientFormGlobals.StoreComboCellChoice(DataGridViewAgents, e) Then
             MessageBox.Show(e.Exception.Message & vbCrLf & " (Col " & e.ColumnIndex.ToString & ", Row " & e.RowIndex.ToString & ")", "Data Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
-        ' Cancelling the edit puts back the cell's previous value, or keeps the Id just stored.
+        ' Cancelling the edit puts back the cell's previous value.
+        ' A choice just stored stays: its Id is in the cell.
         If DataGridViewAgents.IsCurrentCellInEditMode Then
             'Cancel edit to avoid triggering cell leave event with possible infinite loop
             DataGridViewAgents.CancelEdit()
@@ -336,14 +337,14 @@ Public Class ManageAgentsForm
     ''' <summary>
     ''' Mono's grid raises no UserDeletingRow on Delete; the key runs its checks first.
     ''' </summary>
-    Private Sub DataGridViewAgents_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewAgents.KeyDown
+    Private Sub DataGridViewAgents_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewAgents.KeyDown
         ' The buttons are worked out again once the grid has removed the rows.
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewAgents, e, AddressOf DataGridViewAgents_UserDeletingRow) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     ''' <summary>
     ''' Delete in the memberships grid, as in the agents grid; it has no checks of its own.
     ''' </summary>
-    Private Sub DataGridViewMemberships_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewMemberships.KeyDown
+    Private Sub DataGridViewMemberships_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DataGridViewMemberships.KeyDown
         If ClientFormGlobals.CheckRowsDeletedByKey(DataGridViewMemberships, e, Nothing) Then BeginInvoke(New MethodInvoker(AddressOf prvSetButtonStates))
     End Sub
     ''' <summary>

@@ -136,7 +136,9 @@ Public Class MainFormTests
                                   Dim ranBeforeStop As Boolean = form.ToolStripButtonStopRec.Enabled AndAlso join() IsNot Nothing AndAlso Not join().LineJoinIsRecordingPaused
                                   ' A Start pressed before the toolbar showed the recording asks for the one that runs.
                                   exec("UPDATE CallRecordings SET RecStatus = 3 WHERE CallID = @p0", own)
-                                  Pump(Function() CInt(exec("SELECT RecStatus FROM CallRecordings WHERE CallID = @p0", own)) = TeamQCallRecordingStatus.Recording, 30)
+                                  Dim recording = Function() CInt(exec("SELECT RecStatus FROM CallRecordings WHERE CallID = @p0", own)) = TeamQCallRecordingStatus.Recording
+                                  Pump(recording, 30)
+                                  Dim metAsItRuns As Boolean = recording()
                                   form.ToolStripButtonStopRec.PerformClick()
                                   Pump(Function() form.ToolStripButtonStartRec.Text = "Resume", 30)
                                   Dim offered As String = form.ToolStripButtonStartRec.Text
@@ -144,6 +146,7 @@ Public Class MainFormTests
                                   form.ToolStripButtonNextCall.PerformClick()
                                   Pump(Function() join() Is Nothing, 30)
                                   Assert.True(ranBeforeStop, "the recording ran until Stop")
+                                  Assert.True(metAsItRuns, "the Start request was met by the recording that runs")
                                   Assert.Equal("Resume", offered)
                                   Assert.True(pausedOnStop, "Stop paused the join's recording")
                                   Assert.True(join() Is Nothing, "the hang-up ended the join")
