@@ -207,7 +207,7 @@ Partial Public Class ManageTeamsForm
         ' Mono's binding source neither reads the bound controls as the edit ends nor raises
         ' CurrentItemChanged for it: there the check box's value is written first, as the combo
         ' boxes below write theirs, and the buttons are worked out after.
-        Dim onMono = Type.GetType("Mono.Runtime") IsNot Nothing
+        Dim onMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
         If onMono Then CType(sender, CheckBox).DataBindings.Item(0).WriteValue()
         m_TeamsBindingSource.EndEdit()
         If onMono Then prvSetButtonStates()
@@ -277,11 +277,13 @@ Partial Public Class ManageTeamsForm
         ' Mono's grids put a filtered list's position on their new-row placeholder and start a
         ' blank row there; the placeholders are off until the filters are set. Under Mono an edit
         ' still open in either grid is ended first, while its row is still listed: Mono's grid
-        ' would commit it into the newly filtered list.
+        ' would commit it into the newly filtered list. Nor may either keep its current cell, on
+        ' which Mono's grid would open an editor in the newly filtered first row.
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             DataGridViewMembers.EndEdit()
             DataGridViewBusyCodes.EndEdit()
         End If
+        ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewMembers, DataGridViewBusyCodes)
         DataGridViewMembers.AllowUserToAddRows = False
         DataGridViewBusyCodes.AllowUserToAddRows = False
         prvSetMembersFilter()

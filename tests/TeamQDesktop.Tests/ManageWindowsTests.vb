@@ -816,6 +816,40 @@ Public Class ManageWindowsTests
         Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM BusyCodes WHERE Code = 77")))
     End Sub
 
+    ' Teams: with a code cell of a team clicked, a click onto a team whose first busy-code row is the
+    ' leftover of a code deleted in the busy codes window shows that team's codes, then the next
+    ' team's (Mono's grid kept its cell and opened an editor on the leftover row: a Data Error, the
+    ' wrong rows, then an index out of range).
+    <Fact>
+    Public Sub TeamWithADeletedCodesAssignmentIsShownAfterACodeCellIsClicked()
+        For Each id In {"71", "72"}
+            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
+        Next
+        For Each code In {77, 78}
+            Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, @p1, 'Training', 1)", Guid.NewGuid(), code)
+        Next
+        For Each assignment In {"71 77", "71 1", "71 78", "72 1", "72 78"}
+            Scalar("INSERT INTO TeamBusyCodes (GUID, TeamGUID, BusyCodeGUID, Enabled) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = @p1), (SELECT GUID FROM BusyCodes WHERE Code = @p2), 1)", Guid.NewGuid(), assignment.Split(" "c)(0), CInt(assignment.Split(" "c)(1)))
+        Next
+        ' The busy codes window deletes the code alone; its assignments stay.
+        Scalar("DELETE FROM BusyCodes WHERE Code = 77")
+        Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim teams = form.DataGridViewTeams
+            Dim codes = form.DataGridViewBusyCodes
+            Dim shownCodes = Function() codes.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells("Code").Value)).ToArray()
+            form.TabControlTeamMembers.SelectedTab = form.TabPageBusyCodes
+            Pump()
+            codes.CurrentCell = codes.Rows(0).Cells("Code")
+            ClickCurrentCell(codes)
+            For Each team In {"71", "72"}
+                teams.CurrentCell = teams.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = team).Cells("TeamID")
+                Pump()
+                Assert.Equal(If(team = "71", {"", "1", "78"}, {"1", "78"}), shownCodes())
+            Next
+        End Using
+        Assert.Empty(m_messages)
+    End Sub
+
     ' Teams: a team setting's check box ticked off with one click turns Accept on and is saved
     ' (Mono's binding source ended the edit without reading the check box, and said nothing).
     <Fact>
