@@ -100,6 +100,7 @@ Partial Public Class ManageQueuesForm
         ' The data source is assigned last, after the columns exist, so each column binds by its
         ' DataPropertyName.
         DataGridViewPhraseCatalog.DataSource = m_PhraseCatalogBindingSource
+        ClientFormGlobals.KeepOneNewRow(DataGridViewPhraseCatalog, AddressOf prvSetButtonStates)
 
     End Sub
 

@@ -416,6 +416,33 @@ Public Class ManageQueuesFormTests
         Assert.Equal(saved, phrases(f2))
     End Sub
 
+    ' A phrase typed into the catalog's new row and rejected, then another typed there: Mono's grid kept the second in
+    ' the placeholder's editor, Accept stayed off and leaving the cell threw. The second is saved, and no blank phrase.
+    <Fact>
+    Public Sub APhraseTypedIntoTheCatalogAfterARejectIsSaved()
+        Dim names = {"Typed" & NewQueueID(), "Typed" & NewQueueID()}
+        Dim f = Open()
+        OpenTab(f, "TabPagePhraseCatalog")
+        Dim catalog = DirectCast(Member(f, "DataGridViewPhraseCatalog"), DataGridView)
+        For Each name In names
+            catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
+            Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+            Application.DoEvents()
+            ' The typing opens the editor where the click left none.
+            catalog.BeginEdit(True)
+            catalog.EditingControl.Text = name
+            ' Tab to the Description.
+            catalog.CurrentCell = catalog.CurrentRow.Cells("Description")
+            Application.DoEvents()
+            If name Is names(0) Then Run(f, "ButtonReject_Click", f, EventArgs.Empty)
+        Next
+        Assert.True(DirectCast(Member(f, "ButtonAccept"), Button).Enabled)
+        Run(f, "ButtonAccept_Click", f, EventArgs.Empty)
+        Assert.Empty(m_messages)
+        Dim saved = Rows(Open(), "m_PhraseCatalogDataTable", "PhraseName IN ('" & String.Join("', '", names) & "') OR PhraseName = '' OR PhraseName IS NULL")
+        Assert.Equal({names(1)}, saved.Select(Function(p) CStr(p("PhraseName"))))
+    End Sub
+
     ' A row the grid committed blank gets the editor's message and is not saved.
     <Fact>
     Public Sub ABlankQueueIsNotSaved()
