@@ -657,7 +657,7 @@ Module ClientFormGlobals
     ''' there, whose row goes next. A window's Reject calls this for its grids before RejectChanges:
     ''' under Mono their current cells are cleared, as the Delete key's checks do, and again as
     ''' each row goes, and no editor opens until the Reject is done; Windows' grid needs nothing.
-    ''' The busy codes window calls it too before it filters its assignments grid anew.
+    ''' The busy codes and teams windows call it too before they filter their grids anew.
     ''' </summary>
     Friend Sub LeaveRowsBeforeReject(ByVal ParamArray grids As DataGridView())
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
