@@ -424,6 +424,13 @@ Public Class ManageWindowsTests
     End Sub
 
     ' Pumps the window's events, as its message loop does between a user's keys.
+    ' Teams 71 and 72, beside the seed's team 10.
+    Private Shared Sub AddTestTeams()
+        For Each id In {"71", "72"}
+            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
+        Next
+    End Sub
+
     Private Shared Sub Pump()
         For i = 1 To 5
             Application.DoEvents()
@@ -542,9 +549,7 @@ Public Class ManageWindowsTests
     ' one, and Reject moved its cell onto the next added row as it removed the first).
     <Fact>
     Public Sub TwoTeamsTypedIntoTheNewRowAreRejected()
-        For Each id In {"71", "72"}
-            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
-        Next
+        AddTestTeams()
         Using form = Shown(New ManageTeamsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
             Dim grid = form.DataGridViewTeams
             Dim teams = DirectCast(grid.DataSource, BindingSource)
@@ -756,9 +761,7 @@ Public Class ManageWindowsTests
     Public Sub MembershipDeletedBesideAKeyCellIsSaved()
         Dim agent As Guid = Guid.NewGuid()
         Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, '4711', 'Test Agent', 0)", agent)
-        For Each id In {"71", "72"}
-            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
-        Next
+        AddTestTeams()
         For Each id In {"10", "71", "72"}
             Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = @p1), @p2)", Guid.NewGuid(), id, agent)
         Next
@@ -779,9 +782,7 @@ Public Class ManageWindowsTests
     Public Sub AssignmentDeletedBesideAKeyCellIsSaved()
         Dim code As Guid = Guid.NewGuid()
         Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, 77, 'Training', 1)", code)
-        For Each id In {"71", "72"}
-            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
-        Next
+        AddTestTeams()
         For Each id In {"10", "71", "72"}
             Scalar("INSERT INTO TeamBusyCodes (GUID, TeamGUID, BusyCodeGUID, Enabled) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = @p1), @p2, 1)", Guid.NewGuid(), id, code)
         Next
@@ -822,9 +823,7 @@ Public Class ManageWindowsTests
     ' wrong rows, then an index out of range).
     <Fact>
     Public Sub TeamWithADeletedCodesAssignmentIsShownAfterACodeCellIsClicked()
-        For Each id In {"71", "72"}
-            Scalar("INSERT INTO Teams (GUID, TeamID, TeamName) VALUES (@p0, @p1, 'Test Team')", Guid.NewGuid(), id)
-        Next
+        AddTestTeams()
         For Each code In {77, 78}
             Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, @p1, 'Training', 1)", Guid.NewGuid(), code)
         Next
