@@ -423,7 +423,6 @@ Public Class ManageWindowsTests
         Assert.Equal("False", XElement.Parse(Settings.CallsGridColumnSettings).Element("Column").Element("Visible").Value)
     End Sub
 
-    ' Pumps the window's events, as its message loop does between a user's keys.
     ' Teams 71 and 72, beside the seed's team 10.
     Private Shared Sub AddTestTeams()
         For Each id In {"71", "72"}
@@ -431,6 +430,7 @@ Public Class ManageWindowsTests
         Next
     End Sub
 
+    ' Pumps the window's events, as its message loop does between a user's keys.
     Private Shared Sub Pump()
         For i = 1 To 5
             Application.DoEvents()
