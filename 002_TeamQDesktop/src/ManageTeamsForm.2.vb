@@ -278,10 +278,14 @@ Partial Public Class ManageTeamsForm
         ' blank row there; the placeholders are off until the filters are set. Under Mono an edit
         ' still open in either grid is ended first, while its row is still listed: Mono's grid
         ' would commit it into the newly filtered list. Nor may either keep its current cell, on
-        ' which Mono's grid would open an editor in the newly filtered first row.
+        ' which Mono's grid would open an editor in the newly filtered first row. Nor may the codes
+        ' grid stay in the edit-on-enter mode a code cell click set: as its new row is entered,
+        ' Mono's grid opens an editor on that first row and writes it back, a blank Code into a
+        ' deleted code's leftover assignment (a Data Error, and the new row's code is lost).
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             DataGridViewMembers.EndEdit()
             DataGridViewBusyCodes.EndEdit()
+            DataGridViewBusyCodes.EditMode = DataGridViewEditMode.EditOnKeystrokeOrF2
         End If
         ClientFormGlobals.LeaveRowsBeforeReject(DataGridViewMembers, DataGridViewBusyCodes)
         DataGridViewMembers.AllowUserToAddRows = False

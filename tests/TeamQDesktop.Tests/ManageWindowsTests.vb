@@ -820,14 +820,16 @@ Public Class ManageWindowsTests
     ' Teams: with a code cell of a team clicked, a click onto a team whose first busy-code row is the
     ' leftover of a code deleted in the busy codes window shows that team's codes, then the next
     ' team's (Mono's grid kept its cell and opened an editor on the leftover row: a Data Error, the
-    ' wrong rows, then an index out of range).
+    ' wrong rows, then an index out of range). A code added to the new row of that next team, which
+    ' holds the leftover alone, is saved (Mono's grid, still in the mode the click set, opened an
+    ' editor on the leftover row as the new row was entered: two Data Errors, and the code was lost).
     <Fact>
     Public Sub TeamWithADeletedCodesAssignmentIsShownAfterACodeCellIsClicked()
         AddTestTeams()
         For Each code In {77, 78}
             Scalar("INSERT INTO BusyCodes (GUID, Code, Description, Enabled) VALUES (@p0, @p1, 'Training', 1)", Guid.NewGuid(), code)
         Next
-        For Each assignment In {"71 77", "71 1", "71 78", "72 1", "72 78"}
+        For Each assignment In {"71 77", "71 1", "71 78", "72 77"}
             Scalar("INSERT INTO TeamBusyCodes (GUID, TeamGUID, BusyCodeGUID, Enabled) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = @p1), (SELECT GUID FROM BusyCodes WHERE Code = @p2), 1)", Guid.NewGuid(), assignment.Split(" "c)(0), CInt(assignment.Split(" "c)(1)))
         Next
         ' The busy codes window deletes the code alone; its assignments stay.
@@ -843,10 +845,17 @@ Public Class ManageWindowsTests
             For Each team In {"71", "72"}
                 teams.CurrentCell = teams.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("TeamID").Value) = team).Cells("TeamID")
                 Pump()
-                Assert.Equal(If(team = "71", {"", "1", "78"}, {"1", "78"}), shownCodes())
+                Assert.Equal(If(team = "71", {"", "1", "78"}, {""}), shownCodes())
             Next
+            codes.CurrentCell = codes.Rows(codes.NewRowIndex).Cells("Code")
+            ClickCurrentCell(codes)
+            Pump()
+            codes.CurrentRow.Cells("Code").Value = 78
+            Click(form.ButtonAccept)
         End Using
         Assert.Empty(m_messages)
+        Assert.Equal(1, CInt(Scalar("SELECT COUNT(*) FROM TeamBusyCodes INNER JOIN BusyCodes ON BusyCodes.GUID = TeamBusyCodes.BusyCodeGUID " &
+                                    "INNER JOIN Teams ON Teams.GUID = TeamBusyCodes.TeamGUID WHERE TeamID = '72' AND Code = 78")))
     End Sub
 
     ' Teams: a team setting's check box ticked off with one click turns Accept on and is saved
