@@ -93,7 +93,12 @@ Partial Public Class ManageQueuesForm
             With .Columns
                 .Add(PhraseNameColumn)
                 .Add(DescriptionColumn)
-                .Add(GUIDColumn)
+                ' Mono's grid, on Tab from the Description, moves to the next column though it is
+                ' hidden and, finding no shown one after it, leaves no current cell: the next letter
+                ' runs the type-to-search and the typing goes over the phrase it finds. Under Mono
+                ' this column is left out (TableNewRow gives a new row its GUID; no code reads the
+                ' cell), so Tab goes on to the next row, as in Windows' grid, which skips it.
+                If Type.GetType("Mono.Runtime") Is Nothing Then .Add(GUIDColumn)
             End With
         End With
 

@@ -443,6 +443,32 @@ Public Class ManageQueuesFormTests
         Assert.Equal({names(1)}, saved.Select(Function(p) CStr(p("PhraseName"))))
     End Sub
 
+    ' Two phrases typed into the catalog's new row by keys alone, Tab between the cells: Mono's grid took Tab off
+    ' the Description onto the hidden GUID column and kept no current cell, so the next letter ran the type-to-search
+    ' and the second phrase went over the first. Both are saved.
+    <Fact>
+    Public Sub TwoPhrasesTypedWithTabIntoTheCatalogAreBothSaved()
+        Dim names = {"Key" & NewQueueID(), "Key" & NewQueueID()}
+        Dim f = Open()
+        OpenTab(f, "TabPagePhraseCatalog")
+        Dim catalog = DirectCast(Member(f, "DataGridViewPhraseCatalog"), DataGridView)
+        catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
+        Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+        Dim typed = {names(0), "Alpha desc", names(1), "Beta desc"}
+        For Each typing In typed
+            ' Tab to the next cell, which stays current; the typing opens its editor.
+            If typing IsNot typed(0) Then GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(catalog, {Keys.Tab})
+            Application.DoEvents()
+            Assert.NotNull(catalog.CurrentCell)
+            catalog.BeginEdit(True)
+            catalog.EditingControl.Text = typing
+        Next
+        Run(f, "ButtonAccept_Click", f, EventArgs.Empty)
+        Assert.Empty(m_messages)
+        Dim saved = Rows(Open(), "m_PhraseCatalogDataTable", "PhraseName IN ('" & String.Join("', '", names) & "') OR PhraseName = '' OR PhraseName IS NULL")
+        Assert.Equal({names(0) & "=Alpha desc", names(1) & "=Beta desc"}.OrderBy(Function(p) p), saved.Select(Function(p) CStr(p("PhraseName")) & "=" & p("Description").ToString).OrderBy(Function(p) p))
+    End Sub
+
     ' A row the grid committed blank gets the editor's message and is not saved.
     <Fact>
     Public Sub ABlankQueueIsNotSaved()
