@@ -677,6 +677,33 @@ Module ClientFormGlobals
     End Sub
 
     ''' <summary>
+    ''' Mono's grid never marks its current cell dirty: a click on a check box cell ticks it in the
+    ''' cell's edit but raises no CurrentCellDirtyStateChanged (IsCurrentCellDirty stays False; its
+    ''' NotifyCurrentCellDirty only repaints the cell), so the windows' handlers of that event, which
+    ''' turn Accept and Reject on or commit the cell, did not run, and the tick reached the row only
+    ''' as the row was left. A window calls this once with its grids that hold check box cells: under
+    ''' Mono, a click that ticks such a cell raises the event with the cell marked dirty while the
+    ''' handlers run, as Windows' grid does (Mono's grid reads the mark nowhere else, so it is
+    ''' cleared after); Accept's EndEdit then commits the tick, and Reject takes it back with the
+    ''' other changes. Windows' grid raises the event itself.
+    ''' </summary>
+    Friend Sub RaiseDirtyOnCheckBoxClick(ByVal ParamArray grids As DataGridView())
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return
+        Dim dirty = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim clicked As DataGridViewCellEventHandler =
+            Sub(sender As Object, e As DataGridViewCellEventArgs)
+                Dim grid = DirectCast(sender, DataGridView)
+                If Not TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell OrElse Not grid.IsCurrentCellInEditMode Then Return
+                dirty.SetValue(grid, True)
+                GetType(DataGridView).GetMethod("OnCurrentCellDirtyStateChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {EventArgs.Empty})
+                dirty.SetValue(grid, False)
+            End Sub
+        For Each grid In grids
+            AddHandler grid.CellContentClick, clicked
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Mono's grid writes a cell's value back when its editor is left without an edit, and its
     ''' binding manager writes a window's bound controls back into the current row, so a row counts
     ''' as changed though it holds the values it was loaded with: the status reads changes pending,

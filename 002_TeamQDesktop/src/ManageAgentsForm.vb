@@ -130,6 +130,7 @@ Public Class ManageAgentsForm
             ' The filter needs both binding sources, so it can only be set after both grids are
             ' initialised.
             prvSetMembershipsFilter()
+            ClientFormGlobals.RaiseDirtyOnCheckBoxClick(DataGridViewMemberships)
 
             prvInitializeTeamsDataTable()
 

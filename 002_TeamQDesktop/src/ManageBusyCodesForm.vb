@@ -153,6 +153,7 @@ Public Class ManageBusyCodesForm
 
             'Set the filter on the Team Assignments grid based on the currently selected Busy Codes grid row
             prvSetAssignmentsFilter()
+            ClientFormGlobals.RaiseDirtyOnCheckBoxClick(DataGridViewBusyCodes, DataGridViewAssignments)
 
             'Put both data sources in a dataset so we can track pending changes
             m_BusyCodesFormDataSet = New DataSet

@@ -155,6 +155,7 @@ Partial Public Class ManageRecordingsForm
       '--Setup Call Recording Grid Controls--
       'Format DataGrid  
       prvConfigureCallRecGrid()
+      ClientFormGlobals.RaiseDirtyOnCheckBoxClick(DataGridViewCallRecordings)
 
       'Set the previous date range to a Date Range of Today
       m_PriorCallRecDateRangeIndex = 0   'Today

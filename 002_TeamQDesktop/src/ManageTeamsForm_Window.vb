@@ -179,6 +179,7 @@ Partial Public Class ManageTeamsForm
             prvInitializeCodesDataTable()
             prvInitializeBusyCodesGrid()
             prvSetAssignmentsFilter()
+            ClientFormGlobals.RaiseDirtyOnCheckBoxClick(DataGridViewTeams, DataGridViewMembers, DataGridViewBusyCodes)
 
             ' The data set is built only after the three editable tables exist. Only these three
             ' tables count toward HasChanges and HasErrors; the agents and codes lookup tables are

@@ -525,6 +525,29 @@ Public Class ManageWindowsTests
         Assert.Equal(1, CInt(Scalar("SELECT Enabled FROM BusyCodes WHERE Code = 1")))
     End Sub
 
+    ' Agents: a membership's ReceiveCalls check box ticked with one click turns Accept on, and
+    ' Accept saves it (Mono's grid raised no CurrentCellDirtyStateChanged, so Accept stayed off).
+    <Fact>
+    Public Sub MembershipCheckBoxTickedWithOneClickIsSaved()
+        Dim agent As Guid = Guid.NewGuid()
+        Scalar("INSERT INTO Agents (GUID, AgentID, AgentName, Status) VALUES (@p0, '4711', 'Test Agent', 0)", agent)
+        Scalar("INSERT INTO Memberships (GUID, TeamGUID, AgentGUID, ReceiveCalls) VALUES (@p0, (SELECT GUID FROM Teams WHERE TeamID = '10'), @p1, 0)", Guid.NewGuid(), agent)
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim agents = DirectCast(form.DataGridViewAgents.DataSource, BindingSource)
+            agents.Position = agents.Find("AgentID", "4711")
+            Pump()
+            Dim grid = form.DataGridViewMemberships
+            Dim box = grid.GetCellDisplayRectangle(grid.Columns("ReceiveCalls").Index, 0, False)
+            ' The left button's down and up messages in the middle of the cell, on its check box.
+            For Each msg In {&H201, &H202}
+                Dim args As Object() = {Message.Create(grid.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr((box.Y + box.Height \ 2) << 16 Or (box.X + box.Width \ 2)))}
+                GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, args)
+            Next
+            ClickWithItsFocus(form.ButtonAccept)
+        End Using
+        Assert.Equal(1, CInt(Scalar("SELECT ReceiveCalls FROM Memberships WHERE AgentGUID = @p0", agent)))
+    End Sub
+
     ' Teams: a team typed into the grid's new row and then rejected is gone, with no blank row
     ' (Mono's grid started one as Reject removed the row its current cell was on).
     <Fact>
