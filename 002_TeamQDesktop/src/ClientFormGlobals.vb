@@ -690,12 +690,13 @@ Module ClientFormGlobals
     Friend Sub RaiseDirtyOnCheckBoxClick(ByVal ParamArray grids As DataGridView())
         If Type.GetType("Mono.Runtime") Is Nothing Then Return
         Dim dirty = GetType(DataGridView).GetField("isCurrentCellDirty", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim raise = GetType(DataGridView).GetMethod("OnCurrentCellDirtyStateChanged", BindingFlags.Instance Or BindingFlags.NonPublic)
         Dim clicked As DataGridViewCellEventHandler =
             Sub(sender As Object, e As DataGridViewCellEventArgs)
                 Dim grid = DirectCast(sender, DataGridView)
                 If Not TypeOf grid.CurrentCell Is DataGridViewCheckBoxCell OrElse Not grid.IsCurrentCellInEditMode Then Return
                 dirty.SetValue(grid, True)
-                GetType(DataGridView).GetMethod("OnCurrentCellDirtyStateChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {EventArgs.Empty})
+                raise.Invoke(grid, {EventArgs.Empty})
                 dirty.SetValue(grid, False)
             End Sub
         For Each grid In grids

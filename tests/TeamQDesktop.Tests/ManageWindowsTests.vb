@@ -81,6 +81,14 @@ Public Class ManageWindowsTests
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, grid.CurrentCell.RowIndex)})
     End Sub
 
+    ' Sends the control the left button's down and up messages at x, y, as a click sends them.
+    Private Shared Sub ClickAt(control As Control, x As Integer, y As Integer)
+        For Each msg In {&H201, &H202}
+            Dim args As Object() = {Message.Create(control.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr(y << 16 Or x))}
+            GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, args)
+        Next
+    End Sub
+
     ' Presses Delete in the grid, on the rows selected as they are.
     Private Shared Sub PressDeleteKey(grid As DataGridView)
         GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Delete)})
@@ -538,11 +546,8 @@ Public Class ManageWindowsTests
             Pump()
             Dim grid = form.DataGridViewMemberships
             Dim box = grid.GetCellDisplayRectangle(grid.Columns("ReceiveCalls").Index, 0, False)
-            ' The left button's down and up messages in the middle of the cell, on its check box.
-            For Each msg In {&H201, &H202}
-                Dim args As Object() = {Message.Create(grid.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr((box.Y + box.Height \ 2) << 16 Or (box.X + box.Width \ 2)))}
-                GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, args)
-            Next
+            ' In the middle of the cell, on its check box.
+            ClickAt(grid, box.X + box.Width \ 2, box.Y + box.Height \ 2)
             ClickWithItsFocus(form.ButtonAccept)
         End Using
         Assert.Equal(1, CInt(Scalar("SELECT ReceiveCalls FROM Memberships WHERE AgentGUID = @p0", agent)))
@@ -889,11 +894,7 @@ Public Class ManageWindowsTests
             Dim teams = DirectCast(form.DataGridViewTeams.DataSource, BindingSource)
             teams.Position = teams.Find("TeamID", "10")
             Pump()
-            ' The left button's down and up messages, as a click sends them.
-            For Each msg In {&H201, &H202}
-                Dim args As Object() = {Message.Create(form.CheckBoxAllowWrapup.Handle, msg, New IntPtr(If(msg = &H201, 1, 0)), New IntPtr(5 << 16 Or 5))}
-                GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.CheckBoxAllowWrapup, args)
-            Next
+            ClickAt(form.CheckBoxAllowWrapup, 5, 5)
             Assert.True(form.ButtonAccept.Enabled)
             Click(form.ButtonAccept)
         End Using
