@@ -708,8 +708,8 @@ Partial Public Class ManageRecordingsForm
 #End Region
 
     ''' <summary>
-    ''' Requires m_CallRecBindingSource.Current to be a DataRowView with these columns. A DBNull
-    ''' value makes CStr or CDate throw.
+    ''' Requires m_CallRecBindingSource.Current to be a DataRowView with these columns. A call put
+    ''' straight into a team has no queue: its DBNull QueueID and QueueName give empty text.
     ''' </summary>
     Private Function _getProposedFileNameForCurrentRecord() As String
         TeamQTrace.TraceVerbose(MethodBase.GetCurrentMethod().Name)
@@ -723,8 +723,8 @@ Partial Public Class ManageRecordingsForm
         Dim agentName As String = CStr(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("AgentName"))
         Dim teamID As String = CStr(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("TeamID"))
         Dim teamName As String = CStr(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("TeamName"))
-        Dim queueID As String = CStr(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("QueueID"))
-        Dim queueName As String = CStr(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("QueueName"))
+        Dim queueID As String = DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("QueueID").ToString()
+        Dim queueName As String = DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("QueueName").ToString()
         Dim callID As String = CStr(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("CallID"))
         Dim callStartTime As DateTime = CDate(DirectCast(m_CallRecBindingSource.Current, DataRowView).Item("CallStartTime"))
         Dim fileNameTemplate As String = My.Settings.CallRecSaveFileTemplate

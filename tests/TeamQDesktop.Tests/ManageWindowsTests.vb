@@ -358,14 +358,14 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
-    ' Recordings: Save As proposes a .wav name, and each segment is saved as a .wav file.
+    ' Recordings: Save As of a call put straight into a team (no queue) proposes a .wav name, and each segment is saved as a .wav file.
     <Fact>
     Public Sub RecordingIsSavedAsWav()
         StandIns.EnsureCXServer()
         Settings.CXUserMailbox = "1001"
         Const segment As String = "<Segment><SpeechFolder>MIT_1\Content\Contacts\Voice</SpeechFolder><MixedObjectID>100000001</MixedObjectID></Segment>"
         Scalar("INSERT INTO CallRecordings (CallGuid, CallID, CallStartTime, CallType, AgentID, AgentName, TeamID, TeamName, QueueID, QueueName, SessionStatus, Recording, SaveRecording) " &
-               "VALUES (@p0, 9101, @p1, 0, '1001', 'Admin Agent', '10', 'Support', '500', 'Support Queue', 3, @p2, 1)", Guid.NewGuid(), DateTime.Now, "<Recording>" & segment & segment & "</Recording>")
+               "VALUES (@p0, 9101, @p1, 0, '1001', 'Admin Agent', '10', 'Support', NULL, NULL, 3, @p2, 1)", Guid.NewGuid(), DateTime.Now, "<Recording>" & segment & segment & "</Recording>")
         Using form = Shown(New ManageRecordingsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True, .UserSecurityCode = "1234"})
             Dim recordings = DirectCast(form.DataGridViewCallRecordings.DataSource, BindingSource)
             recordings.Position = recordings.Find("CallID", 9101)
