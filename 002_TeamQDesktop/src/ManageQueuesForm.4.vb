@@ -53,6 +53,9 @@ Partial Public Class ManageQueuesForm
             prvSetMenuItemsFilters()
             prvSetSpeechItemsFilters()
             prvSetMusicListsFilters()
+            ' Mono's binding source raises no CurrentChanged when this filter empties the music lists or a new
+            ' queue's list joins them, so the hold phrases box would keep the last queue's phrases.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then prvSetMusicListItemsFilters()
             prvSetSpeechSettingsFilters()
 
             ' With no current queue, every editing panel is disabled.

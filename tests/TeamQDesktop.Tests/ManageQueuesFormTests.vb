@@ -368,6 +368,18 @@ Public Class ManageQueuesFormTests
         Next
     End Sub
 
+    ' A queue typed into the new row while queue 500 with a hold phrase is current: Mono's binding source raised no
+    ' CurrentChanged as the music lists' filter moved onto the new queue's list, and the box kept 500's phrase.
+    <Fact>
+    Public Sub ANewQueuesHoldPhrasesBoxShowsNoneOfTheLastQueues()
+        Dim f = Open()
+        SelectQueue(f, "500")
+        Run(f, "ButtonHoldAudioPhraseAdd_Click", f, EventArgs.Empty)
+        ClickNewRow(f)
+        DirectCast(Member(f, "DataGridViewQueues"), DataGridView).CurrentRow.Cells("QueueID").Value = NewQueueID()
+        Assert.Empty(DirectCast(Member(f, "ListBoxHoldAudioPhraseList"), ListBox).Items)
+    End Sub
+
     <Fact>
     Public Sub TwoQueuesTypedIntoTheNewRowAreSavedAndNoBlankOne()
         Dim ids = {NewQueueID(), NewQueueID()}
