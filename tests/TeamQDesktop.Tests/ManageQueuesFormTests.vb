@@ -368,6 +368,12 @@ Public Class ManageQueuesFormTests
         Next
     End Sub
 
+    ' A user's click into the phrase catalog's new row, as ClickNewRow's, with no events pumped after it.
+    Private Shared Sub ClickCatalogNewRow(f As ManageQueuesForm, catalog As DataGridView)
+        catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
+        Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+    End Sub
+
     ' A queue typed into the new row while queue 500 with a hold phrase is current: Mono's binding source raised no
     ' CurrentChanged as the music lists' filter moved onto the new queue's list, and the box kept 500's phrase.
     <Fact>
@@ -413,8 +419,7 @@ Public Class ManageQueuesFormTests
         Dim saved = phrases(f)
         OpenTab(f, "TabPagePhraseCatalog")
         Dim catalog = DirectCast(Member(f, "DataGridViewPhraseCatalog"), DataGridView)
-        catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
-        Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+        ClickCatalogNewRow(f, catalog)
         catalog.EditingControl.Text = "Typed" & ids(0)
         catalog.CurrentCell = catalog.CurrentRow.Cells("Description")
         Run(f, "ButtonReject_Click", f, EventArgs.Empty)
@@ -437,8 +442,7 @@ Public Class ManageQueuesFormTests
         OpenTab(f, "TabPagePhraseCatalog")
         Dim catalog = DirectCast(Member(f, "DataGridViewPhraseCatalog"), DataGridView)
         For Each name In names
-            catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
-            Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+            ClickCatalogNewRow(f, catalog)
             Application.DoEvents()
             ' The typing opens the editor where the click left none.
             catalog.BeginEdit(True)
@@ -464,8 +468,7 @@ Public Class ManageQueuesFormTests
         Dim f = Open()
         OpenTab(f, "TabPagePhraseCatalog")
         Dim catalog = DirectCast(Member(f, "DataGridViewPhraseCatalog"), DataGridView)
-        catalog.CurrentCell = catalog.Rows(catalog.NewRowIndex).Cells("PhraseName")
-        Run(f, "DataGridViewPhraseCatalog_CellClick", catalog, New DataGridViewCellEventArgs(0, catalog.CurrentCell.RowIndex))
+        ClickCatalogNewRow(f, catalog)
         Dim typed = {names(0), "Alpha desc", names(1), "Beta desc"}
         For Each typing In typed
             ' Tab to the next cell, which stays current; the typing opens its editor.
