@@ -188,16 +188,18 @@ Public Class TeamQCallNote
             DateTimeFormat = DEFAULT_DATETIME_FORMAT
         End If
 
-        ' Zero means no limit. A longer line keeps MaxLength - 1 characters and adds "...", so
-        ' it ends up MaxLength + 2 long: with MaxLength 10, a 20-character line becomes 9
-        ' characters plus "...", 12 in all. A negative MaxLength makes Substring throw.
+        ' Zero means no limit. A longer line keeps MaxLength - 3 characters and adds "...", so
+        ' it ends up MaxLength long: with MaxLength 10, a 20-character line becomes 7
+        ' characters plus "...", 10 in all. A MaxLength of 3 or less simply cuts the line.
+        ' A negative MaxLength makes Substring throw.
         If MaxLength <> 0 Then
             Dim tempString As String
             ' ToLocalTime treats the stored value as UTC, as the constructors and LoadXml set
             ' it, and shows it in the machine's time zone.
             tempString = String.Format("{0} - {1}", _noteDateTime.ToLocalTime().ToString(DateTimeFormat), _noteText)
             If tempString.Length > MaxLength Then
-                Return tempString.Substring(0, MaxLength - 1) & "..."
+                If MaxLength <= 3 Then Return tempString.Substring(0, MaxLength)
+                Return tempString.Substring(0, MaxLength - 3) & "..."
             Else
                 Return tempString
             End If
