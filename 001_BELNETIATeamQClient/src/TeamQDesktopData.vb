@@ -1550,7 +1550,7 @@ Friend Class TeamQDesktopData
             While .Read
               If Not .IsDBNull(0) Then
                 relatedAgentID = .GetString(0)
-                If Not Agent.RelatedAgentsList.Contains(relatedAgentID & ",") Then
+                If Not ("," & Agent.RelatedAgentsList).Contains("," & relatedAgentID & ",") Then
                   Agent.RelatedAgentsList &= relatedAgentID & ","
                 End If
               End If
