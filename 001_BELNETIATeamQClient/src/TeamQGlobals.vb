@@ -60,9 +60,13 @@ Public Module TeamQGlobals
                             ' Example: "H:\" and "\CX" give "H:\CX", then "H:\CX\UCConnect".
                             rvBaseDir = System.IO.Path.Combine(corpBasePath, "UCConnect")
                         End If
+                        rkProductEnv.Close()
                     End If
+                    rkProduct.Close()
                 End If
+                rkCompany.Close()
             End If
+            rkRoot.Close()
         End If
         Return rvBaseDir
     End Function
@@ -96,9 +100,13 @@ Public Module TeamQGlobals
                     Dim rkProductConfig As Microsoft.Win32.RegistryKey = rkProduct.OpenSubKey("Configuration")
                     If rkProductConfig IsNot Nothing Then
                         rvServerName = rkProductConfig.GetValue("IVR Server Machine Name", "").ToString()
+                        rkProductConfig.Close()
                     End If
+                    rkProduct.Close()
                 End If
+                rkCompany.Close()
             End If
+            rkRoot.Close()
         End If
         Return rvServerName
     End Function
@@ -137,9 +145,13 @@ Public Module TeamQGlobals
                         ' Put together the base directory path...
                         Dim corpBasePath As String = System.IO.Path.Combine(String.Format("{0}\", baseDrive), corpBaseDir)
                         rvBaseDir = System.IO.Path.Combine(corpBasePath, "UCConnect")
+                        rkProductEnv.Close()
                     End If
+                    rkProduct.Close()
                 End If
+                rkCompany.Close()
             End If
+            rkRoot.Close()
         End If
         Return rvBaseDir
     End Function
@@ -168,6 +180,7 @@ Public Module TeamQGlobals
                 sCompanyValue = rkSoftware.GetValue("REDIRECT COMPANY TEAMQ CLIENT", "BELNETIA").ToString
             End If
             sCompanyName = sCompanyValue
+            rkSoftware.Close()
         End If
         Return sCompanyName
     End Function
@@ -183,6 +196,7 @@ Public Module TeamQGlobals
         If rkSoftware IsNot Nothing Then
             Dim sPlatformValue As String = rkSoftware.GetValue("REDIRECT PRODUCT", "CX").ToString
             sPlatformName = sPlatformValue
+            rkSoftware.Close()
         End If
         Return sPlatformName
     End Function
@@ -207,6 +221,7 @@ Public Module TeamQGlobals
             ' part, so index 0 always exists.
             Dim rvParts As String() = sProductValue.Split(New Char() {" "c})
             sProductName = rvParts(0) 'Only take the first part of the product name.
+            rkSoftware.Close()
         End If
         Return sProductName
     End Function
@@ -241,6 +256,7 @@ Public Module TeamQGlobals
             ' back to the server or client values.
             Dim sCompanyValue As String = rkSoftware.GetValue("REDIRECT COMPANY TEAMQ SCRIPT", "BELNETIA").ToString
             sCompanyName = sCompanyValue
+            rkSoftware.Close()
         End If
         Return sCompanyName
     End Function
@@ -256,6 +272,7 @@ Public Module TeamQGlobals
         If rkSoftware IsNot Nothing Then
             Dim sProductValue As String = rkSoftware.GetValue("REDIRECT PRODUCT TEAMQ CLIENT", "TeamQ Desktop Client").ToString
             sProductName = sProductValue
+            rkSoftware.Close()
         End If
         Return sProductName
     End Function
@@ -271,6 +288,7 @@ Public Module TeamQGlobals
         If rkSoftware IsNot Nothing Then
             Dim sProductValue As String = rkSoftware.GetValue("REDIRECT PRODUCT TEAMQ SERVER", "TeamQ Server").ToString
             sProductName = sProductValue
+            rkSoftware.Close()
         End If
         Return sProductName
     End Function
@@ -286,6 +304,7 @@ Public Module TeamQGlobals
         If rkSoftware IsNot Nothing Then
             Dim sProductValue As String = rkSoftware.GetValue("REDIRECT PRODUCT TEAMQ SCRIPT", "TeamQ Script").ToString
             sProductName = sProductValue
+            rkSoftware.Close()
         End If
         Return sProductName
     End Function
@@ -339,7 +358,9 @@ Public Module TeamQGlobals
                 Else
                     sProductVersion = String.Format("{0} ({1}.{2})", sOEM, sVersion, sBuild)
                 End If
+                rkVersion.Close()
             End If
+            rkProduct.Close()
         End If
         Return sProductVersion
     End Function
@@ -352,6 +373,7 @@ Public Module TeamQGlobals
         If rkRoot IsNot Nothing Then
             ' DB SERVER NAME is a value on the product key itself, not in a subkey.
             sDBServerName = rkRoot.GetValue("DB SERVER NAME", "").ToString()
+            rkRoot.Close()
         End If
         Return sDBServerName
     End Function
@@ -364,6 +386,7 @@ Public Module TeamQGlobals
             ' DatabaseServerName must not be Nothing, because RegistryKey.SetValue rejects a null
             ' value.
             rkProduct.SetValue("DB SERVER NAME", DatabaseServerName)
+            rkProduct.Close()
         End If
     End Sub
 
@@ -394,7 +417,9 @@ Public Module TeamQGlobals
                 If Not String.IsNullOrEmpty(rvProductName) Then
                     rvRegKey = rkCompany.OpenSubKey(rvProductName, OpenWritable)
                 End If
+                rkCompany.Close()
             End If
+            rkRoot.Close()
         End If
         Return rvRegKey
     End Function
