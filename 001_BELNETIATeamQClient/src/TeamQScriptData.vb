@@ -2015,9 +2015,9 @@ Friend Class TeamQScriptData
                     With rs
                         '* Read the returned fields from the first row
                         If .Read Then
-                            ' A NULL first column leaves the XML as Nothing. Deserialization
-                            ' below then has no reader to work from.
-                            If Not IsDBNull(0) Then
+                            ' A NULL first column leaves the XML as Nothing, and Nothing
+                            ' is returned.
+                            If Not .IsDBNull(0) Then
                                 xmlQueue = .GetSqlXml(0)
                             End If
                         End If
@@ -2028,12 +2028,14 @@ Friend Class TeamQScriptData
             End Using
 
             '* Call to deserialize the Queue object
-            Dim ser As New Serialization.XmlSerializer(GetType(TeamQQueue))
-            ' The returned XML must match the serialization mapping of TeamQQueue, or
-            ' Deserialize throws InvalidOperationException, which is traced and rethrown.
-            Dim rdr As XmlReader = xmlQueue.CreateReader()
-            oQueue = CType(ser.Deserialize(rdr), TeamQQueue)
-            rdr.Close()
+            If xmlQueue IsNot Nothing Then
+                Dim ser As New Serialization.XmlSerializer(GetType(TeamQQueue))
+                ' The returned XML must match the serialization mapping of TeamQQueue, or
+                ' Deserialize throws InvalidOperationException, which is traced and rethrown.
+                Dim rdr As XmlReader = xmlQueue.CreateReader()
+                oQueue = CType(ser.Deserialize(rdr), TeamQQueue)
+                rdr.Close()
+            End If
 
         Catch ex As Exception
             prvWriteTraceMessage("TeamQScriptData.GetQueueInfo() ERROR: " & ex.Message)
@@ -2074,7 +2076,7 @@ Friend Class TeamQScriptData
                         If .Read Then
                             ' A NULL first column leaves the XML as Nothing before
                             ' deserialization.
-                            If Not IsDBNull(0) Then
+                            If Not .IsDBNull(0) Then
                                 xmlActionList = .GetSqlXml(0)
                             End If
                         End If
@@ -2085,12 +2087,14 @@ Friend Class TeamQScriptData
             End Using
 
             '* Call to deserialize the action list object
-            Dim ser As New Serialization.XmlSerializer(GetType(TeamQActionList))
-            ' The returned XML must match the serialization mapping of TeamQActionList, or
-            ' Deserialize throws.
-            Dim rdr As XmlReader = xmlActionList.CreateReader()
-            oActionList = CType(ser.Deserialize(rdr), TeamQActionList)
-            rdr.Close()
+            If xmlActionList IsNot Nothing Then
+                Dim ser As New Serialization.XmlSerializer(GetType(TeamQActionList))
+                ' The returned XML must match the serialization mapping of TeamQActionList, or
+                ' Deserialize throws.
+                Dim rdr As XmlReader = xmlActionList.CreateReader()
+                oActionList = CType(ser.Deserialize(rdr), TeamQActionList)
+                rdr.Close()
+            End If
 
         Catch ex As Exception
             prvWriteTraceMessage("TeamQScriptData.GetActionList() ERROR: " & ex.Message)
