@@ -7,6 +7,7 @@ Public NotInheritable Class AboutForm
     Private _productName As String = "TeamQ"
     Private _platformName As String = "CX"
     Private _productVersion As String = "X.XX"
+    Private _headerImage As System.Drawing.Image
 
     Public Property ApplicationName() As String
         Get
@@ -37,6 +38,13 @@ Public NotInheritable Class AboutForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodInfo.GetCurrentMethod().Name)
     End Sub
 
+    Private Sub AboutForm_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If _headerImage IsNot Nothing Then
+            _headerImage.Dispose()
+            _headerImage = Nothing
+        End If
+    End Sub
+
     Private Sub AboutForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TeamQTrace.TraceVerbose(System.Reflection.MethodInfo.GetCurrentMethod().Name)
 
@@ -47,7 +55,10 @@ Public NotInheritable Class AboutForm
         ' The relative path resolves against the current working directory. When the file is
         ' absent, the header image from the form resources stays.
         If System.IO.File.Exists(".\Images\AboutHdr.bmp") Then
-            Me.PictureBoxHeader.Image = System.Drawing.Image.FromFile(".\Images\AboutHdr.bmp")
+            Using fileImage As System.Drawing.Image = System.Drawing.Image.FromFile(".\Images\AboutHdr.bmp")
+                _headerImage = New System.Drawing.Bitmap(fileImage)
+            End Using
+            Me.PictureBoxHeader.Image = _headerImage
         End If
 
         ' Initialize all of the text displayed on the About Box.
