@@ -206,6 +206,7 @@ Public Class BoundActionListItem
         ' Update the object field values
         Me.OnPropertyChanged("GUID")
         ' Every column may differ after rebinding, so each bound property is announced.
+        Me.OnPropertyChanged("ActionListGuid")
         Me.OnPropertyChanged("ListItem")
         Me.OnPropertyChanged("ActionType")
         Me.OnPropertyChanged("ActionGuid")
