@@ -132,7 +132,13 @@ Public Class BoundActionListItems
                 .EndEdit()
             End With
             AddHandler boundListItem.PropertyChanged, AddressOf _listItem_PropertyChanged
-            Me._items.Add(boundListItem)
+            Dim existingIndex As Integer = Me._items.FindIndex(Function(existing) existing.GUID.Equals(boundListItem.GUID))
+            If existingIndex = -1 Then
+                Me._items.Add(boundListItem)
+            Else
+                RemoveHandler Me._items(existingIndex).PropertyChanged, AddressOf _listItem_PropertyChanged
+                Me._items(existingIndex) = boundListItem
+            End If
             Return boundListItem.GUID
         Else
             Return Nothing
