@@ -190,11 +190,11 @@ Public Class BoundMenuSelectionItems
 
     Public Function FindListItem(itemGuid As Guid) As BoundMenuSelectionItem
         _traceDebug(System.Reflection.MethodInfo.GetCurrentMethod.Name)
-        ' The binding source index is used to index _items, which depends on the positional match
-        ' kept by _initialize. Needs InputGuid to have been set so the binding source exists.
+        ' The binding source confirms the row is in the current view, and the item is then matched
+        ' by GUID. Needs InputGuid to have been set so the binding source exists.
         Dim index As Integer = _bindingSource.Find("GUID", itemGuid)
         If index = -1 Then Return Nothing
-        Return _items(index)
+        Return _items.Find(Function(x) x.GUID.Equals(itemGuid))
     End Function
 
 #End Region
