@@ -654,6 +654,7 @@ Public Class CEnvisionClient
         ' If StopRecording throws, the exception leaves Dispose before disposedValue is set, so a
         ' later Dispose call tries again.
         If Not String.IsNullOrEmpty(_sessionToken) Then StopRecording()
+        _httpClient?.Dispose()
         _httpClient = Nothing
       End If
     End If
