@@ -116,10 +116,15 @@ Class CTelephoneNumber
 
         If Matches.Count = 0 Then
             m_Telephone = m_RawDigits
+            m_CountryCode = ""
+            m_AreaCode = ""
+            m_Prefix = ""
+            m_Suffix = ""
+            m_Extension = ""
             Return False
         End If
 
-        m_CountryCode = Matches(0).Groups("CountryCode").Value
+        m_CountryCode = Matches(0).Groups("CountryCode").Value.Trim()
         If m_CountryCode.Equals("1") Then
             m_CountryCode = ""
         End If
