@@ -336,7 +336,13 @@ Public Class CXLineJoinSupport
                     joinResult = _userInstance.CXLMLineJoinWait(100)
                 Catch ex As SOAP.SoapException
                     _assignErrorDetails(_userInstance.ErrorDetails)
-                    Throw
+
+                    ' A join that takes longer than the first wait is waited for up to the ring timeout.
+                    If _userInstance.ErrorDetails.CXNumber = 5306 Then      ' Timed-out waiting
+                        joinResult = LineJoinWait(RingTimeout * 1000)
+                    Else
+                        Throw
+                    End If
                 End Try
 
                 If joinResult = JoinStatus.Joined Then
