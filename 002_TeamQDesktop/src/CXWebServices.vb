@@ -703,9 +703,8 @@ Module CXWebServices
                     ' NodeLines/CXNode/LineStatus. A missing numeric element reads as 0.
                     .CurrentSpeechAllocations = Convert.ToInt32(xResponse.<cxif:CXNode>.<cxif:CurrentSpeechAllocations>.Value)
                     .NodeID = Convert.ToInt32(xResponse.<cxif:CXNode>.<cxif:CXNodeID>.Value)
-                    ' SnapShotTime is read through Convert.ToInt32, so a value above
-                    ' Int32.MaxValue raises OverflowException.
-                    .SnapShotTime = Convert.ToInt32(xResponse.<cxif:CXNode>.<cxif:SnapShotTime>.Value)
+                    ' SnapShotTime is read through Convert.ToInt64 to match the 64-bit field.
+                    .SnapShotTime = Convert.ToInt64(xResponse.<cxif:CXNode>.<cxif:SnapShotTime>.Value)
                 End With
                 eLines = From L In xResponse.<cxif:NodeLines>.<cxif:CXNode>.<cxif:LineStatus> Select L
                 For Each xLine In eLines
@@ -1220,11 +1219,11 @@ Module CXWebServices
             End If
 
             Dim serverUri As Uri = Nothing
-            If Uri.TryCreate(serverAddress, UriKind.Absolute, serverUri) AndAlso serverUri.HostNameType = UriHostNameType.Unknown Then
+            If Uri.TryCreate(serverAddress, UriKind.Absolute, serverUri) AndAlso (serverUri.HostNameType = UriHostNameType.Unknown OrElse String.IsNullOrEmpty(serverUri.Host)) Then
                 serverUri = Nothing
             End If
 
-            If serverUri Is Nothing AndAlso Not serverAddress.StartsWith("http", StringComparison.OrdinalIgnoreCase) Then
+            If serverUri Is Nothing AndAlso serverAddress.IndexOf("://", StringComparison.Ordinal) < 0 Then
                 ' An address ending in :18277 gets https; any other address without a scheme gets
                 ' http.
                 If serverAddress.EndsWith(":18277") Then
@@ -1245,7 +1244,7 @@ Module CXWebServices
 
             If serverUri IsNot Nothing Then
                 If serverUri.IsDefaultPort Then
-                    If Not serverUri.OriginalString.EndsWith(serverUri.Port.ToString()) Then
+                    If Not serverUri.OriginalString.EndsWith(":" & serverUri.Port.ToString()) Then
                         If serverUri.Scheme.Equals("https", StringComparison.OrdinalIgnoreCase) Then
                             Uri.TryCreate(String.Format("https://{0}:18277", serverUri.Host), UriKind.Absolute, serverUri)
                         Else
