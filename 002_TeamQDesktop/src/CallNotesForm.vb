@@ -177,10 +177,11 @@ Public Class CallNotesForm
     Private Sub _callNotesControl_SubmitChanges(ByVal sender As Object, ByVal e As UserControlCallNotes.SubmitChangesEventArgs) Handles _callNotesControl.SubmitChanges
         Try
             TeamQTrace.TraceDebug(Reflection.MethodInfo.GetCurrentMethod.Name)
-            ' A failed save is only traced. It is not rethrown and the user is not told.
+            ' A failed save is traced and the user is told. It is not rethrown.
             MainForm.m_objDB.UpdateCallNotes(e.CallGuid, e.AgentGuid, e.CallNotes)
         Catch ex As Exception
             TeamQTrace.TraceError(Reflection.MethodInfo.GetCurrentMethod.Name & " " & ex.Message, -1)
+            MessageBox.Show(Me, "The call notes could not be saved. " & ex.Message, FORM_TITLE, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -209,13 +210,13 @@ Public Class CallNotesForm
                 _callNotesControl.PutCallNotes(_callGuid, DirectCast(_callDataGridViewRow.Cells("CallNotes").Tag, TeamQCallNotes))
             ElseIf (Not IsDBNull(_callDataGridViewRow.Cells("CallNotes").Value)) AndAlso (Not String.IsNullOrEmpty(_callDataGridViewRow.Cells("CallNotes").Value)) Then
                 Try
-                    ' Text that doesn't parse is only traced, and the control keeps whatever notes
-                    ' it already held.
+                    ' Text that doesn't parse is traced, and the control is given empty notes.
                     Dim xNotes As XElement = XElement.Parse(_callDataGridViewRow.Cells("CallNotes").Value.ToString)
                     xmlNotes = New TeamQCallNotes(xNotes.ToString(SaveOptions.DisableFormatting))
                     _callNotesControl.PutCallNotes(_callGuid, xmlNotes)
                 Catch ex As Exception
                     TeamQTrace.TraceVerbose(Reflection.MethodInfo.GetCurrentMethod.DeclaringType.Name & "." & Reflection.MethodInfo.GetCurrentMethod.Name & " Data value '" & _callDataGridViewRow.Cells("CallNotes").Value.ToString & "' is not XML.")
+                    _callNotesControl.PutCallNotes(_callGuid, New TeamQCallNotes)
                 End Try
             Else
                 _callNotesControl.PutCallNotes(_callGuid, New TeamQCallNotes)
