@@ -804,7 +804,7 @@ Module ClientFormGlobals
 
         ' If we've disabled this message return OK/YES - callers should handle appropriately adding
         If (MessageAllowDisable _
-                AndAlso My.Settings.DisabledMessages.Contains(MessageCaption)) Then
+                AndAlso (";" & My.Settings.DisabledMessages).Contains(";" & MessageCaption & ";")) Then
             TeamQTrace.TraceDebug(String.Format("Dialog '{0}' has been previously disabled.", MessageCaption))
             ' A suppressed dialog returns the affirmative answer, OK for OkOnly/OkCancel and Yes
             ' for YesNo/YesNoCancel. That is the answer the user gave when disabling it.
