@@ -91,6 +91,7 @@ Partial Public Class ColumnsForm
     Private Sub prvSetTextBoxToolTip(ByRef objTextBox As TextBox)
         Dim objGraphics As Graphics = objTextBox.CreateGraphics()
         Dim numStringLength As Double = objGraphics.MeasureString(objTextBox.Text, objTextBox.Font).Width
+        objGraphics.Dispose()
         If numStringLength > objTextBox.Width Then
             m_FormToolTips.SetToolTip(objTextBox, objTextBox.Text)
         Else
