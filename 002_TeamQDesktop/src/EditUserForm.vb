@@ -202,6 +202,8 @@ Public Class EditUserForm
 
             End If ' If (m_DataRow Is Nothing)
 
+            DialogResult = Windows.Forms.DialogResult.OK
+
         Catch ex As System.Exception
 
             ' The cursor is reset only here, because on success the form closes straight away.
@@ -214,7 +216,6 @@ Public Class EditUserForm
 
         End Try
 
-        DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
 
     End Sub ' ButtonOK_Click
