@@ -271,11 +271,11 @@ Partial Public Class MainForm
                   prvSetGridRowCellStyleHighlightCallback(Me.DataGridViewCalls, dgrCall.Index, True)
                 End If
                 Dim intCallID As Integer = CInt(dgrCall.Cells("CallID").Value)
-                ' CLng rounds half to even, so the interval count can round up: 90 s against a 60
-                ' s threshold gives 1.5, stored as 2, and 150 s gives 2.5, stored as 2. The
+                ' Integer division counts only whole intervals: 90 s against a 60 s threshold
+                ' gives 1, and 150 s gives 2. The
                 ' iNotifThreshold > 0 test above keeps this division from running with a zero
                 ' threshold.
-                Dim lngOverdue As Long = CLng(lngCallSeconds / iNotifThreshold)
+                Dim lngOverdue As Long = lngCallSeconds \ iNotifThreshold
                 ' Only calls already in the notify list can raise a threshold notification here; a
                 ' CallID missing from the list is highlighted but never notified.
                 If Me.m_NotifyList.Exists(intCallID) Then
@@ -418,8 +418,7 @@ Partial Public Class MainForm
       End If
 
       If ReadNewData Then
-        ' Clearing first leaves the table holding only the new result set.
-        Me.m_CallQueueDataTable.Clear()
+        ' The table is cleared under the semaphore in prvProtectedRefreshDataGrid, so it holds only the new result set.
         ' The flag marks that the single retry has been used. The first deadlock sets it and loops
         ' again, a second SqlException is rethrown, and success clears it to end the loop.
         Dim deadlock As Boolean = False
@@ -557,6 +556,8 @@ Partial Public Class MainForm
         ' Load result set into data table and measure time taken
         Dim tsFillElapsed As TimeSpan
         Dim dtFillStart As DateTime, dtFillEnd As DateTime
+        ' Cleared here, under the semaphore, so that a timed-out wait leaves the rows as they were.
+        CType(GridDataBindingSource.DataSource, DataView).Table.Clear()
         Using daTableAdapter As New System.Data.SqlClient.SqlDataAdapter(LoadDataCommand)
           dtFillStart = Now()
           ' The binding source's DataSource must be a DataView; its underlying table is filled.
@@ -564,7 +565,7 @@ Partial Public Class MainForm
           dtFillEnd = Now()
         End Using
         tsFillElapsed = dtFillEnd - dtFillStart
-        TeamQTrace.TraceVerbose(String.Format("{0} DataAdapter.Fill() {1} Elapsed={2}", MethodBase.GetCurrentMethod.Name, CType(GridDataBindingSource.DataSource, DataView).Table.TableName, tsFillElapsed.Milliseconds))
+        TeamQTrace.TraceVerbose(String.Format("{0} DataAdapter.Fill() {1} Elapsed={2}", MethodBase.GetCurrentMethod.Name, CType(GridDataBindingSource.DataSource, DataView).Table.TableName, tsFillElapsed.TotalMilliseconds))
 
         TeamQTrace.TraceVerbose(MethodBase.GetCurrentMethod.Name & " Set grid binding source")
         With GridToRefresh
