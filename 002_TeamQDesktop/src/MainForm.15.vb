@@ -139,13 +139,24 @@ Partial Public Class MainForm
         Me.DataGridViewAgents.Rows(RowIndex).DefaultCellStyle = _Style
     End Sub
 
+    Private m_SignedOutItalicFont As Font
+    Private m_SignedOutItalicFontBase As Font
+
+    Private Function prvGetSignedOutItalicFont(BaseFont As Font) As Font
+        If m_SignedOutItalicFont Is Nothing OrElse Not (m_SignedOutItalicFontBase Is BaseFont) Then
+            m_SignedOutItalicFont = New Font(BaseFont, FontStyle.Italic)
+            m_SignedOutItalicFontBase = BaseFont
+        End If
+        Return m_SignedOutItalicFont
+    End Function
+
     Private Sub prvSetGridRowCellStyleAgentSignedOut(RowIndex As Integer)
         Dim _Style As New DataGridViewCellStyle(Me.DataGridViewAgents.Rows(RowIndex).DefaultCellStyle)
         With _Style
             .ForeColor = Color.FromKnownColor(KnownColor.ControlDark)
             .SelectionForeColor = Color.FromKnownColor(KnownColor.ControlDark)
             ' Signed-out rows are the only agent rows shown in italic.
-            .Font = New Font(Me.DataGridViewAgents.DefaultCellStyle.Font, FontStyle.Italic)
+            .Font = prvGetSignedOutItalicFont(Me.DataGridViewAgents.DefaultCellStyle.Font)
         End With
         Me.DataGridViewAgents.Rows(RowIndex).DefaultCellStyle = _Style
     End Sub
@@ -175,7 +186,7 @@ Partial Public Class MainForm
         With _Style
             .ForeColor = Color.FromKnownColor(KnownColor.ControlDark)
             .SelectionForeColor = Color.FromKnownColor(KnownColor.ControlDark)
-            .Font = New Font(TargetGrid.DefaultCellStyle.Font, FontStyle.Italic)
+            .Font = prvGetSignedOutItalicFont(TargetGrid.DefaultCellStyle.Font)
         End With
         TargetGrid.Rows(RowIndex).DefaultCellStyle = _Style
     End Sub
@@ -279,7 +290,7 @@ Partial Public Class MainForm
                 ' assignments that follow must stay after this call or they would be lost.
                 My.Settings.Upgrade()
                 Dim _AppVersion = My.Application.Info.Version
-                Dim _SoftwareVersion As Integer = Integer.Parse(String.Format("{0}{1}{2}{3}", _AppVersion.Major, _AppVersion.Minor, _AppVersion.MajorRevision, _AppVersion.MinorRevision))
+                Dim _SoftwareVersion As Integer = Integer.Parse(String.Format("{0}{1}{2}{3}", _AppVersion.Major, _AppVersion.Minor, _AppVersion.Build, _AppVersion.Revision))
 
                 ' Only a previous install that had itself been upgraded and was below 1102 gets
                 ' TakeCallOnDoubleClick forced on. A first install keeps the setting's default.
@@ -336,8 +347,6 @@ Partial Public Class MainForm
         Dim wText As String
         Dim _ZOrder As Integer = 1
         Do
-            ' GW_HWNDNEXT steps to the next window lower in the z-order.
-            _WindowHandle = CInt(Win32Functions.GetWindow(CType(_WindowHandle, IntPtr), GW_HWNDNEXT))
             If CType(_WindowHandle, IntPtr) = hwnd Then
                 'Found the window
                 Exit Do
@@ -355,6 +364,8 @@ Partial Public Class MainForm
                     _ZOrder += 1
                 End If
             End If
+            ' GW_HWNDNEXT steps to the next window lower in the z-order.
+            _WindowHandle = CInt(Win32Functions.GetWindow(CType(_WindowHandle, IntPtr), GW_HWNDNEXT))
         Loop
         TeamQTrace.TraceVerbose(MethodInfo.GetCurrentMethod.Name & " = " & _ZOrder.ToString)
         Return _ZOrder
