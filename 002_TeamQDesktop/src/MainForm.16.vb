@@ -493,7 +493,7 @@ Partial Public Class MainForm
                            callGuid, "_joinProcessJoinedCallEnded")
             End If
             prvProtectedUpdateCallRecordingSessionStatus(CInt(callID), TeamQCallRecordingSessionStatus.Completed, callGuid)
-            prvUpdateCallRecordIntegerValue(Me.m_Agent.ConnectedCallID, "RecSessionStatus", TeamQCallRecordingSessionStatus.Completed)
+            prvUpdateCallRecordIntegerValue(callID, "RecSessionStatus", TeamQCallRecordingSessionStatus.Completed)
             Me.m_LineJoinSupport.PreserveJoinOnDetach = (joinStatus = CXWebServices.LineManagerTypes.JoinStatus.Joined)
             Me.m_LineJoinSupport.LineJoinEnd()
             Me.m_LineJoinSupport.LineJoinDetach()
@@ -625,11 +625,10 @@ Partial Public Class MainForm
                         Dim provider As String = ""
 
                         If bEnabled = True Then
-                            provider = selectCallRecording(0).Attribute("provider").Value
+                            provider = selectCallRecording(0).Attribute("provider").Value.ToLower
 
-                            ' Only the stored name is lowercased, so the provider attribute on
-                            ' CallRecording must already be lowercase to match;
-                            ' provider="Envision" finds nothing. Descendants matches Provider
+                            ' Both names are lowercased, so the match ignores case.
+                            ' Descendants matches Provider
                             ' elements at any depth. A Provider without a name attribute throws
                             ' here and ends setup through the outer handler.
                             Dim selectProvider = From el In xTeamQDesktop.Descendants(xnProvider)
