@@ -260,7 +260,7 @@ Partial Public Class MainForm
                     ' A value starting with "^" is replaced by data from the connected call. Any
                     ' other value, including an unrecognised "^" token, is sent literally.
                     For Each s In customDataTags
-                        Select Case s.Attribute("value").Value
+                        Select Case CStr(s.Attribute("value"))
 
                             Case "^AgentID"
                                 tagValue = m_Agent.AgentID
@@ -333,7 +333,7 @@ Partial Public Class MainForm
                                 tagValue = prvSelectCallRecordDisplayValue(m_Agent.ConnectedCallID, "F9")
 
                             Case Else
-                                tagValue = s.Attribute("value").Value
+                                tagValue = If(CStr(s.Attribute("value")), "")
                         End Select
                         dataTags(s.Attribute("name").Value) = tagValue
                     Next
