@@ -98,7 +98,7 @@ Partial Public Class MainForm
 
                     'Determine if the agent is a Team Q administrator
                     m_AgentIsAdministrator = m_objDB.IsAdministrator("")
-                    m_Agent.IsAdministrator = m_AgentIsAdministrator
+                    If Not m_Agent Is Nothing Then m_Agent.IsAdministrator = m_AgentIsAdministrator
                     ' Supervisor rights are looked up only when the agent chose the Supervisor
                     ' role at logon. Any other role clears the flag.
                     If m_AgentTeamQRole = CXWebServices.CXTeamQRoles.Supervisor Then
@@ -346,6 +346,7 @@ Partial Public Class MainForm
             ' to TeamQAllowMessageValues.
             Dim TeamMailbox As String = DataGridViewCalls.CurrentRow.Cells("TeamMailbox").Value.ToString()
             Dim MailboxAllowed As TeamQAllowMessageValues = CType(Convert.ToInt32(DataGridViewCalls.CurrentRow.Cells("AllowMessage").Value), TeamQAllowMessageValues)
+            Dim CallID As Integer = Convert.ToInt32(DataGridViewCalls.CurrentRow.Cells("CallID").Value)
             Dim VoiceMailbox As String = ""
 
             Select Case MailboxAllowed
@@ -379,9 +380,8 @@ Partial Public Class MainForm
             'Route the telephone call to the selected mailbox
 
             If VoiceMailbox.Length > 0 Then
-                ' The call ID is read after the dialog closes, from whichever row is current at
-                ' that moment.
-                Dim CallID As Integer = Convert.ToInt32(DataGridViewCalls.CurrentRow.Cells("CallID").Value)
+                ' The call ID was read before the dialog opened, from the row current at that
+                ' moment.
                 prvChangeCursor(Cursors.WaitCursor)
                 Dim result As Boolean = m_objDB.SendQueuedCallToVM(CallID, m_Agent, VoiceMailbox)
                 prvChangeCursor(Cursors.Default)
