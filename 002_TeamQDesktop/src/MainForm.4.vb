@@ -160,6 +160,11 @@ Partial Public Class MainForm
                                 Throw New ApplicationException(MethodBase.GetCurrentMethod.Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                             End If
                         Case Else
+                            ' A subscription the server refused fires again at once, so only a change resubscribes.
+                            If e.Type = System.Data.SqlClient.SqlNotificationType.Change Then
+                                prvCreateCallQueueSqlDependency()
+                                prvProtectedExecuteCommand(m_cmdGetCallQueueNotification)
+                            End If
                             Throw New ApplicationException(MethodBase.GetCurrentMethod.Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                     End Select
                 End If
@@ -207,7 +212,7 @@ Partial Public Class MainForm
 
             If priorStatus = 0 Then 'New call
                 Select Case status
-                    Case 0 'Call is available
+                    Case 0, 1 'Call is available, or Ready (reserved for an agent)
                         'If notifications are not disabled for this call then add to the list.
                         If m_NotifyList.Exists(callID) = False Then 'Add to list
                             m_NotifyList.Add(callID)
@@ -345,6 +350,11 @@ Partial Public Class MainForm
                                 Throw New ApplicationException(MethodBase.GetCurrentMethod.Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                             End If
                         Case Else
+                            ' A subscription the server refused fires again at once, so only a change resubscribes.
+                            If e.Type = System.Data.SqlClient.SqlNotificationType.Change Then
+                                prvCreateAgentsSqlDependency()
+                                prvProtectedExecuteCommand(m_cmdGetAgentNotification)
+                            End If
                             Throw New ApplicationException(MethodBase.GetCurrentMethod.Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                     End Select
                 End If
