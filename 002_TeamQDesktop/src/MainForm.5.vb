@@ -96,6 +96,11 @@ Partial Public Class MainForm
                             Throw New ApplicationException(System.Reflection.MethodBase.GetCurrentMethod().Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                         End If
                     Case Else
+                        ' A subscription the server refused fires again at once, so only a change resubscribes.
+                        If e.Type = System.Data.SqlClient.SqlNotificationType.Change Then
+                            prvCreateMembershipsSqlDependency()
+                            prvProtectedExecuteCommand(m_cmdGetMembershipsNotification)
+                        End If
                         Throw New ApplicationException(System.Reflection.MethodBase.GetCurrentMethod().Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                 End Select
             End If
@@ -196,6 +201,11 @@ Partial Public Class MainForm
                             Throw New ApplicationException(System.Reflection.MethodBase.GetCurrentMethod().Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                         End If
                     Case Else
+                        ' A subscription the server refused fires again at once, so only a change resubscribes.
+                        If e.Type = System.Data.SqlClient.SqlNotificationType.Change Then
+                            prvCreateTeamsSqlDependency()
+                            prvProtectedExecuteCommand(m_cmdGetTeamsData)
+                        End If
                         Throw New ApplicationException(System.Reflection.MethodBase.GetCurrentMethod().Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                 End Select
             End If
@@ -263,6 +273,11 @@ Partial Public Class MainForm
                             Throw New ApplicationException(System.Reflection.MethodBase.GetCurrentMethod().Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                         End If
                     Case Else
+                        ' A subscription the server refused fires again at once, so only a change resubscribes.
+                        If e.Type = System.Data.SqlClient.SqlNotificationType.Change Then
+                            prvCreateBusyCodeAssignmentsSqlDependency()
+                            prvProtectedExecuteCommand(m_cmdGetCodeAssignmentsNotification)
+                        End If
                         Throw New ApplicationException(System.Reflection.MethodBase.GetCurrentMethod().Name & " Info=" & e.Info.ToString & ", Source=" & e.Source.ToString & ", Type=" & e.Type.ToString)
                 End Select
             End If
@@ -388,6 +403,10 @@ Partial Public Class MainForm
 
             Catch ex As System.Exception
                 TeamQTrace.TraceError(System.Reflection.MethodBase.GetCurrentMethod().Name & " " & ex.Message, -1)
+                ' The connection may have opened before the failure. It is closed so the next
+                ' tick sees it as Closed and tries again.
+                m_objDB.Connection.Close()
+
                 ' Client state and notifications are refreshed so the user sees that the
                 ' connection is still down.
                 prvSetClientState()
