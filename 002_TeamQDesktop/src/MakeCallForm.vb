@@ -441,14 +441,16 @@ Public Class MakeCallForm
         resMinutes = 0
         ' Keeps at most one decimal place, so "1.25 h" becomes 1.3 hours, or 78 minutes. Assigning
         ' the Decimal product to the Integer rounds away any fraction of a minute.
-        resNumber = Decimal.Parse(resNumber).ToString("0.#")
-        durHours = Convert.ToChar(My.Resources.GlobalStrings.Hour.Substring(0, 1))
-        durDays = Convert.ToChar(My.Resources.GlobalStrings.Day.Substring(0, 1))
-        durWeeks = Convert.ToChar(My.Resources.GlobalStrings.Week.Substring(0, 1))
+        Dim resValue As Decimal
+        If Not Decimal.TryParse(resNumber, resValue) Then resValue = 0
+        resNumber = resValue.ToString("0.#")
+        durHours = Char.ToUpper(Convert.ToChar(My.Resources.GlobalStrings.Hour.Substring(0, 1)))
+        durDays = Char.ToUpper(Convert.ToChar(My.Resources.GlobalStrings.Day.Substring(0, 1)))
+        durWeeks = Char.ToUpper(Convert.ToChar(My.Resources.GlobalStrings.Week.Substring(0, 1)))
 
         ' Units are matched by the first character of the localised Hour, Day and Week words,
-        ' compared case-sensitively. Anything else is taken as minutes.
-        Select Case resUnit(0)
+        ' compared without regard to case. Anything else is taken as minutes.
+        Select Case Char.ToUpper(resUnit(0))
             Case durHours
                 ComboBoxReschuleDelay.Text = String.Format("{0} {1}", resNumber, My.Resources.GlobalStrings.Hours)
                 resMinutes = Decimal.Parse(resNumber) * 60
@@ -697,11 +699,15 @@ Public Class MakeCallForm
                                                 transferProgress = cxAPI.LineTransferNormal(targetTelNum.TelephoneNumber, CXWebServices.CXTransferTypes.Blind)
                                         End Select
 
-                                        ' Ringing counts as success, just as Connected does.
+                                        ' Ringing counts as success, just as Connected does, except
+                                        ' for a supervised transfer, which was aborted above.
                                         Select Case transferProgress
                                             Case CXWebServices.LineManagerTypes.CallProgress.Connected
                                                 TeamQTrace.TraceEvent("Connected to " & targetTelNum.DisplayFormat)
                                             Case CXWebServices.LineManagerTypes.CallProgress.Ring
+                                                If _teamqTransferType = BELNETIA.TeamQClient.TeamQTransferTypes.SupervisedTransfer Then
+                                                    Throw New ApplicationException(String.Format("Unable to complete call transfer ({0}).", transferProgress.ToString))
+                                                End If
                                                 TeamQTrace.TraceEvent("Connected to " & targetTelNum.DisplayFormat & " (Ringing)")
                                             Case Else
                                                 Throw New ApplicationException(String.Format("Unable to complete call transfer ({0}).", transferProgress.ToString))
