@@ -44,7 +44,11 @@ Partial Public Class ManageLogsForm
         End With
         ' Asks the server for the procedure's parameter list, which needs the connection opened
         ' above. The text command below is used whenever the derived list has no @SupervisorGuid.
-        SqlCommandBuilder.DeriveParameters(m_CallLogDataCommand)
+        Try
+            SqlCommandBuilder.DeriveParameters(m_CallLogDataCommand)
+        Catch ex As InvalidOperationException
+            TeamQTrace.TraceVerbose(ex.Message)
+        End Try
         ' If procedure call failed then create old style command
         If m_CallLogDataCommand.Parameters.Contains("@SupervisorGuid") = False Then
             m_CallLogDataCommand = New SqlCommand
@@ -491,12 +495,12 @@ Partial Public Class ManageLogsForm
                                         ' Notes are quoted, and CR and LF become spaces, so each
                                         ' record stays on one line of the file.
                                         ExportLine += String.Format("""{0}"",", _
-                                            CallNotes.ToXml(False, True).Replace(vbCr, " ").Replace(vbLf, " "))
+                                            CallNotes.ToXml(False, True).Replace(vbCr, " ").Replace(vbLf, " ").Replace("""", """"""))
                                     Else
                                         ExportLine += ","
                                     End If
                                 Case Else
-                                    ExportLine += DataGridCell.FormattedValue.ToString & ","
+                                    ExportLine += prvCsvField(DataGridCell.FormattedValue.ToString) & ","
                             End Select
                         End If
                     Next
@@ -527,6 +531,13 @@ Partial Public Class ManageLogsForm
         End Try
 
     End Sub
+
+    Private Shared Function prvCsvField(ByVal Value As String) As String
+        If Value.Contains(",") OrElse Value.Contains("""") Then
+            Return """" & Value.Replace("""", """""") & """"
+        End If
+        Return Value
+    End Function
 
 
     Private Sub prvPurgeCallLogData()
