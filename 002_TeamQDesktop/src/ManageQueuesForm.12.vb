@@ -455,9 +455,9 @@ Partial Public Class ManageQueuesForm
             If prvHandleQueueActionItemPhraseChange(Me.TextBoxGreetingPhrase.Text, BELNETIA.TeamQClient.TeamQActionListItemTypes.Greeting, _greetingPhraseQueueActionItem, _greetingPhraseSpeechItem) Then
                 prvAdjustGreetingPhraseControls()
             Else
-                ' When the change is refused, focus goes back to the box so the phrase can be
+                ' When the change is refused, focus stays in the box so the phrase can be
                 ' corrected.
-                Me.TextBoxGreetingPhrase.Focus()
+                e.Cancel = True
             End If
         End If
     End Sub
@@ -495,7 +495,7 @@ Partial Public Class ManageQueuesForm
             If prvHandleQueueActionItemPhraseChange(Me.TextBoxNoticePhrase.Text, BELNETIA.TeamQClient.TeamQActionListItemTypes.Notice, _noticePhraseQueueActionItem, _noticePhraseSpeechItem) Then
                 prvAdjustNoticePhraseControls()
             Else
-                Me.TextBoxNoticePhrase.Focus()
+                e.Cancel = True
             End If
         End If
     End Sub
