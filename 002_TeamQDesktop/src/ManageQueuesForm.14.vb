@@ -160,6 +160,9 @@ Partial Public Class ManageQueuesForm
             Dim SpeechSettingsRow As DataRow = m_SpeechSettingsDataTable.Select(String.Format("QueueGuid = '{0}'", QueueGuid.ToString)).First
             Dim NoAgentsGuid As Guid
             If Not SpeechSettingsRow Is Nothing Then
+                If IsDBNull(SpeechSettingsRow("NoAgents")) Then
+                    Call prvUpdateSpeechSettingsPhrase("", "NoAgents")
+                End If
                 NoAgentsGuid = CType(SpeechSettingsRow("NoAgents"), Guid)
             End If
 
@@ -560,7 +563,7 @@ Partial Public Class ManageQueuesForm
 
         If MyTextBox.Modified Then
             If Not prvUpdateSpeechSettingsPhrase(MyTextBox.Text, CStr(MyTextBox.Tag)) Then
-                MyTextBox.Focus()
+                e.Cancel = True
             End If
         End If
 
