@@ -170,14 +170,14 @@ Partial Public Class ManageQueuesForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodInfo.GetCurrentMethod().Name & " Modified=" & Me.TextBoxHoldingMenuPrompt.Modified.ToString)
 
         If Me.TextBoxHoldingMenuPrompt.Modified Then
-            ' A rejected prompt sends focus back to the box. The controls are re-evaluated either
+            ' A rejected prompt cancels validation, so focus stays in the box. The controls are re-evaluated either
             ' way, because the prompt decides whether the options are available.
             If Not prvHandleInputItemPromptChange(
                 Me.TextBoxHoldingMenuPrompt.Text,
                 _holdingMenuPromptSpeechItem,
                 _holdingMenuInputItem,
                 False) Then
-                TextBoxHoldingMenuPrompt.Focus()
+                e.Cancel = True
             End If
             prvAdjustHoldingMenuControls()
         End If
