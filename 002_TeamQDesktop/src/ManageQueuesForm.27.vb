@@ -308,7 +308,7 @@ Partial Public Class ManageQueuesForm
     End Sub
 
     Private Sub prvSetMenuItemsGridRowHeaderText(boundMenuItemSelections As BoundMenuSelectionItems, e As DataGridViewCellPaintingEventArgs)
-        Dim rowHeaderFormat As New StringFormat
+        Using rowHeaderFormat As New StringFormat
         With rowHeaderFormat
             .Alignment = StringAlignment.Center
             .LineAlignment = StringAlignment.Center
@@ -334,6 +334,7 @@ Partial Public Class ManageQueuesForm
             End If
             e.Handled = True
         End If
+        End Using
 
     End Sub
 
@@ -510,12 +511,13 @@ Partial Public Class ManageQueuesForm
     ''' is cleared so a stale tooltip does not linger after the text gets shorter.
     ''' </summary>
     Private Sub prvSetTextBoxToolTip(ByRef objTextBox As TextBox)
-        Dim objGraphics As Graphics = objTextBox.CreateGraphics()
+        Using objGraphics As Graphics = objTextBox.CreateGraphics()
         If objGraphics.MeasureString(objTextBox.Text, objTextBox.Font).Width > objTextBox.Width Then
             m_FormToolTips.SetToolTip(objTextBox, objTextBox.Text)
         Else
             m_FormToolTips.SetToolTip(objTextBox, "")
         End If
+        End Using
     End Sub
 
     ''' <summary>
