@@ -223,6 +223,7 @@ Partial Public Class ManageQueuesForm
 
         ' Child speech items are deleted in the DataTable only. What happens to the database rows
         ' is left to the save path described in RowUpdating.
+        Dim deletedChildren As New List(Of DataRow)
         Try
             Dim WaveRow As DataRow
             Dim intColIndex As Integer
@@ -238,16 +239,24 @@ Partial Public Class ManageQueuesForm
                     WaveRow = m_SpeechItemsDataTable.Rows.Find(e.Row(intColIndex)) 'The primary key is the GUID
                     ' Find returns Nothing when no speech item has that key, for example one
                     ' already deleted. That case is skipped rather than treated as an error.
-                    If WaveRow IsNot Nothing Then WaveRow.Delete()
+                    If WaveRow IsNot Nothing Then
+                        WaveRow.Delete()
+                        deletedChildren.Add(WaveRow)
+                    End If
                 End If
                 intColIndex = intColIndex + 1
             Loop
 
         Catch ex As Exception
-            ' On failure the row is flagged with an error text and its pending changes are rolled
-            ' back.
+            ' On failure the child rows already deleted are restored, the row is flagged with an
+            ' error text and its pending changes are rolled back. The error is passed on so the
+            ' row is not deleted.
+            For Each restoredRow As DataRow In deletedChildren
+                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
+            Next
             e.Row.RowError = " Unable to delete child data row"
             e.Row.RejectChanges()
+            Throw
         End Try
 
     End Sub
@@ -348,6 +357,7 @@ Partial Public Class ManageQueuesForm
         TeamQTrace.TraceVerbose(Reflection.MethodBase.GetCurrentMethod.Name _
                                 & " Guid='" & e.Row("GUID").ToString)
 
+        Dim deletedChildren As New List(Of DataRow)
         Try
             Dim ChildRows As DataRow()
             Dim ChildRow As DataRow
@@ -356,16 +366,22 @@ Partial Public Class ManageQueuesForm
             ChildRows = m_ActionListItemsDataTable.Select("ActionListGuid = '" & e.Row("GUID").ToString & "'")
             For Each ChildRow In ChildRows
                 ChildRow.Delete()
+                deletedChildren.Add(ChildRow)
             Next
 
         Catch ex As Exception
-            ' On failure the row is flagged with an error text and its pending changes are rolled
-            ' back.
+            ' On failure the child rows already deleted are restored, the row is flagged with an
+            ' error text and its pending changes are rolled back. The error is passed on so the
+            ' row is not deleted.
+            For Each restoredRow As DataRow In deletedChildren
+                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
+            Next
             e.Row.RowError = " Unable to delete child data row"
             e.Row.RejectChanges()
+            Throw
         End Try
 
-        ' The exit trace is written whether or not the cascade succeeded.
+        ' The exit trace is written only when the cascade succeeded.
         TeamQTrace.TraceVerbose(Reflection.MethodBase.GetCurrentMethod.Name & " Exit")
     End Sub
 
@@ -492,10 +508,11 @@ Partial Public Class ManageQueuesForm
         TeamQTrace.TraceVerbose(Reflection.MethodBase.GetCurrentMethod.Name _
                                 & " ActionListGuid='" & e.Row("ActionListGuid").ToString)
 
-        ' There is no Try in this handler. A null ActionType gives "" and a non-numeric one fails
-        ' too, so Integer.Parse throws FormatException out of the Delete call that raised this
-        ' event.
-        Dim eActionType As TeamQActionTypes = CType(Integer.Parse(e.Row("ActionType").ToString), TeamQActionTypes)
+        ' There is no Try in this handler. A null or non-numeric ActionType has no child rows to
+        ' cascade to, so the handler returns without deleting anything else.
+        Dim iActionType As Integer
+        If Not Integer.TryParse(e.Row("ActionType").ToString, iActionType) Then Exit Sub
+        Dim eActionType As TeamQActionTypes = CType(iActionType, TeamQActionTypes)
         Dim sActionGuid As String = e.Row("ActionGuid").ToString
 
         Dim ChildRows As DataRow() = Nothing
