@@ -30,18 +30,24 @@ Partial Public Class ManageQueuesForm
     ''' </summary>
     Private Sub m_MusicListsDataTable_RowDeleting(ByVal sender As System.Object, ByVal e As System.Data.DataRowChangeEventArgs) Handles m_MusicListsDataTable.RowDeleting
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name + " Guid='" + e.Row("GUID").ToString())
+        Dim deletedChildren As New System.Collections.Generic.List(Of DataRow)
         Try
             ' Child items are marked deleted here, before the list row itself is deleted, so one
             ' Update pass sees both. A Guid's text form holds only hex digits and dashes, so
             ' quoting it in the Select filter gives a valid literal.
             For Each childRow As DataRow In m_MusicListItemsDataTable.Select("MusicListGuid = '" + e.Row("GUID").ToString() + "'")
                 childRow.Delete()
+                deletedChildren.Add(childRow)
             Next
         Catch ex As Exception
-            ' Only the list row is flagged and rolled back here. Any child rows already deleted by
-            ' the loop stay marked deleted.
+            ' The list row is flagged and rolled back here, and child rows already deleted by the
+            ' loop are restored. Rethrowing cancels the deletion of the list row.
+            For Each restoredRow As DataRow In deletedChildren
+                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
+            Next
             e.Row.RowError = " Unable to delete child data row"
             e.Row.RejectChanges()
+            Throw
         End Try
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name + " Exit")
     End Sub
