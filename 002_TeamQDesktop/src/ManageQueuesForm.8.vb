@@ -66,27 +66,36 @@ Partial Public Class ManageQueuesForm
   ''' </summary>
   Private Sub m_InputItemsDataTable_RowDeleting(sender As Object, e As System.Data.DataRowChangeEventArgs) Handles m_InputItemsDataTable.RowDeleting
     TeamQTrace.TraceVerbose($"{MethodInfo.GetCurrentMethod.Name} Guid='{e.Row("GUID").ToString}")
+    Dim deletedChildren As New List(Of DataRow)
     Try
       Dim l_DataRows() As DataRow = Nothing
       l_DataRows = m_SpeechItemsDataTable.Select($"GUID = '{e.Row("Prompt").ToString}' AND Tag IS NULL")
       If l_DataRows.Count > 0 Then
         l_DataRows(0).Delete()
+        deletedChildren.Add(l_DataRows(0))
       End If
       l_DataRows = m_SpeechItemsDataTable.Select($"GUID = '{e.Row("ConfirmPrompt").ToString}' AND Tag IS NULL")
       If l_DataRows.Count > 0 Then
         l_DataRows(0).Delete()
+        deletedChildren.Add(l_DataRows(0))
       End If
       ' Each menu item deleted here raises m_MenuItemsDataTable_RowDeleting, which in turn deletes
       ' that item's selection row, so one delete here can cascade through three tables.
       l_DataRows = m_MenuItemsDataTable.Select($"InputGuid = '{e.Row("GUID").ToString}'")
       For Each l_DataRow As DataRow In l_DataRows
         l_DataRow.Delete()
+        deletedChildren.Add(l_DataRow)
       Next
     Catch ex As Exception
-      ' If any cascaded delete throws, the input row is marked with an error and its pending
-      ' changes are rolled back.
+      ' If any cascaded delete throws, the child rows already deleted are restored, the input row
+      ' is marked with an error and its pending changes are rolled back. The error is passed on
+      ' so the input row is not deleted.
+      For Each restoredRow As DataRow In deletedChildren
+        If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
+      Next
       e.Row.RowError = " Unable to delete child data row"
       e.Row.RejectChanges()
+      Throw
     End Try
   End Sub
   ''' <summary>
@@ -263,7 +272,8 @@ Partial Public Class ManageQueuesForm
         l_Phrase = CType(l_DataRows(0)("GUID"), Guid)
       End If
     End If
-    If Not IsDBNull(dataRow("PhraseName")) AndAlso
+    If l_Phrase = New Guid AndAlso
+       Not IsDBNull(dataRow("PhraseName")) AndAlso
        Not String.IsNullOrEmpty(CType(dataRow("PhraseName"), String)) Then
       ' Same quote doubling as above for the DataTable filter expression.
       Dim l_DataRows() As DataRow = m_PhraseCatalogDataTable.Select("PhraseName = '" & CType(dataRow("PhraseName"), String).Replace("'", "''") & "'")
