@@ -127,9 +127,13 @@ Partial Public Class ManageRecordingsForm
                 ' If the file is unavailable, then download it.
                 If Not My.Computer.FileSystem.FileExists(mediaFileSpec) Then
                     ' The file is fetched when the player opens it, not when it is appended.
-                    ' _downloadMediaFile rethrows on failure, which skips the length refresh and
-                    ' lets the exception leave this handler.
-                    _downloadMediaFile(mediaFileSpec)
+                    ' _downloadMediaFile logs and rethrows on failure; the exception is caught here,
+                    ' so the file stays missing and the length keeps its "*" marker.
+                    Try
+                        _downloadMediaFile(mediaFileSpec)
+                    Catch ex As Exception
+                        ' Already traced by _downloadMediaFile.
+                    End Try
                     ' Recomputes the length now that one more segment file exists, so the "*"
                     ' marker goes once every file is present.
                     _setMediaLengthDisplay()
