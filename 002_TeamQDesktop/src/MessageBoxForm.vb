@@ -114,16 +114,16 @@ Public Class MessageBoxForm
         Select Case m_MessageIcon
             Case MessageIconConstants.Exception
                 PictureBoxMessageIcon.Image = My.Resources.MessageException
-                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Asterisk)
+                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Hand)
             Case MessageIconConstants.Information
                 PictureBoxMessageIcon.Image = My.Resources.MessageInformation
-                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Exclamation)
+                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Asterisk)
             Case MessageIconConstants.Question
                 PictureBoxMessageIcon.Image = My.Resources.MessageQuestion
                 My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Question)
             Case MessageIconConstants.Warning
                 PictureBoxMessageIcon.Image = My.Resources.MessageWarning
-                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Asterisk)
+                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Exclamation)
         End Select
         ' Buttons fill from the right, so Button3 is always the last choice. Their DialogResult
         ' closes a modal dialog with that result, so no click handlers are needed.
