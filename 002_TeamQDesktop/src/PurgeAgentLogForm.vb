@@ -64,7 +64,7 @@ Public Class PurgeAgentLogForm
         ' Cancelling stops the form from entering the question-mark help cursor mode, so the
         ' caption help button opens the topic directly.
         e.Cancel = True
-        Help.ShowHelp(Me, "TeamQDesktop.chm", HelpNavigator.TopicId, "2030")
+        Help.ShowHelp(Me, "TeamQDesktop.chm", HelpNavigator.TopicId, "2080")
     End Sub
     '''-------------------------------------------------------------------------------------------------
     ''' <summary>   Event handler. Called by PurgeAgentLogForm for load events. </summary>
