@@ -204,6 +204,10 @@ Public Class SelectPhraseForm
     ''' current.
     ''' </summary>
     Private Sub DataGridViewSelectPhrase_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles DataGridViewSelectPhrase.MouseDoubleClick
+        If (DataGridViewSelectPhrase.CurrentRow Is Nothing) OrElse DataGridViewSelectPhrase.CurrentRow.IsNewRow OrElse (m_PhraseCatalogBindingSource.Current Is Nothing) Then
+            Exit Sub
+        End If
+
         prvSetSelectedPhrase()
 
         Me.DialogResult = DialogResult.OK
