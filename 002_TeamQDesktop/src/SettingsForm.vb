@@ -27,6 +27,8 @@ Public Class SettingsForm
     Private m_FormToolTips As ToolTip
     Private m_FormHelpProvider As HelpProvider = Nothing
     Private m_crypto As Crypto3Des
+    Private m_CallsDateTimeFormat As String
+    Private m_CallbacksDateTimeFormat As String
 
     Private _productName As String = "TeamQ"
 
@@ -202,6 +204,8 @@ Public Class SettingsForm
         End With
         Dim dateTimeFormatIndex As Integer = 0
         Dim callDateTimeFormat As String = CType(Me.Owner, TeamQDesktop.MainForm).DataGridViewCalls.Columns.Item("CallStartTime").DefaultCellStyle.Format
+        m_CallsDateTimeFormat = callDateTimeFormat
+        m_CallbacksDateTimeFormat = CType(Me.Owner, TeamQDesktop.MainForm).DataGridViewCallbacks.Columns.Item("CallStartTime").DefaultCellStyle.Format
         If (callDateTimeFormat = "T") Then
             dateTimeFormatIndex = 1
         End If
@@ -365,6 +369,9 @@ Public Class SettingsForm
 
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name)
 
+        CType(Me.Owner, TeamQDesktop.MainForm).DataGridViewCalls.Columns.Item("CallStartTime").DefaultCellStyle.Format = m_CallsDateTimeFormat
+        CType(Me.Owner, TeamQDesktop.MainForm).DataGridViewCallbacks.Columns.Item("CallStartTime").DefaultCellStyle.Format = m_CallbacksDateTimeFormat
+
         ' Close this form and set the dialog result to cancel.
         Me.Close()
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -502,7 +509,7 @@ Public Class SettingsForm
             If Me.CheckBoxDBUseWindowsAuthentication.Checked = True Then
                 .TextBoxDBUserName.Text = ""
                 .TextBoxDBUserPassword.Text = ""
-            Else
+            ElseIf Not .TextBoxDBUserName.Enabled Then
                 With CSBuilder
                     If .ContainsKey("User ID") Then
                         Me.TextBoxDBUserName.Text = .Item("User ID").ToString
@@ -595,6 +602,7 @@ Public Class SettingsForm
         Else
             m_FormToolTips.SetToolTip(objTextBox, "")
         End If
+        objGraphics.Dispose()
 
     End Sub
 
