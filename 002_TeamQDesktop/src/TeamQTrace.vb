@@ -52,18 +52,18 @@ Friend Module TeamQTrace
         ' Checking or creating an event source may need Administrator rights. On failure the
         ' routine exits before the semaphore and file exist, with both tracing and event logging
         ' disabled.
-        If Not EventLog.SourceExists(EVENT_LOG_SOURCE) Then
-            Try
+        Try
+            If Not EventLog.SourceExists(EVENT_LOG_SOURCE) Then
                 EventLog.CreateEventSource(EVENT_LOG_SOURCE, EVENT_LOG_NAME)
-            Catch SecEx As Security.SecurityException
-                MessageBox.Show("Unable to create event log source. The program must be run with Administrator privileges at least one time in order to enable logging and tracing.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                m_intTraceLevel = TraceLevelConstants.TraceLevelNone
-                m_blnEventLogSourceExists = False
-                Exit Sub
-            End Try
-        End If
+            End If
+        Catch SecEx As Security.SecurityException
+            MessageBox.Show("Unable to create event log source. The program must be run with Administrator privileges at least one time in order to enable logging and tracing.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            m_intTraceLevel = TraceLevelConstants.TraceLevelNone
+            m_blnEventLogSourceExists = False
+            Exit Sub
+        End Try
         ' A count of 1 serializes writes from all threads, including the timer thread.
-        m_LogSem = New SemaphoreSlim(1)
+        If m_LogSem Is Nothing Then m_LogSem = New SemaphoreSlim(1)
         Try
             Dim nCount As Integer = 0
             Dim strPrefix As String = String.Format("{0}_", Diagnostics.Process.GetCurrentProcess.ProcessName)
@@ -108,15 +108,20 @@ Friend Module TeamQTrace
         Try
             If m_objFile IsNot Nothing Then
                 prvWriteTraceMessage("Tracing stopped")
-                m_objFile.Flush()
-                m_objFile.Close()
-                m_objFile = Nothing
+                m_LogSem.Wait()
+                Try
+                    m_objFile.Flush()
+                    m_objFile.Close()
+                    m_objFile = Nothing
+                Finally
+                    m_LogSem.Release()
+                End Try
             End If
         Catch ex As Exception
             prvLogEvent("Error closing trace file " & m_strTraceFile & ". " & ex.Message, EventLogEntryType.Error)
         Finally
-            ' TraceStart creates a fresh semaphore, so disposing it here is matched on restart.
-            If m_LogSem IsNot Nothing Then m_LogSem.Dispose()
+            ' The semaphore is kept and reused by TraceStart on restart.
+            If m_MaintenanceTimer IsNot Nothing Then m_MaintenanceTimer.Dispose()
             m_MaintenanceTimer = Nothing
         End Try
     End Sub
@@ -165,7 +170,7 @@ Friend Module TeamQTrace
             ' warning reaches the event log.
             If m_LogSem.Wait(LOG_SEM_WAIT) Then
                 Try
-                    m_objFile.WriteLine(strMsg)
+                    If m_objFile IsNot Nothing Then m_objFile.WriteLine(strMsg)
                 Finally
                     m_LogSem.Release()
                 End Try
