@@ -847,7 +847,7 @@ Friend Module CXWebServices
                     ' The line entries below come from CXNode elements under NodeLines.
                     .CurrentSpeechAllocations = CInt(responseXElement.Elements(CXNode).Elements(CurrentSpeechAllocations).Value)
                     .NodeID = CInt(responseXElement.Elements(CXNode).Elements(CXNodeIDResult).Value)
-                    .SnapShotTime = CInt(responseXElement.Elements(CXNode).Elements(SnapShotTimeResult).Value)
+                    .SnapShotTime = CLng(responseXElement.Elements(CXNode).Elements(SnapShotTimeResult).Value)
                 End With
 
                 ' No LineStatus elements leaves LineStatus as an empty collection, not Nothing.
@@ -992,16 +992,16 @@ Friend Module CXWebServices
             'If a Host name was created, and the host name then is not a regular name, set uri to nothing.
 
             If Uri.TryCreate(serverAddress, UriKind.Absolute, serverUri) Then
-                ' A full URI whose host type is Unknown is discarded so that the bare-name and IP
-                ' steps below can try the address again.
-                If serverUri.HostNameType = UriHostNameType.Unknown Then
+                ' A full URI whose host type is Unknown, or which has no host, is discarded so that
+                ' the bare-name and IP steps below can try the address again.
+                If serverUri.HostNameType = UriHostNameType.Unknown OrElse String.IsNullOrEmpty(serverUri.Host) Then
                     serverUri = Nothing
                 End If
             End If
 
             ' With no usable scheme, the scheme follows the port: an address ending in ":18277"
             ' gets https, anything else gets http.
-            If serverUri Is Nothing AndAlso Not serverAddress.StartsWith("http", StringComparison.OrdinalIgnoreCase) Then
+            If serverUri Is Nothing AndAlso serverAddress.IndexOf("://", StringComparison.Ordinal) < 0 Then
                 If serverAddress.EndsWith(":18277") Then
                     Uri.TryCreate(String.Format("https://{0}", serverAddress), UriKind.Absolute, serverUri)
                 Else
@@ -1042,7 +1042,7 @@ Friend Module CXWebServices
                 'we use port 18276, scheme https we use port 18277.
 
                 If serverUri.IsDefaultPort Then
-                    If Not serverUri.OriginalString.EndsWith(serverUri.Port.ToString) Then
+                    If Not serverUri.OriginalString.EndsWith(":" & serverUri.Port.ToString) Then
                         If serverUri.Scheme.Equals("https", StringComparison.OrdinalIgnoreCase) Then
                             Uri.TryCreate(String.Format("https://{0}:18277", serverUri.Host), UriKind.Absolute, serverUri)
                         Else
