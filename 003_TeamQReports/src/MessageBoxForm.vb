@@ -102,11 +102,11 @@ Public Class MessageBoxForm
             Case MessageIconConstants.Exception
                 PictureBoxMessageIcon.Image = My.Resources.MessageException
                 My.Computer.Audio.PlaySystemSound( _
-                  Media.SystemSounds.Asterisk)
+                  Media.SystemSounds.Hand)
             Case MessageIconConstants.Information
                 PictureBoxMessageIcon.Image = My.Resources.MessageInformation
                 My.Computer.Audio.PlaySystemSound( _
-                  Media.SystemSounds.Exclamation)
+                  Media.SystemSounds.Asterisk)
             Case MessageIconConstants.Question
                 PictureBoxMessageIcon.Image = My.Resources.MessageQuestion
                 My.Computer.Audio.PlaySystemSound( _
@@ -114,7 +114,7 @@ Public Class MessageBoxForm
             Case MessageIconConstants.Warning
                 PictureBoxMessageIcon.Image = My.Resources.MessageWarning
                 My.Computer.Audio.PlaySystemSound( _
-                  Media.SystemSounds.Asterisk)
+                  Media.SystemSounds.Exclamation)
         End Select
         ' MessageButtons
         Select Case m_MessageButtons
