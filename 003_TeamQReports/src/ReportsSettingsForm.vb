@@ -230,6 +230,7 @@ Public Class ReportsSettingsForm
             ' The string will fix in the textbox - hide the tooltip
             _formToolTips.SetToolTip(objTextBox, "")
         End If
+        textGraphic.Dispose()
     End Sub
 
     ' Presentation Tab - Input Item Label Name textbox validation 
