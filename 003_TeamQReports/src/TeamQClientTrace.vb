@@ -62,6 +62,9 @@ Friend Module TeamQClientTrace
     ' Persistent connection to the trace file
     Private m_objFile As StreamWriter = Nothing
 
+    ' Guards the trace file and semaphore against the day rollover
+    Private ReadOnly m_objTraceLock As New Object
+
 #End Region ' Private Data
 
     ' Represents the TraceLevel setting.
@@ -92,20 +95,20 @@ Friend Module TeamQClientTrace
         m_strEventLogSource = My.Application.Info.AssemblyName
 
         ' Can we create an event log entry?
-        If Not EventLog.SourceExists(m_strEventLogSource) Then
-            Try
+        Try
+            If Not EventLog.SourceExists(m_strEventLogSource) Then
                 ' Create the Event Viewer source and log name.
                 EventLog.CreateEventSource(m_strEventLogSource, EVENT_LOG_NAME)
-            Catch ex As Security.SecurityException
-                ' Error: Insufficient privilege
-                MessageBox.Show("Unable to create event log source. The program must be run with " &
-                    "Administrator privileges at least one time in order to enable logging and " &
-                    "tracing.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                m_intTraceLevel = TraceLevelConstants.TraceLevelNone
-                m_blnEventLogSourceExists = False
-                Exit Sub
-            End Try
-        End If
+            End If
+        Catch ex As Security.SecurityException
+            ' Error: Insufficient privilege
+            MessageBox.Show("Unable to create event log source. The program must be run with " &
+                "Administrator privileges at least one time in order to enable logging and " &
+                "tracing.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            m_intTraceLevel = TraceLevelConstants.TraceLevelNone
+            m_blnEventLogSourceExists = False
+            Exit Sub
+        End Try
 
 
         ' Initialize and open the Log File semaphore
@@ -174,7 +177,10 @@ Friend Module TeamQClientTrace
         End If
 
         ' Discontinue the day rollover timer.
-        m_MaintenanceTimer = Nothing
+        If Not m_MaintenanceTimer Is Nothing Then
+            m_MaintenanceTimer.Dispose()
+            m_MaintenanceTimer = Nothing
+        End If
 
     End Sub
 
@@ -232,33 +238,35 @@ Friend Module TeamQClientTrace
             strTraceMessage
 
         ' Log the message in a semaphore-protected manner.
-        Try
-            ' Each line reads "MM/dd/yy HH:mm:ss.fff [tid] text", with the thread id padded to
-            ' four digits, e.g. "[0012]". Write errors, including an unopened file or semaphore,
-            ' are caught and sent to the event log.
-            If m_LogSem.Wait(LOG_SEM_WAIT) Then
-                ' Define code block to follow by TRY / FINALLY block to ensure
-                ' that the semaphore is released after completion.
-                Try
-                    ' Write the message.
-                    m_objFile.WriteLine(strMsg)
-                    ' Return leaves through Finally, so the semaphore is released whether the
-                    ' write succeeds or throws.
-                    Return
-                Finally
-                    ' Release the semaphore
-                    m_LogSem.Release()
-                End Try
-            Else
-                ' Unable to obtain log file access, probably because too many
-                ' processes are already writing to the log.
-                prvLogEvent("Timeout writing to trace file " & m_strTraceFile, EventLogEntryType.Warning)
-            End If
-        Catch ex As Exception
-            ' Error logging to trace file.
-            prvLogEvent("Unable to write to trace file " & m_strTraceFile, EventLogEntryType.Error)
-            ' Don't let a file logging error stop a app run.
-        End Try
+        SyncLock m_objTraceLock
+            Try
+                ' Each line reads "MM/dd/yy HH:mm:ss.fff [tid] text", with the thread id padded to
+                ' four digits, e.g. "[0012]". Write errors, including an unopened file or semaphore,
+                ' are caught and sent to the event log.
+                If m_LogSem.Wait(LOG_SEM_WAIT) Then
+                    ' Define code block to follow by TRY / FINALLY block to ensure
+                    ' that the semaphore is released after completion.
+                    Try
+                        ' Write the message.
+                        m_objFile.WriteLine(strMsg)
+                        ' Return leaves through Finally, so the semaphore is released whether the
+                        ' write succeeds or throws.
+                        Return
+                    Finally
+                        ' Release the semaphore
+                        m_LogSem.Release()
+                    End Try
+                Else
+                    ' Unable to obtain log file access, probably because too many
+                    ' processes are already writing to the log.
+                    prvLogEvent("Timeout writing to trace file " & m_strTraceFile, EventLogEntryType.Warning)
+                End If
+            Catch ex As Exception
+                ' Error logging to trace file.
+                prvLogEvent("Unable to write to trace file " & m_strTraceFile, EventLogEntryType.Error)
+                ' Don't let a file logging error stop a app run.
+            End Try
+        End SyncLock
 
     End Sub
 
@@ -298,8 +306,10 @@ Friend Module TeamQClientTrace
         ' Closes today's file and reopens in the same folder, so the new file takes the new date.
         ' The timer calls this on a thread-pool thread, so it can run at the same time as trace
         ' calls from other threads.
-        TraceStop()
-        TraceStart(IO.Path.GetDirectoryName(m_strTraceFile))
+        SyncLock m_objTraceLock
+            TraceStop()
+            TraceStart(IO.Path.GetDirectoryName(m_strTraceFile))
+        End SyncLock
     End Sub
 
 
