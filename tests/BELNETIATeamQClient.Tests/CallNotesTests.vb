@@ -39,4 +39,11 @@ Public Class CallNotesTests
         Assert.ThrowsAny(Of Xml.XmlException)(Sub() notes.LoadXml("<CallNotes><CallNote>"))
         Assert.Equal("kept", notes.LastNote.NoteText)
     End Sub
+
+    ' A line longer than MaxLength is cut to MaxLength in all, "..." included.
+    <Fact>
+    Public Sub ALongNoteLineIsCutToMaxLength()
+        Dim note As New TeamQCallNote("Caller wants a refund for the last two orders")
+        Assert.Equal(note.ToLongString().Substring(0, 17) & "...", note.ToLongString(20))
+    End Sub
 End Class
