@@ -54,6 +54,15 @@ Public Class ScriptClientQueueTests
         End Using
     End Sub
 
+    ' A queue or an action list the database does not know is not found: Nothing, not an exception.
+    <Fact>
+    Public Sub AnUnknownQueueOrActionListGivesNothing()
+        Using line As New IvrLine()
+            Assert.Null(line.Client.ScriptData.GetQueueInfo("NoSuchQueue"))
+            Assert.Null(line.Client.ScriptData.GetActionList(Guid.NewGuid()))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TheAgentTakesTheCallWhileTheCallerHearsHoldAudio()
         Using line As New IvrLine(), desk As New DesktopAgent()
