@@ -90,4 +90,21 @@ Public Class CXWebServiceTests
         IO.File.Delete(fileName)
     End Sub
 
+    ' LogonForm with the server setting: an address with no port gets the CX port 18276, also when
+    ' its text ends in 80, and a host name that begins with "http" is a host, not refused.
+    <Fact>
+    Public Sub ServerAddressWithoutPortGetsTheCXPort()
+        For Each address As String In {"127.0.0.80", "httpserver"}
+            Dim traced As New List(Of String)
+            Using api As New CCXAPI(address)
+                api.TraceMethod = Sub(message) traced.Add(message)
+                Try
+                    api.LogonMailbox("1001", "1234")
+                Catch ex As Exception
+                End Try
+            End Using
+            Assert.Contains(traced, Function(message) message.Contains("Server='http://" & address & ":18276/'"))
+        Next
+    End Sub
+
 End Class

@@ -299,4 +299,21 @@ Public Class ReportsTests
             Assert.Contains("blue", text)
         End Using
     End Sub
+
+    ' LogonForm with the server setting: an address with no port gets the CX port 18276, also when
+    ' its text ends in 80, and a host name that begins with "http" is a host, not refused.
+    <Fact>
+    Public Sub Logon_AServerAddressWithoutPortGetsTheCXPort()
+        For Each address As String In {"127.0.0.80", "httpserver"}
+            Dim traced As New List(Of String)
+            Using cx As New CXWebServices.CCXAPI(address)
+                cx.TraceMethod = Sub(message) traced.Add(message)
+                Try
+                    cx.LogonMaibox("1001", "1234", "")
+                Catch ex As Exception
+                End Try
+            End Using
+            Assert.Contains(traced, Function(message) message.Contains("Server='http://" & address & ":18276/'"))
+        Next
+    End Sub
 End Class
