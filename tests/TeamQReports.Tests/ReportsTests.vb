@@ -316,4 +316,34 @@ Public Class ReportsTests
             Assert.Contains(traced, Function(message) message.Contains("Server='http://" & address & ":18276/'"))
         Next
     End Sub
+
+    ' The day rollover (the timer's callback) while other threads trace: each rollover reopens the
+    ' file and tracing goes on, also after TraceStop and TraceStart.
+    <Fact>
+    Public Sub Trace_GoesOnThroughDayRolloversWhileOtherThreadsWrite()
+        Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "trace" & Suffix)).FullName
+        Dim rollover = GetType(TeamQClientTrace).GetMethod("prvMaintenanceTimerElapsed", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        TeamQClientTrace.TraceLevel = TeamQClientTrace.TraceLevelConstants.TraceLevelDebug
+        TeamQClientTrace.TraceStart(folder)
+        Dim writing As Boolean = True
+        Dim writer As New Threading.Thread(Sub()
+                                               While writing
+                                                   TeamQClientTrace.TraceDebug("line")
+                                               End While
+                                           End Sub)
+        writer.Start()
+        For i = 1 To 20
+            rollover.Invoke(Nothing, New Object() {Nothing})
+        Next
+        writing = False
+        writer.Join()
+        TeamQClientTrace.TraceStop()
+        TeamQClientTrace.TraceStart(folder)
+        TeamQClientTrace.TraceDebug("after restart")
+        TeamQClientTrace.TraceStop()
+        TeamQClientTrace.TraceLevel = TeamQClientTrace.TraceLevelConstants.TraceLevelNone
+        Dim text As String = String.Concat(IO.Directory.GetFiles(folder).Select(Function(f) IO.File.ReadAllText(f)))
+        Assert.Equal(22, System.Text.RegularExpressions.Regex.Matches(text, "Tracing started").Count)
+        Assert.Contains("after restart", text)
+    End Sub
 End Class
