@@ -1,0 +1,80 @@
+' The small dialogs' answers to their callers: what a failed or empty choice gives back.
+Public Class DialogsTests
+    Implements IDisposable
+
+    Private ReadOnly Settings As TeamQDesktop.My.MySettings = TeamQDesktop.My.MySettings.Default
+    Private ReadOnly m_disabledMessages As String = Settings.DisabledMessages
+    Private ReadOnly m_answers As New List(Of String)
+    Private ReadOnly m_answerer As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        WindowErrors.FailTheTest()
+        ' Answers No to each modal box the dialogs open, and keeps its caption.
+        AddHandler m_answerer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+                                            m_answers.Add(f.Text)
+                                            f.DialogResult = DialogResult.No
+                                        Next
+                                    End Sub
+        m_answerer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_answerer.Dispose()
+        Settings.DisabledMessages = m_disabledMessages
+    End Sub
+
+    Private Shared Function Shown(Of T As Form)(form As T) As T
+        form.Show()
+        For i = 1 To 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Next
+        Return form
+    End Function
+
+    ' A dialog is suppressed only when its own caption was disabled, not one that is part of a longer one.
+    <Fact>
+    Public Sub DialogWhoseCaptionIsPartOfADisabledOneIsShown()
+        Settings.DisabledMessages = "Confirm Exit;"
+        Dim result = ClientFormGlobals.MessageDialog("Exit the program?", "Exit", MessageBoxForm.MessageButtonConstants.YesNo, MessageBoxForm.MessageIconConstants.Question, FormStartPosition.CenterScreen, True)
+        Assert.Equal(DialogResult.No, result)
+        Assert.Equal(DialogResult.Yes, ClientFormGlobals.MessageDialog("Exit the program?", "Confirm Exit", MessageBoxForm.MessageButtonConstants.YesNo, MessageBoxForm.MessageIconConstants.Question, FormStartPosition.CenterScreen, True))
+    End Sub
+
+    ' A user that can't be saved leaves the dialog without OK, so the users window does not take it as saved.
+    <Fact>
+    Public Sub FailedUserSaveIsNoOK()
+        Dim field = GetType(MainForm).GetField("m_objDB", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim data = field.GetValue(TeamQDesktop.My.MyProject.Forms.MainForm)
+        field.SetValue(TeamQDesktop.My.MyProject.Forms.MainForm, Nothing)
+        Try
+            Using edit = Shown(New EditUserForm With {.UserDataRow = Nothing})
+                edit.TextBoxUserName.Text = "tq_nobody"
+                edit.TextBoxPassword.Text = "Nobody-1"
+                GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(edit.ButtonOK, {EventArgs.Empty})
+                Assert.NotEqual(DialogResult.OK, edit.DialogResult)
+            End Using
+        Finally
+            field.SetValue(TeamQDesktop.My.MyProject.Forms.MainForm, data)
+        End Try
+        Assert.NotEmpty(m_answers)
+    End Sub
+
+    ' With no current cell, OK is off, and a double-click in the grid selects nothing and keeps the dialog open.
+    <Fact>
+    Public Sub DoubleClickWithNoCurrentCellSelectsNoPhrase()
+        Dim catalog As New DataTable()
+        catalog.Columns.Add("GUID", GetType(Guid))
+        catalog.Columns.Add("PhraseName", GetType(String))
+        catalog.Columns.Add("Description", GetType(String))
+        catalog.Rows.Add(Guid.NewGuid(), "Welcome", "Greeting")
+        Using form = Shown(New SelectPhraseForm With {.PhraseCatalogDataTable = catalog})
+            form.DataGridViewSelectPhrase.CurrentCell = Nothing
+            Assert.False(form.ButtonOK.Enabled)
+            GetType(DataGridView).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.DataGridViewSelectPhrase, {New MouseEventArgs(MouseButtons.Left, 2, 20, 30, 0)})
+            Assert.Equal(DialogResult.None, form.DialogResult)
+            Assert.Null(form.SelectedPhrase)
+        End Using
+    End Sub
+End Class
