@@ -1,4 +1,4 @@
-' The small dialogs' answers to their callers: what a failed or empty choice gives back.
+' The small dialogs' answers to their callers, and the bound queue items the Manage Queues window edits.
 Public Class DialogsTests
     Implements IDisposable
 
@@ -76,5 +76,37 @@ Public Class DialogsTests
             Assert.Equal(DialogResult.None, form.DialogResult)
             Assert.Null(form.SelectedPhrase)
         End Using
+    End Sub
+    ' The menu selection items of the queue inputs: the table that ManageQueuesForm holds.
+    Public Class MenuSelectionItemsHolder
+        Public Property MenuSelectionItemsDataTable As New DataTable()
+    End Class
+
+    ' After a switch to an input with fewer rows than items, an item added there is the one found by its GUID.
+    <Fact>
+    Public Sub MenuSelectionAddedAfterSwitchIsFoundByGuid()
+        Dim holder As New MenuSelectionItemsHolder()
+        With holder.MenuSelectionItemsDataTable.Columns
+            .Add("GUID", GetType(Guid))
+            .Add("InputGuid", GetType(Guid))
+            .Add("KeyItem", GetType(Integer))
+            For Each name In {"KeyName", "ActionParameter", "PhraseName", "Description", "DisplayTag", "DisplayValue", "LinkArguments", "LinkFileName", "LinkName"}
+                .Add(name, GetType(String))
+            Next
+            .Add("ActionType", GetType(Integer))
+            .Add("ActionGuid", GetType(Guid))
+            .Add("Phrase", GetType(Guid))
+            .Add("Priority", GetType(Integer))
+        End With
+        Dim first = Guid.NewGuid(), second = Guid.NewGuid()
+        For key = 0 To 2
+            holder.MenuSelectionItemsDataTable.Rows.Add(Guid.NewGuid(), first, key)
+        Next
+        holder.MenuSelectionItemsDataTable.Rows.Add(Guid.NewGuid(), second, 0)
+        Dim items As New BoundMenuSelectionItems(holder, first)
+        items.InputGuid = second
+        Dim added = items.AddListItem(Guid.NewGuid(), 5, "Sales", TeamQActionTypes.None, Guid.Empty, Nothing, Guid.Empty, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0)
+        Assert.Equal(added, items.FindListItem(added).GUID)
+        Assert.Equal(5, items.FindListItem(added).KeyItem)
     End Sub
 End Class
