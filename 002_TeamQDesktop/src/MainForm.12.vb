@@ -26,8 +26,6 @@ Partial Public Class MainForm
             Dim CurrentAgentID As String = prvGetSelectedAgentID(IsRowIsSelected)
 
             If ReadNewData Then
-                Me.m_AgentsDataTable.Clear()
-
                 Dim RetryRefresh As Boolean = False
 
                 ' RetryRefresh also marks that a retry has already happened. The first
