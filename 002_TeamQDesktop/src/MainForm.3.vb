@@ -47,6 +47,8 @@ Partial Public Class MainForm
 
             Dim currentCallRow As DataGridViewRow
             currentCallRow = prvGetSelectedVisibleCallGridRow()
+            ' Read before the dialog opens: a refresh while it is open rebuilds the grid rows.
+            Dim callid As Integer = CInt(currentCallRow.Cells("CallID").Value)
             Dim targetID As String = ""
             ' The dialog is disposed at End Using, so every value needed from it is copied into
             ' targetID inside this block.
@@ -80,9 +82,6 @@ Partial Public Class MainForm
             ' In both cases no request is sent and no message is shown.
             If targetID.Length > 0 Then
                 Dim result As Boolean
-                Dim callid As Integer
-
-                callid = CInt(currentCallRow.Cells("CallID").Value)
 
                 '//
                 '//Begin call redirect.
@@ -195,13 +194,10 @@ Partial Public Class MainForm
 
         Try
 
+            ' The call ID is read before the user confirms, so a refresh meanwhile cannot change it.
+            Dim callid As Integer = prvGetSelectedCallID()
             If ClientFormGlobals.MessageDialog("Are you sure that you want to forcibly terminate the call?", "Terminate Call", MessageBoxForm.MessageButtonConstants.YesNo, MessageBoxForm.MessageIconConstants.Question) = DialogResult.Yes Then
-                Dim callid As Integer
                 Dim result As Boolean
-
-                ' The call ID is read only after the user confirms, so it reflects the selection
-                ' at that moment.
-                callid = prvGetSelectedCallID()
 
                 prvChangeCursor(Cursors.WaitCursor)
                 result = m_objDB.TerminateCall(callid, m_Agent.AgentID)
