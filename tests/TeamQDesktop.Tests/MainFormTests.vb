@@ -226,4 +226,25 @@ Public Class MainFormTests
         Assert.Equal("About TeamQ Desktop Client", title)
     End Sub
 
+    ' The callback's reschedule delay as the agent types it: a lower-case unit letter counts as that unit,
+    ' and two words that are no number count as no delay instead of failing the dialog.
+    <Fact>
+    Public Sub RescheduleDelayTakesTypedUnitsAndWords()
+        Using dialog As New MakeCallForm()
+            Dim validate As MethodInfo = GetType(MakeCallForm).GetMethod("ComboBoxReschuleDelay_Validating", BindingFlags.Instance Or BindingFlags.NonPublic)
+            dialog.ComboBoxReschuleDelay.Text = "2 h"
+            validate.Invoke(dialog, {dialog.ComboBoxReschuleDelay, New System.ComponentModel.CancelEventArgs()})
+            Assert.Equal(120, CInt(dialog.ComboBoxReschuleDelay.Tag))
+            dialog.ComboBoxReschuleDelay.Text = "soon please"
+            validate.Invoke(dialog, {dialog.ComboBoxReschuleDelay, New System.ComponentModel.CancelEventArgs()})
+            Assert.Equal(0, CInt(dialog.ComboBoxReschuleDelay.Tag))
+        End Using
+    End Sub
+
+    ' A number typed with country code 1, a space and a domestic number is dialled as a domestic number.
+    <Fact>
+    Public Sub CountryCodeOneDialsDomestic()
+        Assert.Equal("5551234567", New CTelephoneNumber("+1 5551234567").TelephoneNumber)
+    End Sub
+
 End Class
