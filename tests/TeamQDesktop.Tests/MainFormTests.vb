@@ -247,4 +247,59 @@ Public Class MainFormTests
         Assert.Equal("5551234567", New CTelephoneNumber("+1 5551234567").TelephoneNumber)
     End Sub
 
+    ' Take message sends the call the agent chose to the mailbox, also when the current row moves to another
+    ' call while the dialog is open.
+    <Fact>
+    Public Sub TakeMessageSendsTheChosenCall()
+        Dim callerHungUp As Boolean = False
+        ' A script (an IVR line) for each caller.
+        Dim scripts = Enumerable.Range(0, 2).Select(Function(i) New TeamQScriptClient With {.StatusPollingInterval = 200, .GetPhraseLengthMethod = Function(phrase) 30000L,
+            .AddPhraseToSentenceMethod = Sub(phrase) Return, .PlayMethod = Sub(sync, dialOver, startPos) Return, .StopPlayMethod = Sub(waitForFinish) Return,
+            .ClearInputMethod = Sub() Return, .HasCallerDisconnectedMethod = Function() callerHungUp, .HangupExceptionMethod = Sub() Throw New OperationCanceledException()}).ToList()
+        Dim holds As New List(Of Threading.Tasks.Task)
+        Dim status = Function(id As Integer)
+                         Using cn As New SqlConnection(StandIns.DatabaseConnectionString), cmd As New SqlCommand("SELECT Status FROM CallQueue WHERE CallID = @p0", cn)
+                             cmd.Parameters.AddWithValue("@p0", id)
+                             cn.Open()
+                             Return CType(CInt(cmd.ExecuteScalar()), TeamQCallStatus)
+                         End Using
+                     End Function
+        Dim main As MainForm = Nothing, chosen As TeamQCall = Nothing, other As TeamQCall = Nothing
+        Dim rowOf = Function(c As TeamQCall) main.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CInt(r.Cells("CallID").Value) = c.CallID)
+        Dim firstCell = Function(c As TeamQCall) rowOf(c).Cells.Cast(Of DataGridViewCell)().First(Function(x) x.Visible)
+        Try
+            WithLoggedOnAgent(Sub(form, boxes)
+                                  main = form
+                                  scripts.ForEach(Sub(x) x.Startup(StandIns.DatabaseConnectionString))
+                                  chosen = scripts(0).CreateCall("10", New TeamQGridValue("5550171"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
+                                  other = scripts(1).CreateCall("10", New TeamQGridValue("5550172"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing)
+                                  For Each c As TeamQCall In {chosen, other}
+                                      c.Initialize()
+                                      holds.Add(Threading.Tasks.Task.Run(Function() c.QueueForAgent("HoldMusic", 60)))
+                                  Next
+                                  Pump(Function() rowOf(chosen) IsNot Nothing AndAlso rowOf(other) IsNot Nothing, 15)
+                                  form.DataGridViewCalls.CurrentCell = firstCell(chosen)
+                                  GetType(MainForm).GetMethod("prvTakeMessage", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form, Nothing)
+                                  Assert.Equal(TeamQCallStatus.Message, status(chosen.CallID))
+                                  Assert.Equal(TeamQCallStatus.Waiting, status(other.CallID))
+                              End Sub,
+                              Function(f)
+                                  Dim dialog = TryCast(f, TakeMessageForm)
+                                  If dialog Is Nothing Then Return False
+                                  main.DataGridViewCalls.CurrentCell = firstCell(other)
+                                  dialog.RadioButtonPersonalMailbox.Checked = True
+                                  dialog.ButtonOK.PerformClick()
+                                  Return True
+                              End Function)
+        Finally
+            ' Also when an assert fails the callers hang up, so that the scripts end.
+            callerHungUp = True
+            Try
+                Threading.Tasks.Task.WaitAll(holds.ToArray(), 10000)
+            Catch ex As AggregateException
+            End Try
+            scripts.ForEach(Sub(x) x.Shutdown())
+        End Try
+    End Sub
+
 End Class
