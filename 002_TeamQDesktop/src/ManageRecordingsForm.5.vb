@@ -189,8 +189,8 @@ Partial Public Class ManageRecordingsForm
                 StartDate = EndDate
             Case 6
                 ' On a Wednesday this ends on the Sunday three days back and starts on the Monday
-                ' before it.
-                EndDate = DateAdd(DateInterval.Day, -Today.DayOfWeek, Today())   ' Subtract DayOfWeek, so we get Last Sunday
+                ' before it. On a Sunday it ends on the Sunday a week back.
+                EndDate = DateAdd(DateInterval.Day, -If(Today.DayOfWeek = DayOfWeek.Sunday, 7, CInt(Today.DayOfWeek)), Today())   ' Subtract DayOfWeek, so we get Last Sunday
                 StartDate = DateAdd(DateInterval.Day, -6, EndDate)
             Case 7
                 ' On 15 March this gives the last day of February (28 or 29), and StartDate
@@ -259,10 +259,11 @@ Partial Public Class ManageRecordingsForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name() & " Old='" & CurrentFilter & "'")
         prvModifyDataFilter = ""
         If Not String.IsNullOrEmpty(CurrentFilter) Then
-            ' The filter is a list of clauses joined by " And ", and a field's clause is found by
+            ' The filter is a list of clauses joined by " And " (not counting one inside a quoted
+            ' value), and a field's clause is found by
             ' its leading text. FieldName must therefore be spelled as it was when added, and it
             ' must not be the start of another filtered field's name.
-            Dim aFilterList = CurrentFilter.Split({" And "}, StringSplitOptions.None).ToList
+            Dim aFilterList = System.Text.RegularExpressions.Regex.Split(CurrentFilter, " And (?=(?:[^']*'[^']*')*[^']*$)").ToList
             Dim FieldIdx = aFilterList.FindIndex(Function(s) s.StartsWith(FieldName))
             ' "(All)" or Nothing removes the field's clause, and "(Empty)" becomes an Is Null
             ' test. Strings are quoted and other values are written bare. For example, with filter
@@ -311,7 +312,7 @@ Partial Public Class ManageRecordingsForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name() & " Old='" & CurrentFilter & "'")
         prvModifyDataFilterEnumField = ""
         If Not String.IsNullOrEmpty(CurrentFilter) Then
-            Dim aFilterList = CurrentFilter.Split({" And "}, StringSplitOptions.None).ToList
+            Dim aFilterList = System.Text.RegularExpressions.Regex.Split(CurrentFilter, " And (?=(?:[^']*'[^']*')*[^']*$)").ToList
             Dim FieldIdx = aFilterList.FindIndex(Function(s) s.StartsWith(FieldName))
             ' "0" is the "-" item and removes the field's clause. Other values must be numeric
             ' text, since they are converted for the subtraction; "3" gives "CallType=2".
