@@ -469,12 +469,12 @@ Partial Public Class ManageQueuesForm
         ' Only user edits are handled. Text that did not change since the box got focus is
         ' skipped.
         If TextBoxInitialMenuPrompt.Modified Then
-            ' A rejected prompt puts focus back on the box but does not cancel validation. The
-            ' controls are still adjusted.
+            ' A rejected prompt cancels validation, so focus stays in the box. The controls are
+            ' still adjusted.
             If Not prvHandleInputItemPromptChange(TextBoxInitialMenuPrompt.Text,
                                                   _initialMenuPromptSpeechItem,
                                                   _initialMenuInputItem,
-                                                  False) Then TextBoxInitialMenuPrompt.Focus()
+                                                  False) Then e.Cancel = True
             prvAdjustInitialMenuControls()
         End If
     End Sub
