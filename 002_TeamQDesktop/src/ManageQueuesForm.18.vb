@@ -369,7 +369,7 @@ Partial Public Class ManageQueuesForm
                TextBoxCallbackNumberPrompt.Text, _callbackNumberPromptSpeechItem, _callbackNumberInputItem, False
          ) Then
 
-            TextBoxCallbackNumberPrompt.Focus()
+            e.Cancel = True
 
          End If
 
@@ -492,7 +492,7 @@ Partial Public Class ManageQueuesForm
                _callbackNumberOfferAniInputItem, False
          ) Then
 
-            TextBoxOfferCallingPartyPreface.Focus()
+            e.Cancel = True
 
          End If
 
@@ -551,7 +551,7 @@ Partial Public Class ManageQueuesForm
                _callbackNumberOfferAniInputItem, True
          ) Then
 
-            TextBoxOfferCallingPartyPrompt.Focus()
+            e.Cancel = True
 
          End If
 
