@@ -510,7 +510,7 @@ Partial Public Class ManageQueuesForm
 
             If Not prvHandleInputItemPromptChange(TextBoxIdentificationPrompt.Text, _identificationPromptSpeechItem, _identificationInputItem, False) Then
 
-                TextBoxIdentificationPrompt.Focus()
+                e.Cancel = True
 
             End If
 
