@@ -453,10 +453,11 @@ Partial Public Class ManageQueuesForm
                                 & " Modified=" & TextBoxSelectionPrompt.Modified.ToString)
         If TextBoxSelectionPrompt.Modified Then
 
-            ' If the phrase is rejected, focus returns to the box so the name can be corrected.
+            ' If the phrase is rejected, validation is cancelled, so focus stays in the box and the
+            ' name can be corrected.
             If Not prvHandleInputItemPromptChange(TextBoxSelectionPrompt.Text, _
                    _selectionPromptSpeechItem, _selectionInputItem, False) Then
-                TextBoxSelectionPrompt.Focus()
+                e.Cancel = True
             End If
 
         End If
