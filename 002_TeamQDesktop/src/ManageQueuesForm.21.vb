@@ -218,10 +218,10 @@ Partial Public Class ManageQueuesForm
 	Private Sub TextBoxUser0Prompt_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TextBoxUser0Prompt.Validating
 		TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod.Name & " Modified=" & TextBoxUser0Prompt.Modified.ToString)
 		' Same rule as the link box: only text typed since focus is applied. If the change is
-		' rejected, focus returns to the box.
+		' rejected, validation is cancelled and focus stays in the box.
 		If TextBoxUser0Prompt.Modified Then
 			If prvHandleInputItemPromptChange(TextBoxUser0Prompt.Text, _user0PromptSpeechItem, _user0InputItem, False) = False Then
-				TextBoxUser0Prompt.Focus()
+				e.Cancel = True
 			End If
 		End If
 	End Sub
