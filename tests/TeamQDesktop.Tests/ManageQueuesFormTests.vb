@@ -241,6 +241,36 @@ Public Class ManageQueuesFormTests
         End Try
     End Sub
 
+    ' A queue stored without a max-calls list and a NoAgents prompt, as the seed's queue 500 has none: the first
+    ' max-calls action builds the list on a new NoAgents speech item.
+    <Fact>
+    Public Sub AMaxCallsActionIsSavedForAQueueWithoutANoAgentsPrompt()
+        Dim id = NewQueueID()
+        Dim first = Open()
+        AddQueue(first, id)
+        Save(first)
+        Using cn As New SqlConnection(Cs), cmd As New SqlCommand("UPDATE Queues SET MaxCallsActionList = NULL WHERE QueueID = @id; " &
+                "UPDATE QueueSpeechSettings SET NoAgents = NULL WHERE QueueGuid = (SELECT GUID FROM Queues WHERE QueueID = @id);", cn)
+            cmd.Parameters.AddWithValue("@id", id)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim f = Open()
+        SelectQueue(f, id)
+        OpenTab(f, "TabPageQueueDialog")
+        Dim maxCalls = DirectCast(Member(f, "ComboBoxMaxCallsAction"), ComboBox)
+        maxCalls.SelectedValue = CInt(TeamQActionTypes.ExitQueue)
+        Run(f, "ComboBoxMaxCallsAction_SelectionChangeCommitted", maxCalls, EventArgs.Empty)
+        Save(f)
+
+        Dim q = SelectQueue(Open(), id)
+        Dim f2 = m_forms(2)
+        Dim settings = Rows(f2, "m_SpeechSettingsDataTable", "QueueGuid = '" & q("GUID").ToString & "'")(0)
+        Dim items = Rows(f2, "m_ActionListItemsDataTable", "ActionListGuid = '" & q("MaxCallsActionList").ToString & "'")
+        Assert.Equal(settings("NoAgents"), items.Single(Function(r) CInt(r("ListItem")) = 0)("ActionGuid"))
+        Assert.Equal(CInt(TeamQActionTypes.ExitQueue), CInt(items.Single(Function(r) CInt(r("ListItem")) = 1)("ActionType")))
+    End Sub
+
     <Fact>
     Public Sub ACallbackNumberInputIsSavedAndReopened()
         Dim id = NewQueueID()
