@@ -358,6 +358,24 @@ Public Class ManageWindowsTests
         End Using
     End Sub
 
+    ' Logs: a team ID holding " And " is picked as the call log's filter and cleared again with (All).
+    <Fact>
+    Public Sub CallLogTeamFilterHoldingAndIsCleared()
+        Const insert As String = "INSERT INTO CallLog (GUID, CallGuid, CallID, CallType, StartTime, EndStatus, TeamID, TeamName, AgentID) VALUES (@p0, @p1, @p2, 0, @p3, 1, @p4, @p4, '1001')"
+        Scalar(insert, Guid.NewGuid(), Guid.NewGuid(), 9004, DateTime.Now, "R And D")
+        Scalar(insert, Guid.NewGuid(), Guid.NewGuid(), 9005, DateTime.Now, "10")
+        Using form = Shown(New ManageLogsForm With {.DatabaseConnectionString = Cs, .UserIsAdministrator = True})
+            Dim combo = form.ComboBoxTeamID
+            Dim listed = Function() form.DataGridViewCallLog.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("CallID").FormattedValue)).ToList()
+            For Each id In {"R And D", "(All)"}
+                combo.SelectedItem = combo.Items.Cast(Of ClientFormGlobals.ComboBoxListItem2(Of String, String))().First(Function(i) i.Id = id)
+                GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(combo, {EventArgs.Empty})
+                Assert.Contains("9004", listed())
+                Assert.Equal(id = "(All)", listed().Contains("9005"))
+            Next
+        End Using
+    End Sub
+
     ' Recordings: Save As of a call put straight into a team (no queue) proposes a .wav name, and each segment is saved as a .wav file.
     <Fact>
     Public Sub RecordingIsSavedAsWav()
