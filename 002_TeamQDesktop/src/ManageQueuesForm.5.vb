@@ -381,6 +381,7 @@ Partial Public Class ManageQueuesForm
 
         TeamQTrace.TraceDebug(Reflection.MethodBase.GetCurrentMethod.Name)
 
+        Dim deletedChildren As New List(Of DataRow)
         Try
             'First, turn off event handlers to prevent rules from processing while data is midflight
             prvEnableEventHandlers(False)
@@ -392,6 +393,7 @@ Partial Public Class ManageQueuesForm
                 For Each item In m_ActionListItemsDataTable.Select("ActionListGuid = '" & e.Row.Item("QueueActionList").ToString & "'")
                     For Each list In m_ActionListsDataTable.Select("GUID = '" & item("ActionGuid").ToString & "'")
                         list.Delete()
+                        deletedChildren.Add(list)
                     Next
                 Next
             End If
@@ -403,21 +405,25 @@ Partial Public Class ManageQueuesForm
             If deletedRows.Count > 0 Then
 
                 deletedRows(0).Delete()
+                deletedChildren.Add(deletedRows(0))
             End If
 
             deletedRows = m_ActionListsDataTable.Select("GUID = '" & e.Row.Item("NoAgentsActionList").ToString & "'")
             If deletedRows.Count > 0 Then
                 deletedRows(0).Delete()
+                deletedChildren.Add(deletedRows(0))
             End If
 
             deletedRows = m_ActionListsDataTable.Select("GUID = '" & e.Row.Item("MaxWaitActionList").ToString & "'")
             If deletedRows.Count > 0 Then
                 deletedRows(0).Delete()
+                deletedChildren.Add(deletedRows(0))
             End If
 
             deletedRows = m_ActionListsDataTable.Select("GUID = '" & e.Row.Item("MaxCallsActionList").ToString & "'")
             If deletedRows.Count > 0 Then
                 deletedRows(0).Delete()
+                deletedChildren.Add(deletedRows(0))
             End If
 
             'Music list
@@ -425,18 +431,24 @@ Partial Public Class ManageQueuesForm
             deletedRows = m_MusicListsDataTable.Select("GUID = '" & e.Row.Item("HoldMusicList").ToString & "'")
             If deletedRows.Count > 0 Then
                 deletedRows(0).Delete()
+                deletedChildren.Add(deletedRows(0))
             End If
 
             'Speech settings
             deletedRows = m_SpeechSettingsDataTable.Select("QueueGuid = '" & e.Row.Item("GUID").ToString & "'")
             If deletedRows.Count > 0 Then
                 deletedRows(0).Delete()
+                deletedChildren.Add(deletedRows(0))
             End If
 
 
         Catch ex As Exception
-            ' On failure the handlers and the form state are restored here, because RowDeleted may
-            ' not run to do it.
+            ' On failure the child rows already deleted are restored, and the handlers and the form
+            ' state are restored here, because RowDeleted does not run to do it. The error is
+            ' passed on so the queue row is not deleted.
+            For Each restoredRow As DataRow In deletedChildren
+                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
+            Next
             prvEnableEventHandlers(True)
             m_QueuesBindingSource_CurrentChanged(m_QueuesBindingSource, New EventArgs)
             prvSetButtonStates()
@@ -444,6 +456,7 @@ Partial Public Class ManageQueuesForm
             e.Row.RowError = " Unable to delete child data row"
 
             e.Row.RejectChanges()
+            Throw
 
         End Try
         TeamQTrace.TraceDebug(Reflection.MethodBase.GetCurrentMethod.Name & " Exit")
