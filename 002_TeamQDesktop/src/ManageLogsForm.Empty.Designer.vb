@@ -1,4 +1,0 @@
-Partial Class ManageLogsForm
-    Inherits System.Windows.Forms.Form
-
-End Class
