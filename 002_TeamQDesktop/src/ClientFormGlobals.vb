@@ -342,6 +342,13 @@ Module ClientFormGlobals
         Return nonDigits.Replace(str, String.Empty)
     End Function
 
+    ''' <summary>
+    ''' Splits a data filter into its clauses on " And ", ignoring any " And " inside a quoted value.
+    ''' </summary>
+    Friend Function SplitFilterClauses(ByVal Filter As String) As List(Of String)
+        Return System.Text.RegularExpressions.Regex.Split(Filter, " And (?=(?:[^']*'[^']*')*[^']*$)").ToList
+    End Function
+
 #End Region 'String Helpers
 
 #Region "DataGrid Scroll-Bar Helpers"

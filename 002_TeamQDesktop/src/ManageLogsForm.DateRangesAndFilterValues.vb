@@ -214,7 +214,7 @@ Partial Public Class ManageLogsForm
         Dim newFilter As String = ""
 
         If Not String.IsNullOrEmpty(CurrentFilter) Then
-            Dim filterList As List(Of String) = prvSplitFilter(CurrentFilter)
+            Dim filterList As List(Of String) = ClientFormGlobals.SplitFilterClauses(CurrentFilter)
 
             ' The field's existing clause, if any, is replaced rather than appended, so repeated
             ' picks on the same field don't stack.
@@ -271,7 +271,7 @@ Partial Public Class ManageLogsForm
         Dim newFilter As String = ""
         If Not String.IsNullOrEmpty(CurrentFilter) Then
 
-            Dim filterList As List(Of String) = prvSplitFilter(CurrentFilter)
+            Dim filterList As List(Of String) = ClientFormGlobals.SplitFilterClauses(CurrentFilter)
             Dim index As Integer = filterList.FindIndex(Function(x) (x.TrimStart().StartsWith(FieldName)))
             If Not String.Equals(FieldValue, "0") Then
                 If index = -1 Then
@@ -297,29 +297,6 @@ Partial Public Class ManageLogsForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name & " New='" & newFilter & "'")
 
         Return newFilter
-    End Function
-
-    ''' <summary>
-    ''' Splits a filter into its clauses on " And ", ignoring any " And " inside quoted values.
-    ''' </summary>
-    Private Function prvSplitFilter(Filter As String) As List(Of String)
-        Dim parts As New List(Of String)
-        Dim inQuote As Boolean = False
-        Dim start As Integer = 0
-        Dim i As Integer = 0
-        While i < Filter.Length
-            If Filter(i) = "'"c Then
-                inQuote = Not inQuote
-            ElseIf Not inQuote AndAlso String.CompareOrdinal(Filter, i, " And ", 0, 5) = 0 Then
-                parts.Add(Filter.Substring(start, i - start))
-                i += 5
-                start = i
-                Continue While
-            End If
-            i += 1
-        End While
-        parts.Add(Filter.Substring(start))
-        Return parts
     End Function
 
 #End Region

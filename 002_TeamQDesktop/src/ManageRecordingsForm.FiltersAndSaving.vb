@@ -263,7 +263,7 @@ Partial Public Class ManageRecordingsForm
             ' value), and a field's clause is found by
             ' its leading text. FieldName must therefore be spelled as it was when added, and it
             ' must not be the start of another filtered field's name.
-            Dim aFilterList = System.Text.RegularExpressions.Regex.Split(CurrentFilter, " And (?=(?:[^']*'[^']*')*[^']*$)").ToList
+            Dim aFilterList = ClientFormGlobals.SplitFilterClauses(CurrentFilter)
             Dim FieldIdx = aFilterList.FindIndex(Function(s) s.StartsWith(FieldName))
             ' "(All)" or Nothing removes the field's clause, and "(Empty)" becomes an Is Null
             ' test. Strings are quoted and other values are written bare. For example, with filter
@@ -312,7 +312,7 @@ Partial Public Class ManageRecordingsForm
         TeamQTrace.TraceVerbose(System.Reflection.MethodBase.GetCurrentMethod().Name() & " Old='" & CurrentFilter & "'")
         prvModifyDataFilterEnumField = ""
         If Not String.IsNullOrEmpty(CurrentFilter) Then
-            Dim aFilterList = System.Text.RegularExpressions.Regex.Split(CurrentFilter, " And (?=(?:[^']*'[^']*')*[^']*$)").ToList
+            Dim aFilterList = ClientFormGlobals.SplitFilterClauses(CurrentFilter)
             Dim FieldIdx = aFilterList.FindIndex(Function(s) s.StartsWith(FieldName))
             ' "0" is the "-" item and removes the field's clause. Other values must be numeric
             ' text, since they are converted for the subtraction; "3" gives "CallType=2".
