@@ -90,9 +90,7 @@ Partial Public Class ManageQueuesForm
       ' If any cascaded delete throws, the child rows already deleted are restored, the input row
       ' is marked with an error and its pending changes are rolled back. The error is passed on
       ' so the input row is not deleted.
-      For Each restoredRow As DataRow In deletedChildren
-        If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
-      Next
+      prvRestoreDeletedRows(deletedChildren)
       e.Row.RowError = " Unable to delete child data row"
       e.Row.RejectChanges()
       Throw

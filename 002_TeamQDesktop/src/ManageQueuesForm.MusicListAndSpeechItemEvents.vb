@@ -42,9 +42,7 @@ Partial Public Class ManageQueuesForm
         Catch ex As Exception
             ' The list row is flagged and rolled back here, and child rows already deleted by the
             ' loop are restored. Rethrowing cancels the deletion of the list row.
-            For Each restoredRow As DataRow In deletedChildren
-                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
-            Next
+            prvRestoreDeletedRows(deletedChildren)
             e.Row.RowError = " Unable to delete child data row"
             e.Row.RejectChanges()
             Throw

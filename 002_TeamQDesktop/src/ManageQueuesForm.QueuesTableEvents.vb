@@ -446,9 +446,7 @@ Partial Public Class ManageQueuesForm
             ' On failure the child rows already deleted are restored, and the handlers and the form
             ' state are restored here, because RowDeleted does not run to do it. The error is
             ' passed on so the queue row is not deleted.
-            For Each restoredRow As DataRow In deletedChildren
-                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
-            Next
+            prvRestoreDeletedRows(deletedChildren)
             prvEnableEventHandlers(True)
             m_QueuesBindingSource_CurrentChanged(m_QueuesBindingSource, New EventArgs)
             prvSetButtonStates()
@@ -461,6 +459,16 @@ Partial Public Class ManageQueuesForm
         End Try
         TeamQTrace.TraceDebug(Reflection.MethodBase.GetCurrentMethod.Name & " Exit")
     End Sub
+
+    ''' <summary>
+    ''' Takes back the deletion of the rows a failed cascade had already deleted.
+    ''' </summary>
+    Private Shared Sub prvRestoreDeletedRows(ByVal deletedRows As List(Of DataRow))
+        For Each restoredRow As DataRow In deletedRows
+            If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
+        Next
+    End Sub
+
     Private Sub m_QueuesDataTable_TableNewRow(sender As Object, e As DataTableNewRowEventArgs) Handles m_QueuesDataTable.TableNewRow
 
         TeamQTrace.TraceDebug(Reflection.MethodBase.GetCurrentMethod.Name)

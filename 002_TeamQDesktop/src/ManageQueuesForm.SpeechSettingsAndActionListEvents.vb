@@ -251,9 +251,7 @@ Partial Public Class ManageQueuesForm
             ' On failure the child rows already deleted are restored, the row is flagged with an
             ' error text and its pending changes are rolled back. The error is passed on so the
             ' row is not deleted.
-            For Each restoredRow As DataRow In deletedChildren
-                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
-            Next
+            prvRestoreDeletedRows(deletedChildren)
             e.Row.RowError = " Unable to delete child data row"
             e.Row.RejectChanges()
             Throw
@@ -373,9 +371,7 @@ Partial Public Class ManageQueuesForm
             ' On failure the child rows already deleted are restored, the row is flagged with an
             ' error text and its pending changes are rolled back. The error is passed on so the
             ' row is not deleted.
-            For Each restoredRow As DataRow In deletedChildren
-                If restoredRow.RowState = DataRowState.Deleted Then restoredRow.RejectChanges()
-            Next
+            prvRestoreDeletedRows(deletedChildren)
             e.Row.RowError = " Unable to delete child data row"
             e.Row.RejectChanges()
             Throw
