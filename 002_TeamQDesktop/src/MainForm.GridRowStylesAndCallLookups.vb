@@ -139,15 +139,15 @@ Partial Public Class MainForm
         Me.DataGridViewAgents.Rows(RowIndex).DefaultCellStyle = _Style
     End Sub
 
-    Private m_SignedOutItalicFont As Font
-    Private m_SignedOutItalicFontBase As Font
+    Private m_ItalicRowFont As Font
+    Private m_ItalicRowFontBase As Font
 
-    Private Function prvGetSignedOutItalicFont(BaseFont As Font) As Font
-        If m_SignedOutItalicFont Is Nothing OrElse Not (m_SignedOutItalicFontBase Is BaseFont) Then
-            m_SignedOutItalicFont = New Font(BaseFont, FontStyle.Italic)
-            m_SignedOutItalicFontBase = BaseFont
+    Private Function prvGetItalicRowFont(BaseFont As Font) As Font
+        If m_ItalicRowFont Is Nothing OrElse Not (m_ItalicRowFontBase Is BaseFont) Then
+            m_ItalicRowFont = New Font(BaseFont, FontStyle.Italic)
+            m_ItalicRowFontBase = BaseFont
         End If
-        Return m_SignedOutItalicFont
+        Return m_ItalicRowFont
     End Function
 
     Private Sub prvSetGridRowCellStyleAgentSignedOut(RowIndex As Integer)
@@ -156,7 +156,7 @@ Partial Public Class MainForm
             .ForeColor = Color.FromKnownColor(KnownColor.ControlDark)
             .SelectionForeColor = Color.FromKnownColor(KnownColor.ControlDark)
             ' Signed-out rows are the only agent rows shown in italic.
-            .Font = prvGetSignedOutItalicFont(Me.DataGridViewAgents.DefaultCellStyle.Font)
+            .Font = prvGetItalicRowFont(Me.DataGridViewAgents.DefaultCellStyle.Font)
         End With
         Me.DataGridViewAgents.Rows(RowIndex).DefaultCellStyle = _Style
     End Sub
@@ -186,7 +186,7 @@ Partial Public Class MainForm
         With _Style
             .ForeColor = Color.FromKnownColor(KnownColor.ControlDark)
             .SelectionForeColor = Color.FromKnownColor(KnownColor.ControlDark)
-            .Font = prvGetSignedOutItalicFont(TargetGrid.DefaultCellStyle.Font)
+            .Font = prvGetItalicRowFont(TargetGrid.DefaultCellStyle.Font)
         End With
         TargetGrid.Rows(RowIndex).DefaultCellStyle = _Style
     End Sub
