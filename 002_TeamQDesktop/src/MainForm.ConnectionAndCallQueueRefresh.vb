@@ -272,9 +272,8 @@ Partial Public Class MainForm
                 End If
                 Dim intCallID As Integer = CInt(dgrCall.Cells("CallID").Value)
                 ' Integer division counts only whole intervals: 90 s against a 60 s threshold
-                ' gives 1, and 150 s gives 2. The
-                ' iNotifThreshold > 0 test above keeps this division from running with a zero
-                ' threshold.
+                ' gives 1, and 150 s gives 2. The iNotifThreshold > 0 test above keeps this
+                ' division from running with a zero threshold.
                 Dim lngOverdue As Long = lngCallSeconds \ iNotifThreshold
                 ' Only calls already in the notify list can raise a threshold notification here; a
                 ' CallID missing from the list is highlighted but never notified.

@@ -309,31 +309,31 @@ Partial Public Class ManageQueuesForm
 
     Private Sub prvSetMenuItemsGridRowHeaderText(boundMenuItemSelections As BoundMenuSelectionItems, e As DataGridViewCellPaintingEventArgs)
         Using rowHeaderFormat As New StringFormat
-        With rowHeaderFormat
-            .Alignment = StringAlignment.Center
-            .LineAlignment = StringAlignment.Center
-        End With
-        ' Brushes.Black is a shared system brush, so it must not be disposed here.
-        Dim rowHeaderTextBrush As Brush = Brushes.Black
+            With rowHeaderFormat
+                .Alignment = StringAlignment.Center
+                .LineAlignment = StringAlignment.Center
+            End With
+            ' Brushes.Black is a shared system brush, so it must not be disposed here.
+            Dim rowHeaderTextBrush As Brush = Brushes.Black
 
-        ' A negative column index is the row header, and row -1 is the top-left corner, which is
-        ' labelled "Key". Handled stops the grid from painting its default header over this text.
-        If e.ColumnIndex < 0 Then
-            e.PaintBackground(e.ClipBounds, True)
-            If e.RowIndex = -1 Then
-                e.Graphics.DrawString("Key", Font, rowHeaderTextBrush, e.CellBounds, rowHeaderFormat)
-            Else
-                ' At this point, the grid has a new row entered in it. This
-                ' is because the boundMenuItemSelections.Items (the underlying workring array)
-                ' has lagged just a little behind in getting the updated data.
-                ' Only paint this if we have data for it... next time, we probably will, so
-                ' it's an acceptable lagging process.
-                If e.RowIndex < boundMenuItemSelections.Items.Count Then
-                    e.Graphics.DrawString(boundMenuItemSelections.Items(e.RowIndex).KeyName, Font, rowHeaderTextBrush, e.CellBounds, rowHeaderFormat)
+            ' A negative column index is the row header, and row -1 is the top-left corner, which is
+            ' labelled "Key". Handled stops the grid from painting its default header over this text.
+            If e.ColumnIndex < 0 Then
+                e.PaintBackground(e.ClipBounds, True)
+                If e.RowIndex = -1 Then
+                    e.Graphics.DrawString("Key", Font, rowHeaderTextBrush, e.CellBounds, rowHeaderFormat)
+                Else
+                    ' At this point, the grid has a new row entered in it. This
+                    ' is because the boundMenuItemSelections.Items (the underlying workring array)
+                    ' has lagged just a little behind in getting the updated data.
+                    ' Only paint this if we have data for it... next time, we probably will, so
+                    ' it's an acceptable lagging process.
+                    If e.RowIndex < boundMenuItemSelections.Items.Count Then
+                        e.Graphics.DrawString(boundMenuItemSelections.Items(e.RowIndex).KeyName, Font, rowHeaderTextBrush, e.CellBounds, rowHeaderFormat)
+                    End If
                 End If
+                e.Handled = True
             End If
-            e.Handled = True
-        End If
         End Using
 
     End Sub
@@ -512,11 +512,11 @@ Partial Public Class ManageQueuesForm
     ''' </summary>
     Private Sub prvSetTextBoxToolTip(ByRef objTextBox As TextBox)
         Using objGraphics As Graphics = objTextBox.CreateGraphics()
-        If objGraphics.MeasureString(objTextBox.Text, objTextBox.Font).Width > objTextBox.Width Then
-            m_FormToolTips.SetToolTip(objTextBox, objTextBox.Text)
-        Else
-            m_FormToolTips.SetToolTip(objTextBox, "")
-        End If
+            If objGraphics.MeasureString(objTextBox.Text, objTextBox.Font).Width > objTextBox.Width Then
+                m_FormToolTips.SetToolTip(objTextBox, objTextBox.Text)
+            Else
+                m_FormToolTips.SetToolTip(objTextBox, "")
+            End If
         End Using
     End Sub
 
