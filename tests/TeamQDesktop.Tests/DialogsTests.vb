@@ -24,15 +24,6 @@ Public Class DialogsTests
         Settings.DisabledMessages = m_disabledMessages
     End Sub
 
-    Private Shared Function Shown(Of T As Form)(form As T) As T
-        form.Show()
-        For i = 1 To 10
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Next
-        Return form
-    End Function
-
     ' A dialog is suppressed only when its own caption was disabled, not one that is part of a longer one.
     <Fact>
     Public Sub DialogWhoseCaptionIsPartOfADisabledOneIsShown()
@@ -49,7 +40,7 @@ Public Class DialogsTests
         Dim data = field.GetValue(TeamQDesktop.My.MyProject.Forms.MainForm)
         field.SetValue(TeamQDesktop.My.MyProject.Forms.MainForm, Nothing)
         Try
-            Using edit = Shown(New EditUserForm With {.UserDataRow = Nothing})
+            Using edit = ManageWindowsTests.Shown(New EditUserForm With {.UserDataRow = Nothing})
                 edit.TextBoxUserName.Text = "tq_nobody"
                 edit.TextBoxPassword.Text = "Nobody-1"
                 GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(edit.ButtonOK, {EventArgs.Empty})
@@ -69,7 +60,7 @@ Public Class DialogsTests
         catalog.Columns.Add("PhraseName", GetType(String))
         catalog.Columns.Add("Description", GetType(String))
         catalog.Rows.Add(Guid.NewGuid(), "Welcome", "Greeting")
-        Using form = Shown(New SelectPhraseForm With {.PhraseCatalogDataTable = catalog})
+        Using form = ManageWindowsTests.Shown(New SelectPhraseForm With {.PhraseCatalogDataTable = catalog})
             form.DataGridViewSelectPhrase.CurrentCell = Nothing
             Assert.False(form.ButtonOK.Enabled)
             GetType(DataGridView).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.DataGridViewSelectPhrase, {New MouseEventArgs(MouseButtons.Left, 2, 20, 30, 0)})

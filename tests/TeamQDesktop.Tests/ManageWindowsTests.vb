@@ -61,7 +61,7 @@ Public Class ManageWindowsTests
         End Using
     End Function
 
-    Private Shared Function Shown(Of T As Form)(form As T) As T
+    Friend Shared Function Shown(Of T As Form)(form As T) As T
         form.Show()
         For i = 1 To 10
             Application.DoEvents()
