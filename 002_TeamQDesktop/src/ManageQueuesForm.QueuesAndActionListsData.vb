@@ -50,16 +50,17 @@ Partial Public Class ManageQueuesForm
                    & "Q.TTSEnabled, Q.TTSLanguageID, Q.TTSChannelWait, " _
                    & "Q.HoldMusicList, Q.PromptOnHold, " _
                    & "Q.MaxCallsWaiting, Q.MaxCallsActionList " _
-                   & "FROM Queues LEFT OUTER JOIN " _
+                   & "FROM Queues AS Q LEFT OUTER JOIN " _
                    & "Teams AS Teams_1 ON Q.OverflowTeam = Teams_1.[GUID] LEFT OUTER JOIN " _
-                   & "Memberships INNER JOIN ON Memberships.TeamGUID = Teams.[GUID] " _
                    & "Teams ON Q.PrimaryTeam = Teams.[GUID] " _
+                   & "WHERE (Q.PrimaryTeam IN (SELECT TeamGUID FROM Memberships WHERE (Supervisor = 1) AND (AgentGUID = @SupervisorGUID))) " _
                    & "ORDER BY Q.QueueID;"
         End If
 
         ' Given a connection string, the adapter creates its own SqlConnection. Fill opens that
         ' connection and closes it again when it was closed beforehand.
         m_QueuesDataAdapter = New SqlClient.SqlDataAdapter(strSQL, m_ConnectionString)
+        If m_SupervisorGUID <> Guid.Empty Then m_QueuesDataAdapter.SelectCommand.Parameters.Add(New SqlParameter("@SupervisorGUID", SqlDbType.UniqueIdentifier)).Value = m_SupervisorGUID
 
         Dim tmpSQLBuilder = New System.Data.SqlClient.SqlCommandBuilder(m_QueuesDataAdapter)
 

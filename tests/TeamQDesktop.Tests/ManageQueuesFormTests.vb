@@ -41,8 +41,8 @@ Public Class ManageQueuesFormTests
         Next
     End Sub
 
-    Private Function Open() As ManageQueuesForm
-        Dim f As New ManageQueuesForm With {.DatabaseConnectionString = Cs}
+    Private Function Open(Optional supervisor As Guid = Nothing) As ManageQueuesForm
+        Dim f As New ManageQueuesForm With {.DatabaseConnectionString = Cs, .SupervisorAgentGUID = supervisor}
         m_forms.Add(f)
         f.Show()
         For i = 1 To 10
@@ -585,4 +585,16 @@ Public Class ManageQueuesFormTests
         Next
         Assert.Equal(height, panel.Height)
     End Sub
+
+    ' Opened for a supervisor (agent 1001 supervises team 10), the window lists the queues of his teams, 500 among
+    ' them.
+    <Fact>
+    Public Sub ASupervisorSeesTheQueuesOfHisTeams()
+        Dim f = Open(New Guid("A0000000-0000-0000-0000-000000001001"))
+        Dim queues = DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows.Cast(Of DataRow)()
+        Assert.Empty(m_messages)
+        Assert.Contains("500", queues.Select(Function(r) CStr(r("QueueID"))))
+        Assert.All(queues, Sub(r) Assert.Equal("10", CStr(r("PrimaryTeamID"))))
+    End Sub
+
 End Class
