@@ -306,7 +306,7 @@ Partial Public Class ManageQueuesForm
          BeginInvoke(New MethodInvoker(AddressOf Me.prvSetButtonStates))
       End If
 
-      If e.KeyCode = Keys.Escape AndAlso CType(Me.m_QueuesBindingSource.Current, DataRowView).IsNew Then
+      If e.KeyCode = Keys.Escape AndAlso Me.m_QueuesBindingSource.Current IsNot Nothing AndAlso CType(Me.m_QueuesBindingSource.Current, DataRowView).IsNew Then
          TeamQTrace.TraceVerbose("User canceling a new row edit")
       End If
    End Sub

@@ -587,7 +587,7 @@ Public Class ManageQueuesFormTests
     End Sub
 
     ' Opened for a supervisor (agent 1001 supervises team 10), the window lists the queues of his teams, 500 among
-    ' them.
+    ' them; a supervisor of no team gets an empty list, where Escape in the grid changes nothing.
     <Fact>
     Public Sub ASupervisorSeesTheQueuesOfHisTeams()
         Dim f = Open(New Guid("A0000000-0000-0000-0000-000000001001"))
@@ -597,4 +597,14 @@ Public Class ManageQueuesFormTests
         Assert.All(queues, Sub(r) Assert.Equal("10", CStr(r("PrimaryTeamID"))))
     End Sub
 
+    <Fact>
+    Public Sub EscapeInAnEmptyQueueListIsNoError()
+        Dim f = Open(Guid.NewGuid())
+        Assert.Empty(DirectCast(Member(f, "m_QueuesDataTable"), DataTable).Rows)
+        Dim grid = DirectCast(Member(f, "DataGridViewQueues"), DataGridView)
+        GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(Keys.Escape)})
+        f.Close()
+        Assert.True(f.IsDisposed)
+        Assert.Empty(m_messages)
+    End Sub
 End Class
