@@ -170,9 +170,19 @@ Public Class BoundMenuItems
             Next
         Else
             ' Existing items are reused by position and pointed at the rows of the new filter, so
-            ' item i follows row i of the view.
+            ' item i follows row i of the view. Rows past the last item get new items, and items
+            ' past the last row are set to an empty GUID.
             For i = 0 To (_bindingSource.List.Count - 1)
-                _items(i).GUID = CType(CType(_bindingSource.List, DataView).Item(i)("GUID"), Guid)
+                If i < _items.Count Then
+                    _items(i).GUID = CType(CType(_bindingSource.List, DataView).Item(i)("GUID"), Guid)
+                Else
+                    Dim listItem As New BoundMenuItem(_parent, CType(CType(_bindingSource.List, DataView).Item(i)("GUID"), Guid))
+                    AddHandler listItem.PropertyChanged, AddressOf _listItem_PropertyChanged
+                    _items.Add(listItem)
+                End If
+            Next
+            For i = _bindingSource.List.Count To (_items.Count - 1)
+                _items(i).GUID = System.Guid.Empty
             Next
         End If
 

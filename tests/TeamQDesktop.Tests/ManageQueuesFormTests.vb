@@ -607,4 +607,27 @@ Public Class ManageQueuesFormTests
         Assert.True(f.IsDisposed)
         Assert.Empty(m_messages)
     End Sub
+
+    ' The menu items set from an input with 2 rows (the offer-calling-party keys) to one with 12 (an initial menu)
+    ' ran past the end of the list, and set back left the last 10 items on the menu's rows.
+    <Fact>
+    Public Sub MenuItemsFollowAnInputWithMoreRowsAndThenFewer()
+        Dim f = Open()
+        AddQueue(f, NewQueueID())
+        OpenTab(f, "TabPageQueueDialog")
+        Dim menu = DirectCast(Member(f, "CheckBoxInitialMenuEnabled"), CheckBox)
+        menu.Checked = True
+        Run(f, "CheckBoxInitialMenuEnabled_MouseUp", menu, Nothing)
+        OpenTab(f, "TabPageStandardInput")
+        Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
+        enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
+        Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
+        Dim offer = Member(f, "_callbackNumberOfferAniInputItem").GUID
+        Dim items As New BoundMenuItems(f, offer)
+        For Each inputGuid In {Member(f, "_initialMenuInputItem").GUID, offer}
+            items.InputGuid = inputGuid
+            Dim guids = Rows(f, "m_MenuItemsDataTable", "InputGuid = '" & inputGuid.ToString() & "'").Select(Function(r) r("GUID"))
+            Assert.Equal(guids.Concat(Enumerable.Repeat(CObj(Guid.Empty), 12 - guids.Count())), items.Items.Select(Function(x) CObj(x.GUID)))
+        Next
+    End Sub
 End Class
