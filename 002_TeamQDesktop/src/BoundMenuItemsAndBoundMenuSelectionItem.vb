@@ -74,11 +74,12 @@ Public Class BoundMenuItems
         End If
 
         Dim listItem As BoundMenuItem
-        ' KeyItem is the match key, so repeat calls for one key point the existing entry at
-        ' itemGuid and overwrite it instead of adding another.
-        If _items.Exists(Function(x) x.KeyItem.Equals(keyItem)) Then
-            listItem = _items.Find(Function(x) x.KeyItem.Equals(keyItem))
-            listItem.GUID = itemGuid
+        ' An entry left empty by _initialize is pointed at itemGuid before a new one is added, so
+        ' list order stays view order. Bound entries come first, so an entry already bound to this
+        ' key is found first and overwritten in its own row instead of adding another row.
+        If _items.Exists(Function(x) x.GUID.Equals(Guid.Empty) OrElse x.KeyItem.Equals(keyItem)) Then
+            listItem = _items.Find(Function(x) x.GUID.Equals(Guid.Empty) OrElse x.KeyItem.Equals(keyItem))
+            If listItem.GUID.Equals(Guid.Empty) Then listItem.GUID = itemGuid
         Else
             listItem = New BoundMenuItem(_parent, itemGuid)
             _items.Add(listItem)

@@ -134,8 +134,9 @@ Public Class BoundMenuSelectionItems
     End Sub
 
     ''' <summary>
-    ''' Reuses the item with the same keyItem if there is one and gives it itemGuid. Otherwise a new
-    ''' item is appended. Returns Guid.Empty when InputGuid has never been set.
+    ''' Reuses the first item that is empty, giving it itemGuid, or that has the same keyItem,
+    ''' keeping its row. Otherwise a new item is appended. Returns Guid.Empty when InputGuid has
+    ''' never been set.
     ''' </summary>
     Public Function AddListItem(itemGuid As Guid, keyItem As Integer, keyName As String, actionType As TeamQActionTypes, actionGuid As Guid, actionParameter As String,
                                 Phrase As Guid, PhraseName As String, Description As String, DisplayTag As TeamQGridValue, DisplayValue As String, LinkArguments As String,
@@ -143,9 +144,9 @@ Public Class BoundMenuSelectionItems
         _traceDebug(System.Reflection.MethodInfo.GetCurrentMethod.Name)
         If _items Is Nothing Then Return Nothing
         Dim item As BoundMenuSelectionItem
-        If _items.Exists(Function(x) x.KeyItem.Equals(keyItem)) Then
-            item = _items.Find(Function(x) x.KeyItem.Equals(keyItem))
-            item.GUID = itemGuid
+        If _items.Exists(Function(x) x.GUID.Equals(Guid.Empty) OrElse x.KeyItem.Equals(keyItem)) Then
+            item = _items.Find(Function(x) x.GUID.Equals(Guid.Empty) OrElse x.KeyItem.Equals(keyItem))
+            If item.GUID.Equals(Guid.Empty) Then item.GUID = itemGuid
         Else
             item = New BoundMenuSelectionItem(_parent, itemGuid)
             AddHandler item.PropertyChanged, AddressOf _listItem_PropertyChanged          '  Not added in _initialize because _items does not exist.

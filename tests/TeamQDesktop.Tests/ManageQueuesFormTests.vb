@@ -608,6 +608,34 @@ Public Class ManageQueuesFormTests
         Assert.Empty(m_messages)
     End Sub
 
+    ' A queue's initial menu and choices enabled after another queue's were shown: the lists reused the items the
+    ' last queue left empty only for key 0 and added the other keys after them, and the choices grid showed the
+    ' empty ones as blank rows. A key added again to a list got a second row in the table.
+    <Fact>
+    Public Sub AMenuAndChoicesEnabledAfterAnotherQueuesHoldOnlyTheirOwnKeys()
+        Dim f = Open()
+        For Each id In {NewQueueID(), NewQueueID()}
+            AddQueue(f, id)
+            OpenTab(f, "TabPageQueueDialog")
+            Dim menu = DirectCast(Member(f, "CheckBoxInitialMenuEnabled"), CheckBox)
+            menu.Checked = True
+            Run(f, "CheckBoxInitialMenuEnabled_MouseUp", menu, Nothing)
+            OpenTab(f, "TabPageStandardInput")
+            Dim choices = DirectCast(Member(f, "CheckBoxSelectionEnabled"), CheckBox)
+            choices.Checked = True
+            Run(f, "CheckBoxSelectionEnabled_MouseUp", choices, Nothing)
+        Next
+        Dim grid = DirectCast(Member(f, "DataGridViewInputSelectionChoices"), DataGridView)
+        Assert.Equal(Enumerable.Range(0, 10).Select(Function(k) k.ToString()), grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.DataBoundItem.KeyName)))
+        Dim items = DirectCast(Member(f, "_initialMenuMenuItems"), BoundMenuItems)
+        Assert.Equal(Enumerable.Range(0, 12), items.Items.Select(Function(x) x.KeyItem))
+        items.AddListItem(Guid.NewGuid(), 1, "1", TeamQActionTypes.None, Guid.Empty, Nothing)
+        Assert.Equal(12, Rows(f, "m_MenuItemsDataTable", "InputGuid = '" & items.InputGuid.ToString() & "'").Length)
+        Dim selection = DirectCast(Member(f, "_selectionMenuItems"), BoundMenuSelectionItems)
+        selection.AddListItem(Guid.NewGuid(), 1, "1", TeamQActionTypes.None, Guid.Empty, Nothing, Guid.Empty, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, 0)
+        Assert.Equal(10, Rows(f, "m_MenuSelectionItemsDataTable", "InputGuid = '" & selection.InputGuid.ToString() & "'").Length)
+    End Sub
+
     ' The menu items set from an input with 2 rows (the offer-calling-party keys) to one with 12 (an initial menu)
     ' ran past the end of the list, and set back left the last 10 items on the menu's rows.
     <Fact>
