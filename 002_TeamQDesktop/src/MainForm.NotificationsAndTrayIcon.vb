@@ -513,9 +513,9 @@ Partial Public Class MainForm
         '
         TeamQTrace.TraceVerbose(System.Reflection.MethodInfo.GetCurrentMethod.Name)
 
-        ' The total counts every row. Waiting is derived as total minus closed minus overdue, so
-        ' every row in neither group counts as waiting. For example, 10 rows with 3 Active or
-        ' NoAnswer and 2 overdue gives 5 waiting.
+        ' The total counts every row but Route and None rows. Waiting is derived as total minus
+        ' closed minus overdue, so every other row in neither group counts as waiting. For example,
+        ' 10 rows with 3 Active or NoAnswer and 2 overdue gives 5 waiting.
         Dim useCallQueueItemCount As Integer = Me.DataGridViewCalls.Rows.Count
         Dim useCallQueueWaitingCount As Integer = 0
         Dim useCallQueueClosedCount As Integer = 0
@@ -537,8 +537,10 @@ Partial Public Class MainForm
 
                 Case TeamQCallStatus.Route
                     ' Do not include in any count.
+                    useCallQueueItemCount -= 1
 
                 Case TeamQCallStatus.None
+                    useCallQueueItemCount -= 1
 
                 Case Else
                     ' Overdue means waited strictly longer than the row's threshold. A threshold
@@ -575,7 +577,9 @@ Partial Public Class MainForm
                     useCallbackQueueClosedCount += 1
 
                 Case TeamQCallStatus.Route
+                    useCallbackQueueCount -= 1
                 Case TeamQCallStatus.None
+                    useCallbackQueueCount -= 1
 
                 Case Else
                     Dim callWaitSeconds As Long = prvServerTimeDurationSeconds(qRow.Cells(ClientFormGlobals.COL_NAME_CALL_DURATION).Value)

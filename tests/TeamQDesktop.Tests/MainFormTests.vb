@@ -94,6 +94,39 @@ Public Class MainFormTests
         End Try
     End Sub
 
+    ' A call in Route, as the agent's Redirect leaves it, waits no more: the Call Queue tab counts only the call that waits.
+    <Fact>
+    Public Sub RoutedCallIsNotCountedAsWaiting()
+        ' A script (an IVR line) for each call.
+        Dim scripts = {New TeamQScriptClient(), New TeamQScriptClient()}
+        Dim calls As New List(Of TeamQCall)
+        Try
+            WithLoggedOnAgent(Sub(form, boxes)
+                                  For Each status As TeamQCallStatus In {TeamQCallStatus.Waiting, TeamQCallStatus.Route}
+                                      Dim script = scripts(calls.Count)
+                                      script.Startup(StandIns.DatabaseConnectionString)
+                                      calls.Add(script.CreateCall("10", New TeamQGridValue("5550191"), New TeamQGridValue("8005550100"), Nothing, Nothing, Nothing))
+                                      calls.Last().Initialize()
+                                      Using cn As New SqlConnection(StandIns.DatabaseConnectionString), cmd As New SqlCommand("UPDATE CallQueue SET Status = @p0 WHERE CallID = @p1", cn)
+                                          cmd.Parameters.AddWithValue("@p0", CInt(status))
+                                          cmd.Parameters.AddWithValue("@p1", calls.Last().CallID)
+                                          cn.Open()
+                                          cmd.ExecuteNonQuery()
+                                      End Using
+                                  Next
+                                  Dim statuses = Function() form.DataGridViewCalls.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CType(r.Cells("Status").Value, TeamQCallStatus))
+                                  Pump(Function() statuses().Contains(TeamQCallStatus.Waiting) AndAlso statuses().Contains(TeamQCallStatus.Route) AndAlso form.TabPageCalls.Text <> "Call Queue (0)", 15)
+                                  Assert.Contains(TeamQCallStatus.Route, statuses())
+                                  Assert.Equal("Call Queue (" & statuses().Count(Function(x) x = TeamQCallStatus.Waiting) & ")", form.TabPageCalls.Text)
+                              End Sub)
+        Finally
+            calls.ForEach(Sub(c) c.Disconnect())
+            For Each script In scripts
+                script.Shutdown()
+            Next
+        End Try
+    End Sub
+
     ' A callback taken with Dial (click to call, join) on a team without wrap-up is joined and its recording
     ' starts and runs; Stop asks for a pause, which the join's monitor carries out, so the toolbar offers
     ' Resume. Hang up ends the join, and the call's own recording keeps its segment and is Completed.
