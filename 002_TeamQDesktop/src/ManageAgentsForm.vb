@@ -255,7 +255,7 @@ Public Class ManageAgentsForm
                 e.Paint(e.ClipBounds, DataGridViewPaintParts.Border)
                 e.Paint(e.ClipBounds, DataGridViewPaintParts.ContentBackground)
                 Using nForeBrush As New SolidBrush(nForeColor)
-                    Using nBackBrush As New SolidBrush(cell.Style.BackColor)
+                    Using nBackBrush As New SolidBrush(e.CellStyle.BackColor)
                         Using nStringFormat As New StringFormat
                             With e.CellBounds
                                 ' The right 19 pixels are left unpainted so the drop-down button

@@ -512,6 +512,23 @@ Public Class ManageWindowsTests
         Scalar("UPDATE Agents SET TransferType = 0 WHERE AgentID = '1001'")
     End Sub
 
+    ' Agents: the hand-drawn Transfer cell paints its text over the cell's back colour, so what the
+    ' cell showed before (here black) is gone.
+    <Fact>
+    Public Sub TransferCellIsPaintedOverItsBackColour()
+        Using form = Shown(New ManageAgentsForm With {.DatabaseConnectionString = Cs, .SystemSettings = m_systemSettings})
+            Dim cell = form.DataGridViewAgents.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("AgentID").Value) = "1001").Cells("TransferType")
+            Using picture As New Drawing.Bitmap(120, 22), g = Drawing.Graphics.FromImage(picture)
+                g.Clear(Drawing.Color.Black)
+                Dim bounds As New Drawing.Rectangle(0, 0, 120, 22)
+                GetType(DataGridView).GetMethod("OnCellPainting", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.DataGridViewAgents,
+                    {New DataGridViewCellPaintingEventArgs(form.DataGridViewAgents, g, bounds, bounds, cell.RowIndex, cell.ColumnIndex, cell.State, cell.Value, cell.FormattedValue,
+                                                           "", cell.InheritedStyle, New DataGridViewAdvancedBorderStyle(), DataGridViewPaintParts.All)})
+                Assert.Equal(cell.InheritedStyle.BackColor.ToArgb(), picture.GetPixel(98, 3).ToArgb())
+            End Using
+        End Using
+    End Sub
+
     ' Busy codes: moving from a code without assignments to one with assignments adds no blank
     ' assignment, so a team assigned to the first code is saved without an error.
     <Fact>
