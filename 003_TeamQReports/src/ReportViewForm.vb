@@ -1432,8 +1432,8 @@ Public Class ReportViewForm
                 Me.DateTimePickerToDate.Value = DateAdd(DateInterval.Day, -1, System.DateTime.Today)
             Case 6
                 ' To Date becomes the most recent Sunday, found by subtracting today's DayOfWeek.
-                ' On a Wednesday (3) that is 3 days back; on a Sunday (0) it is today itself.
-                Me.DateTimePickerToDate.Value = DateAdd(DateInterval.Day, (0 - (CInt(System.DateTime.Today.DayOfWeek))), System.DateTime.Today) ' Previous week
+                ' On a Wednesday (3) that is 3 days back; on a Sunday (0) it is the Sunday a week back.
+                Me.DateTimePickerToDate.Value = DateAdd(DateInterval.Day, (0 - If(System.DateTime.Today.DayOfWeek = System.DayOfWeek.Sunday, 7, CInt(System.DateTime.Today.DayOfWeek))), System.DateTime.Today) ' Previous week
                 ' From Date is the Monday six days before that Sunday, so the range is a full
                 ' Monday-to-Sunday week.
                 Me.DateTimePickerFromDate.Value = DateAdd(DateInterval.Day, -6, Me.DateTimePickerToDate.Value)

@@ -300,6 +300,20 @@ Public Class ReportsTests
         End Using
     End Sub
 
+    ' The "Previous week" range ends on the last Sunday before today, also when today is a Sunday,
+    ' and starts on the Monday six days before it.
+    <Fact>
+    Public Sub PreviousWeekIsTheMondayToSundayWeekBeforeThisOne()
+        Using form As New ReportViewForm With {.ReportName = "AgentCallActivity"}
+            form.Show()
+            form.ComboBoxDateRange.SelectedIndex = 6
+            GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ComboBoxDateRange, {EventArgs.Empty})
+            Dim lastSunday As Date = Date.Today.AddDays(-If(Date.Today.DayOfWeek = DayOfWeek.Sunday, 7, CInt(Date.Today.DayOfWeek)))
+            Assert.Equal(lastSunday, form.DateTimePickerToDate.Value.Date)
+            Assert.Equal(lastSunday.AddDays(-6), form.DateTimePickerFromDate.Value.Date)
+        End Using
+    End Sub
+
     ' LogonForm with the server setting: an address with no port gets the CX port 18276, also when
     ' its text ends in 80, and a host name that begins with "http" is a host, not refused.
     <Fact>
