@@ -91,6 +91,20 @@ Public Class ManageQueuesFormTests
         Application.DoEvents()
     End Sub
 
+    ' A user's click that ticks a check box: the box takes the tick, its MouseUp handler acts on it.
+    Private Shared Sub Tick(f As ManageQueuesForm, checkBox As String)
+        Dim box = DirectCast(Member(f, checkBox), CheckBox)
+        box.Checked = True
+        Run(f, checkBox & "_MouseUp", box, Nothing)
+    End Sub
+
+    ' A user's choice in a combo box: the box takes the value, its SelectionChangeCommitted handler acts on it.
+    Private Shared Sub Choose(f As ManageQueuesForm, comboBox As String, value As Integer)
+        Dim box = DirectCast(Member(f, comboBox), ComboBox)
+        box.SelectedValue = value
+        Run(f, comboBox & "_SelectionChangeCommitted", box, EventArgs.Empty)
+    End Sub
+
     Private Shared Function SelectQueue(f As ManageQueuesForm, queueID As String) As DataRowView
         Dim source = DirectCast(Member(f, "m_QueuesBindingSource"), BindingSource)
         source.Position = source.Find("QueueID", queueID)
@@ -126,16 +140,12 @@ Public Class ManageQueuesFormTests
         Dim id = NewQueueID()
         Dim f = Open()
         AddQueue(f, id)
-        Dim tts = DirectCast(Member(f, "CheckBoxTTSEnabled"), CheckBox)
-        tts.Checked = True
-        Run(f, "CheckBoxTTSEnabled_MouseUp", tts, Nothing)
+        Tick(f, "CheckBoxTTSEnabled")
         OpenTab(f, "TabPageQueueDialog")
         Dim interval = DirectCast(Member(f, "NumericUpDownPromptInterval"), NumericUpDown)
         interval.Value = 90
         Run(f, "NumericUpDownPromptInterval_Validated", interval, EventArgs.Empty)
-        Dim maxCalls = DirectCast(Member(f, "CheckBoxMaxCallsWaiting"), CheckBox)
-        maxCalls.Checked = True
-        Run(f, "CheckBoxMaxCallsWaiting_MouseUp", maxCalls, Nothing)
+        Tick(f, "CheckBoxMaxCallsWaiting")
         Save(f)
 
         Dim q = SelectQueue(Open(), id)
@@ -169,12 +179,8 @@ Public Class ManageQueuesFormTests
         greeting.Text = "Welcome"
         greeting.Modified = True
         Run(f, "TextBoxGreetingPhrase_Validating", greeting, New CancelEventArgs())
-        Dim noAgents = DirectCast(Member(f, "ComboBoxNoAgentsAction"), ComboBox)
-        noAgents.SelectedValue = CInt(TeamQActionTypes.RequestCallback)
-        Run(f, "ComboBoxNoAgentsAction_SelectionChangeCommitted", noAgents, EventArgs.Empty)
-        Dim menu = DirectCast(Member(f, "CheckBoxInitialMenuEnabled"), CheckBox)
-        menu.Checked = True
-        Run(f, "CheckBoxInitialMenuEnabled_MouseUp", menu, Nothing)
+        Choose(f, "ComboBoxNoAgentsAction", CInt(TeamQActionTypes.RequestCallback))
+        Tick(f, "CheckBoxInitialMenuEnabled")
         Save(f)
 
         Dim q = SelectQueue(Open(), id)
@@ -258,9 +264,7 @@ Public Class ManageQueuesFormTests
         Dim f = Open()
         SelectQueue(f, id)
         OpenTab(f, "TabPageQueueDialog")
-        Dim maxCalls = DirectCast(Member(f, "ComboBoxMaxCallsAction"), ComboBox)
-        maxCalls.SelectedValue = CInt(TeamQActionTypes.ExitQueue)
-        Run(f, "ComboBoxMaxCallsAction_SelectionChangeCommitted", maxCalls, EventArgs.Empty)
+        Choose(f, "ComboBoxMaxCallsAction", CInt(TeamQActionTypes.ExitQueue))
         Save(f)
 
         Dim q = SelectQueue(Open(), id)
@@ -277,9 +281,7 @@ Public Class ManageQueuesFormTests
         Dim f = Open()
         AddQueue(f, id)
         OpenTab(f, "TabPageStandardInput")
-        Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
-        enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
-        Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
+        Choose(f, "ComboBoxCallbackNumberEnabled", CInt(TeamQCallbackNumberEnabledModes.Yes))
         Save(f)
 
         SelectQueue(Open(), id)
@@ -295,9 +297,7 @@ Public Class ManageQueuesFormTests
         Dim f = Open()
         Dim row = AddQueue(f, id)
         OpenTab(f, "TabPageStandardInput")
-        Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
-        enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
-        Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
+        Choose(f, "ComboBoxCallbackNumberEnabled", CInt(TeamQCallbackNumberEnabledModes.Yes))
         Save(f)
 
         Dim f2 = Open()
@@ -359,9 +359,7 @@ Public Class ManageQueuesFormTests
         Dim f = Open()
         AddQueue(f, id)
         OpenTab(f, "TabPageStandardInput")
-        Dim enabled = DirectCast(Member(f, "CheckBoxSelectionEnabled"), CheckBox)
-        enabled.Checked = True
-        Run(f, "CheckBoxSelectionEnabled_MouseUp", enabled, Nothing)
+        Tick(f, "CheckBoxSelectionEnabled")
         ' The user's click on the first choice's check box: the cell takes the tick, the grid's handler commits it.
         Dim grid = DirectCast(Member(f, "DataGridViewInputSelectionChoices"), DataGridView)
         grid.CurrentCell = grid.Rows(0).Cells("ActionType")
@@ -617,13 +615,9 @@ Public Class ManageQueuesFormTests
         For Each id In {NewQueueID(), NewQueueID()}
             AddQueue(f, id)
             OpenTab(f, "TabPageQueueDialog")
-            Dim menu = DirectCast(Member(f, "CheckBoxInitialMenuEnabled"), CheckBox)
-            menu.Checked = True
-            Run(f, "CheckBoxInitialMenuEnabled_MouseUp", menu, Nothing)
+            Tick(f, "CheckBoxInitialMenuEnabled")
             OpenTab(f, "TabPageStandardInput")
-            Dim choices = DirectCast(Member(f, "CheckBoxSelectionEnabled"), CheckBox)
-            choices.Checked = True
-            Run(f, "CheckBoxSelectionEnabled_MouseUp", choices, Nothing)
+            Tick(f, "CheckBoxSelectionEnabled")
         Next
         Dim grid = DirectCast(Member(f, "DataGridViewInputSelectionChoices"), DataGridView)
         Assert.Equal(Enumerable.Range(0, 10).Select(Function(k) k.ToString()), grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.DataBoundItem.KeyName)))
@@ -643,13 +637,9 @@ Public Class ManageQueuesFormTests
         Dim f = Open()
         AddQueue(f, NewQueueID())
         OpenTab(f, "TabPageQueueDialog")
-        Dim menu = DirectCast(Member(f, "CheckBoxInitialMenuEnabled"), CheckBox)
-        menu.Checked = True
-        Run(f, "CheckBoxInitialMenuEnabled_MouseUp", menu, Nothing)
+        Tick(f, "CheckBoxInitialMenuEnabled")
         OpenTab(f, "TabPageStandardInput")
-        Dim enabled = DirectCast(Member(f, "ComboBoxCallbackNumberEnabled"), ComboBox)
-        enabled.SelectedValue = CInt(TeamQCallbackNumberEnabledModes.Yes)
-        Run(f, "ComboBoxCallbackNumberEnabled_SelectionChangeCommitted", enabled, EventArgs.Empty)
+        Choose(f, "ComboBoxCallbackNumberEnabled", CInt(TeamQCallbackNumberEnabledModes.Yes))
         Dim offer = Member(f, "_callbackNumberOfferAniInputItem").GUID
         Dim items As New BoundMenuItems(f, offer)
         For Each inputGuid In {Member(f, "_initialMenuInputItem").GUID, offer}
